@@ -1,0 +1,657 @@
+Imports FSUIPC
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel25 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel8 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents CheckBox22 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox20 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox19 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox17 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox16 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox15 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox14 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox9 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox13 As System.Windows.Forms.CheckBox
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs)
+
+        ' The form stays hidden while settings are applied so controls do not visibly jump. It is
+        ' shown again once setup is complete.
+        Me.Visible = False
+        ' The resize handlers are detached so that restoring WindowState, position and size below
+        ' does not run them before the form is built. They are reattached once loading is
+        ' complete.
+        RemoveHandler Me.SizeChanged, AddressOf Form1_SizeChanged
+        RemoveHandler Me.ResizeEnd, AddressOf Form1_ResizeEnd
+        RemoveHandler Me.ResizeBegin, AddressOf Form1_ResizeBegin
+
+        Me.Icon = My.Resources.icon1
+
+        'ensures that application characteristics remain the same regardless of where it is run from
+
+        'This makes sure that the application settings remain the same irrespective of the computer on which
+        'Destination Finder is run
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-us")
+        AppPath = System.IO.Directory.GetParent(Application.ExecutablePath).ToString
+
+        If My.Settings.FirstTimeOpen = False Then
+
+            If My.Settings.StartMax = True Then
+                Me.WindowState = FormWindowState.Maximized
+
+            Else
+                ' Saved bounds are applied only when both sizes meet the minimum. A saved 640 x
+                ' 480, for example, keeps the designer size and location.
+                If My.Settings.StartSizeWidth >= 800 And My.Settings.StartSizeHeight >= 584 Then
+                    Me.Left = My.Settings.StartLocationX
+                    Me.Top = My.Settings.StartLocationY
+                    Me.Width = My.Settings.StartSizeWidth
+                    Me.Height = My.Settings.StartSizeHeight
+
+                End If
+
+            End If
+
+        Else
+            Me.WindowState = FormWindowState.Maximized
+
+        End If
+
+        InitialiseToolTips() 'turn on tooltips before any checks are made
+
+        'set sim on opening according to what was last used
+        RemoveHandler RadioButton8.CheckedChanged, AddressOf RadioButton8_CheckedChanged
+        ' These handlers are detached so that setting Checked from the settings does not run the
+        ' simulator-switch logic before any data is loaded. They are reattached after the initial
+        ' load.
+        RemoveHandler RadioButton9.CheckedChanged, AddressOf RadioButton9_CheckedChanged
+        RemoveHandler RadioButton4.CheckedChanged, AddressOf RadioButton4_CheckedChanged
+
+        ' Values 1, 2 and 3 map to FS9, FSX and FS2002. Any other value leaves no radio checked
+        ' and Sim unchanged.
+        If My.Settings.Sim = 1 Then
+
+            RadioButton8.Checked = True
+            Sim = "FS9"
+        ElseIf My.Settings.Sim = 2 Then
+            RadioButton9.Checked = True
+            Sim = "FSX"
+        ElseIf My.Settings.Sim = 3 Then
+            RadioButton4.Checked = True
+
+            'set sim in variable
+            Sim = "FS2002"
+        End If
+
+        Label8.Text = ""
+        Label23.Text = ""
+
+        ToolTipStart = ""
+        ToolTipDestination = ""
+
+        'need to set start up form options
+        'Start with a fresh form
+        RemoveHandler ComboBox4.TextChanged, AddressOf ComboBox4_TextChanged
+        ' Restoring the saved text must not run the text-change handlers, so they stay detached
+        ' until the airport lists are filled.
+        RemoveHandler ComboBox5.TextChanged, AddressOf ComboBox5_TextChanged
+        ' StartCriteria 1 starts with a cleared form and 2 restores the last saved filters. With
+        ' 3, nothing is restored here; the saved situation is selected in ComboBox3 further down.
+        If My.Settings.StartCriteria = 1 Then
+
+            ClearForm()
+
+        ElseIf My.Settings.StartCriteria = 2 Then
+
+            ' For Surface, CivilMilitary and ControlTower, a value outside 1 to 3 leaves that
+            ' radio group at its designer state.
+            If My.Settings.Surface = 1 Then
+                RadioButton1.Checked = True
+            End If
+
+            If My.Settings.Surface = 2 Then
+                RadioButton2.Checked = True
+            End If
+
+            If My.Settings.Surface = 3 Then
+                RadioButton3.Checked = True
+            End If
+
+            If My.Settings.CivilMilitary = 1 Then
+                RadioButton5.Checked = True
+            End If
+
+            If My.Settings.CivilMilitary = 2 Then
+                RadioButton6.Checked = True
+            End If
+
+            If My.Settings.CivilMilitary = 3 Then
+                RadioButton7.Checked = True
+            End If
+
+            If My.Settings.ControlTower = 1 Then
+                RadioButton10.Checked = True
+            End If
+
+            If My.Settings.ControlTower = 2 Then
+                RadioButton11.Checked = True
+            End If
+
+            If My.Settings.ControlTower = 3 Then
+                RadioButton12.Checked = True
+            End If
+
+            CheckBox25.Checked = My.Settings.RunwayStatusCL
+            CheckBox26.Checked = My.Settings.RunwayStatusCT
+            CheckBox1.Checked = My.Settings.HasILS
+            CheckBox13.Checked = My.Settings.CheckBox13
+            CheckBox2.Checked = My.Settings.CheckBox2
+            CheckBox3.Checked = My.Settings.CheckBox3
+            CheckBox4.Checked = My.Settings.CheckBox4
+            CheckBox5.Checked = My.Settings.CheckBox5
+            CheckBox6.Checked = My.Settings.CheckBox6
+            CheckBox7.Checked = My.Settings.CheckBox7
+            CheckBox8.Checked = My.Settings.CheckBox8
+            CheckBox9.Checked = My.Settings.CheckBox9
+            CheckBox10.Checked = My.Settings.CheckBox10
+            CheckBox11.Checked = My.Settings.CheckBox11
+            CheckBox12.Checked = My.Settings.CheckBox12
+            CheckBox14.Checked = My.Settings.CheckBox14
+            CheckBox15.Checked = My.Settings.CheckBox15
+            CheckBox16.Checked = My.Settings.CheckBox16
+            CheckBox17.Checked = My.Settings.CheckBox17
+            CheckBox18.Checked = My.Settings.CheckBox18
+            CheckBox19.Checked = My.Settings.CheckBox19
+            CheckBox20.Checked = My.Settings.CheckBox20
+            CheckBox21.Checked = My.Settings.CheckBox21
+            CheckBox22.Checked = My.Settings.CheckBox22
+            ' NumericUpDown.Value throws if the saved number is outside the control's Minimum and
+            ' Maximum.
+            NumericUpDown1.Value = CDec(My.Settings.NumberOfResults)
+            Label8.Text = My.Settings.AirportNameStart
+            ToolTipStart = My.Settings.AirportNameStart
+            Label23.Text = My.Settings.AirportNameEnd
+            ToolTipDestination = My.Settings.AirportNameEnd
+
+            TextBox1.Text = My.Settings.MinRunway
+            TextBox2.Text = My.Settings.MaxRunway
+            TextBox3.Text = My.Settings.Distance
+            TextBox4.Text = My.Settings.Bearing
+            TextBox5.Text = My.Settings.ElevationMax
+            TextBox7.Text = My.Settings.ElevationMin
+            TextBox6.Text = My.Settings.MinDistance
+            ComboBox4.Text = My.Settings.Airport
+            TextBox8.Text = My.Settings.MaxDistance
+            TextBox9.Text = My.Settings.MinHeading
+            TextBox10.Text = My.Settings.MaxHeading
+            TextBox11.Text = My.Settings.CruiseSpeed
+            TextBox12.Text = My.Settings.AddedTime
+            ComboBox5.Text = My.Settings.DestinationAirport
+
+        End If
+
+        Dim StringArray As String()
+
+        ' The registry is read only when no path is saved, so a path entered in Options is never
+        ' overwritten. Registry.GetValue returns Nothing when the key or value is absent.
+        If My.Settings.FS9Path = Nothing Then
+
+            Dim fs9 As String = ""
+            fs9 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\9.0", "EXE Path", Nothing)
+            If fs9 <> Nothing Then
+                My.Settings.FS9Path = fs9
+
+            End If
+
+        End If
+
+        If My.Settings.FSXPath = Nothing Then
+
+            Dim FSX As String = ""
+            FSX = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\10.0", "SetupPath", Nothing)
+            If FSX <> Nothing Then
+                Dim strLength As Integer = Len(FSX)
+                ' Drops the trailing character of SetupPath, e.g. "C:\FSX\" becomes "C:\FSX". An
+                ' empty registry value compares equal to Nothing in VB, so Left is never called
+                ' with a length of -1.
+                FSX = Strings.Left(FSX, strLength - 1)
+                My.Settings.FSXPath = FSX
+
+            End If
+        End If
+
+        If My.Settings.FS2002Path = Nothing Then
+
+            Dim FS2002 As String = ""
+            FS2002 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\8.0", "EXE Path", Nothing)
+            If FS2002 <> Nothing Then
+                My.Settings.FS2002Path = FS2002
+
+            End If
+        End If
+
+        If My.Settings.FirstTimeOpen = True Then
+            ' On first run, the single installed simulator is preselected. When none or several
+            ' are found, FSX is chosen.
+            If My.Settings.FS9Path <> Nothing And My.Settings.FSXPath = Nothing And My.Settings.FS2002Path = Nothing Then
+
+                RadioButton8.Checked = True
+
+            ElseIf My.Settings.FS9Path = Nothing And My.Settings.FSXPath <> Nothing And My.Settings.FS2002Path = Nothing Then
+
+                RadioButton9.Checked = True
+
+            ElseIf My.Settings.FS9Path = Nothing And My.Settings.FSXPath = Nothing And My.Settings.FS2002Path <> Nothing Then
+
+                RadioButton4.Checked = True
+
+            Else
+                RadioButton9.Checked = True
+            End If
+        End If
+
+        ' The bare file names resolve against the current directory, while AppPath only appears in
+        ' the message. When all three files are missing, no simulator stays checked, so no data is
+        ' loaded and the lists show "No data available".
+        If System.IO.File.Exists("FSXDATA.CSV") = False AndAlso System.IO.File.Exists("FS9DATA.CSV") = False AndAlso _
+            System.IO.File.Exists("FS2002DATA.CSV") = False Then
+
+            Dim Message As String
+
+            Message = "The FSXDATA.CSV file, the FS9DATA.CSV file and the FS2002DATA.CSV file are all missing from Destination Finder’s application folder." & _
+            vbCrLf & vbCrLf & "You will not be able to use Destination Finder until at least one of these files are replaced. You can replace these files either by copying them from the original download or (preferably) by running the Database Creator (click ‘Database’ on the main interface to do this)." & _
+            vbCrLf & vbCrLf & "Destination Finder’s application folder is:" & _
+            vbCrLf & vbCrLf & AppPath
+
+            MsgBox(Message)
+
+            RadioButton4.Checked = False
+            RadioButton8.Checked = False
+            RadioButton9.Checked = False
+            Sim = ""
+
+        End If
+
+        ' Only the checked simulator's data is loaded. If loading fails, the radio is unchecked,
+        ' which leads to the "No data available" placeholders below.
+        If RadioButton8.Checked = True Then
+
+            If LoadFS9Array() = True Then 'set to FSX by default and FS9 if exists
+
+                My.Settings.Sim = 2
+                Sim = "FS9"
+
+                'this procedure loads the fs9 database of airports
+
+                PopulateComboboxesFS9(False)
+
+            Else
+
+                RadioButton8.Checked = False
+
+            End If
+        ElseIf RadioButton9.Checked = True Then
+
+            If LoadFSXArray() = True Then 'set to FSX by default and FS9 if exists
+
+                My.Settings.Sim = 1
+                Sim = "FSX"
+                'this procedure loads the fsx database of airports
+
+                PopulateComboboxesFSX(False)
+                ' The runway status checkboxes stay enabled only for FS9. FS2002 also disables two
+                ' filter panels.
+                CheckBox25.Enabled = False
+                CheckBox26.Enabled = False
+
+            Else
+                RadioButton9.Checked = False
+            End If
+
+
+        ElseIf RadioButton4.Checked = True Then
+
+            If LoadFS2002Array() = True Then 'set to FS2002 only if it exists
+
+                My.Settings.Sim = 3
+                Sim = "FS2002"
+
+                'this procedure loads the fs2002 database of airports
+
+                PopulateComboboxesFS2002(False)
+                TableLayoutPanel13.Enabled = False
+                TableLayoutPanel8.Enabled = False
+                CheckBox25.Enabled = False
+                CheckBox26.Enabled = False
+
+            Else
+                RadioButton4.Checked = False
+
+            End If
+        End If
+
+        ' A placeholder at index 0 keeps SelectedIndex = 0 valid when no simulator data was
+        ' loaded.
+        If RadioButton4.Checked = False AndAlso RadioButton8.Checked = False AndAlso RadioButton9.Checked = False Then
+            ComboBox1.Items.Add("No data available")
+            ComboBox1.SelectedIndex = 0
+            ComboBox2.Items.Add("No data available")
+            ComboBox2.SelectedIndex = 0
+        End If
+
+        AddHandler RadioButton8.CheckedChanged, AddressOf RadioButton8_CheckedChanged
+        AddHandler RadioButton9.CheckedChanged, AddressOf RadioButton9_CheckedChanged
+        AddHandler RadioButton4.CheckedChanged, AddressOf RadioButton4_CheckedChanged
+
+        'now the database array has been populated from the database, if start criteria is from last save, select start criteria
+        If RadioButton4.Checked = True OrElse RadioButton8.Checked = True _
+            OrElse RadioButton9.Checked = True Then
+            If My.Settings.StartCriteria = 1 Then
+
+                ComboBox1.SelectedIndex = 0
+                ComboBox2.SelectedIndex = 0
+
+            ElseIf My.Settings.StartCriteria = 2 Then
+
+                If My.Settings.ComboChoiceCountry <> Nothing Then
+                    ' FindStringExact returns -1 when there is no match. A match at index 0 also
+                    ' takes the Else branch, which selects index 0 anyway, so the result is either
+                    ' the saved entry or the first item. SelectedIndex = 0 needs at least one item
+                    ' in the list.
+                    If ComboBox1.FindStringExact(My.Settings.ComboChoiceCountry) > 0 Then
+                        ComboBox1.SelectedIndex = ComboBox1.FindStringExact(My.Settings.ComboChoiceCountry)
+                    Else
+                        ComboBox1.SelectedIndex = 0
+                    End If
+                Else
+                    ComboBox1.SelectedIndex = 0
+                End If
+
+
+                If My.Settings.ComboChoiceState <> Nothing Then
+                    If ComboBox2.FindStringExact(My.Settings.ComboChoiceState) > 0 Then
+                        ComboBox2.SelectedIndex = ComboBox2.FindStringExact(My.Settings.ComboChoiceState)
+                    Else
+                        ComboBox2.SelectedIndex = 0
+                    End If
+                Else
+                    ComboBox2.SelectedIndex = 0
+                End If
+
+            ElseIf My.Settings.StartCriteria = 3 Then
+                'user starting situation
+
+                If My.Settings.UserComboBox1 <> Nothing Then
+                    If ComboBox1.FindStringExact(My.Settings.UserComboBox1) > 0 Then
+                        ComboBox1.SelectedIndex = ComboBox1.FindStringExact(My.Settings.UserComboBox1)
+                    Else
+                        ComboBox1.SelectedIndex = 0
+                    End If
+                Else
+                    ComboBox1.SelectedIndex = 0
+                End If
+
+
+                If My.Settings.UserComboBox2 <> Nothing Then
+                    If ComboBox2.FindStringExact(My.Settings.UserComboBox2) > 0 Then
+                        ComboBox2.SelectedIndex = ComboBox2.FindStringExact(My.Settings.UserComboBox2)
+                    Else
+                        ComboBox2.SelectedIndex = 0
+                    End If
+                Else
+                    ComboBox2.SelectedIndex = 0
+                End If
+
+            End If
+        End If
+
+        ' NoOfAircraft = -1 marks that there are no saved aircraft.
+        If System.IO.File.Exists("SAVEDDATA.TXT") = False Then
+            NoOfAircraft = -1
+        Else
+
+            'this procedure reads the data in the aircraft data file into a set of arrays
+            ReadDataIntoVariables()
+
+            SortAircraftArray()
+
+            'this procedure populates the combobox dropdown list from the user saves
+            PopulateComboBox()
+
+            ' If the saved situation is no longer in the list, StartCriteria falls back to 1 so
+            ' the missing entry is not looked for on every start.
+            If My.Settings.StartCriteria = 3 AndAlso My.Settings.StartSituation <> Nothing Then
+
+                If ComboBox3.FindStringExact(My.Settings.StartSituation) > -1 Then
+
+                    ' ComboboxFlag is set before the index changes so that it is already in place
+                    ' when the selection changes.
+                    ComboboxFlag = True
+
+                    ComboBox3.SelectedIndex = ComboBox3.FindStringExact(My.Settings.StartSituation)
+
+                Else
+                    My.Settings.StartCriteria = 1
+
+                End If
+
+            End If
+
+        End If
+
+        'this procedure sets the enabled properties of various buttons
+        EnableButtons()
+
+        ComboboxFlag = True
+
+        Dim LoopCounter2 As Short
+        If My.Settings.AirportArrayStart <> Nothing Then
+            ' Each comma-separated entry goes into the combo box and into StartArray at the same
+            ' index. StartArray must hold at least as many slots as there are entries, or the
+            ' assignment throws IndexOutOfRangeException. Consecutive commas give empty entries.
+            StringArray = My.Settings.AirportArrayStart.Split(Char.Parse(","))
+            For LoopCounter2 = 0 To StringArray.GetUpperBound(0)
+                Me.ComboBox4.Items.Add(StringArray(LoopCounter2))
+                StartArray(LoopCounter2) = StringArray(LoopCounter2)
+            Next
+        End If
+
+        If My.Settings.AirportArrayDestination <> Nothing Then
+            ' Same rule as the start list: DestArray must be large enough for every saved entry.
+            StringArray = My.Settings.AirportArrayDestination.Split(Char.Parse(","))
+            For LoopCounter2 = 0 To StringArray.GetUpperBound(0)
+                Me.ComboBox5.Items.Add(StringArray(LoopCounter2))
+                DestArray(LoopCounter2) = StringArray(LoopCounter2)
+            Next
+        End If
+
+        AddHandler ComboBox4.TextChanged, AddressOf ComboBox4_TextChanged
+        AddHandler ComboBox5.TextChanged, AddressOf ComboBox5_TextChanged
+
+        ' CB4Done and CB5Done record whether an airport name was restored into the labels.
+        If Label8.Text <> Nothing Then
+            CB4Done = True
+        Else
+            CB4Done = False
+        End If
+
+        If Label23.Text <> Nothing Then
+            CB5Done = True
+        Else
+            CB5Done = False
+        End If
+
+        If ComboBox4.Text <> Nothing Then
+            ToolTip2.SetToolTip(Label8, AirportToolTip(ComboBox4.Text))
+        End If
+        If ComboBox5.Text <> Nothing Then
+            ToolTip2.SetToolTip(Label23, AirportToolTip(ComboBox5.Text))
+        End If
+
+
+        ' Or evaluates both checks. Either one missing disables Button6.
+        If System.IO.File.Exists("README.HTM") = False Or System.IO.Directory.Exists("README_FILES") = False Then
+            Dim message As String
+            message = "The README.HTM file and/or the README_FILES folder are missing from Destination Finder's" & _
+            " application folder. You should copy this file and/or this folder from your original download" & _
+            " of Destination Finder into Destination Finder's application folder." & _
+            " In the meantime, the Readme button will be disabled." & vbCrLf & vbCrLf & "Destination Finder's application folder is:" & _
+            vbCrLf & vbCrLf & AppPath
+            MsgBox(message)
+            Button6.Enabled = False
+        End If
+
+        ' This only warns; loading carries on and the rest of the program stays usable.
+        If System.IO.File.Exists("FSUIPCClient.dll") = False Then
+            Dim message As String
+            message = "The FSUIPCCLIENT.DLL file is missing from Destination Finder's" & _
+            " application folder. You should copy this file from your original download" & _
+            " of Destination Finder into Destination Finder's application folder." & _
+            " In the meantime, you will not be able to use the feature which enables you to read your aircraft’s currect position." & vbCrLf & vbCrLf & "Destination Finder's application folder is:" & _
+            vbCrLf & vbCrLf & AppPath
+            MsgBox(message)
+        End If
+
+        If My.Settings.FontAutoSize = False Then
+
+            ApplyNewFontForm1(My.Settings.FontInterface)
+
+        Else
+
+            ChangeFontsSize()
+
+        End If
+
+        My.Settings.ResultsGridSingleRowChosen = My.Settings.ResultsGridSingleRow 'Added to assist in testing
+
+        ' Split fails if ExcludedCountries is Nothing. An empty setting gives a single empty entry
+        ' rather than an empty array.
+        ExcludedArray = My.Settings.ExcludedCountries.Split(",")
+
+        TableLayoutPanel25.Visible = True
+
+        'added to make FS search capabilities faster 
+        FSIsActive = False
+
+        ' The size is now final, so resizing can safely be handled again.
+        AddHandler Me.SizeChanged, AddressOf Form1_SizeChanged
+        AddHandler Me.ResizeEnd, AddressOf Form1_ResizeEnd
+        AddHandler Me.ResizeBegin, AddressOf Form1_ResizeBegin
+
+        FormIsLoaded = True
+        Position = False
+
+        ChangeButtonSize()
+
+        ' DegreeDisplay 0, 1 and 2 check items 12, 13 and 14. Any other value leaves the designer
+        ' check states.
+        If My.Settings.DegreeDisplay = 0 Then
+            ToolStripMenuItem12.Checked = True
+            ToolStripMenuItem13.Checked = False
+            ToolStripMenuItem14.Checked = False
+        ElseIf My.Settings.DegreeDisplay = 1 Then
+            ToolStripMenuItem12.Checked = False
+            ToolStripMenuItem13.Checked = True
+            ToolStripMenuItem14.Checked = False
+        ElseIf My.Settings.DegreeDisplay = 2 Then
+            ToolStripMenuItem12.Checked = False
+            ToolStripMenuItem13.Checked = False
+            ToolStripMenuItem14.Checked = True
+        End If
+
+        ' Select(0, 0) clears the text highlight left behind by setting Text or SelectedIndex.
+        ComboBox1.Select(0, 0)
+        ComboBox2.Select(0, 0)
+        ComboBox3.Select(0, 0)
+        ComboBox4.Select(0, 0)
+        ComboBox5.Select(0, 0)
+
+        Me.Visible = True
+
+        ' FirstTimeOpen is cleared here, so the options page and path message appear only on this
+        ' first run.
+        If My.Settings.FirstTimeOpen = True Then
+            ComboBox4.Text = "KLAX"
+            TableLayoutPanel25.Hide()
+
+            ' A Form must have TopLevel set to False before it can be added to another control's
+            ' Controls collection. The options form then fills Panel1 in place of the main layout.
+            formOptions.TopLevel = False
+            Panel1.Controls.Add(formOptions)
+            formOptions.Dock = DockStyle.Fill
+            formOptions.Show()
+            formOptions.TreeView1.SelectedNode = formOptions.TreeView1.Nodes(0)
+
+
+            Panel1.Visible = True
+
+            My.Settings.FirstTimeOpen = False
+
+            Me.DialogResult = Windows.Forms.DialogResult.None
+
+            Dim Message As String
+
+            Message = "As this is the first time that you have opened the program, you need to check that the paths of your FS installations are correctly shown" & _
+                " here." & vbCrLf & vbCrLf & "If any of the paths are missing or incorrect, then use the 'Browse' buttons to add or correct them." & _
+            vbCrLf & vbCrLf & "You do not have to do this now. You can come back to this page at a later time by clicking 'Options' on the main program interface, and" & _
+            " then clicking 'FS paths'." & vbCrLf & vbCrLf & "Once you are done click 'Save'."
+            MsgBox(Message)
+        Else
+
+            'if not first time open then set focus to combobox4
+            ComboBox4.Focus()
+            ComboBox4.SelectAll()
+        End If
+
+
+    End Sub
+
+    ''' <summary>
+    ''' The FSUIPC connection is closed first. End then stops the process at once, so FormClosing
+    ''' and FormClosed handlers do not run.
+    ''' </summary>
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+
+            FSUIPCConnection.Close()
+
+            End
+
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+
+        Go(0)
+
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class formResultsGrid
+    Inherits System.Windows.Forms.Form
+
+End Class
