@@ -654,4 +654,400 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' LoadFSXArray, LoadFS9Array and LoadFS2002Array read that simulator's DATA.CSV from the
+    ''' current folder into DataArray, one row per line and in file order, so that the runways of
+    ''' one airport stay adjacent. False when the file is missing or empty.
+    ''' </summary>
+    Public Function LoadFSXArray() As Boolean
+        Return LoadDataArray("FSX")
+    End Function
+
+    Public Function LoadFS9Array() As Boolean
+        Return LoadDataArray("FS9")
+    End Function
+
+    Public Function LoadFS2002Array() As Boolean
+        Return LoadDataArray("FS2002")
+    End Function
+
+    Private Function LoadDataArray(ByVal SimName As String) As Boolean
+        Dim FileName As String = SimName & "DATA.CSV"
+        If System.IO.File.Exists(FileName) = False Then Return False
+
+        Dim Lines As New List(Of String)
+        For Each Line As String In System.IO.File.ReadAllLines(FileName)
+            If Line <> "" Then Lines.Add(Line)
+        Next
+        If Lines.Count = 0 Then Return False
+
+        ' A line with fewer than 38 values leaves the rest empty, and extra values are ignored.
+        ReDim DataArray(Lines.Count - 1, Field)
+        For n As Integer = 0 To Lines.Count - 1
+            Dim Values() As String = Lines(n).Split(","c)
+            For j As Integer = 0 To Field
+                If j <= Values.GetUpperBound(0) Then DataArray(n, j) = Values(j) Else DataArray(n, j) = ""
+            Next
+        Next
+
+        Sim = SimName
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Fills the country and state boxes from the simulator's COUNTRIES.TXT and STATES.TXT, with
+    ''' the prompt items at index 0. With KeepSelection the previous country and state are chosen
+    ''' again where the new lists hold them, otherwise the prompts; without it the caller selects.
+    ''' </summary>
+    Public Sub PopulateComboboxesFSX(ByVal KeepSelection As Boolean)
+        PopulateComboboxes("FSX", KeepSelection)
+    End Sub
+
+    Public Sub PopulateComboboxesFS9(ByVal KeepSelection As Boolean)
+        PopulateComboboxes("FS9", KeepSelection)
+    End Sub
+
+    Public Sub PopulateComboboxesFS2002(ByVal KeepSelection As Boolean)
+        PopulateComboboxes("FS2002", KeepSelection)
+    End Sub
+
+    Private Sub PopulateComboboxes(ByVal SimName As String, ByVal KeepSelection As Boolean)
+        Dim Country As String = ComboBox1.Text
+        Dim State As String = ComboBox2.Text
+        FillList(ComboBox1, "Select a country (optional)", SimName & "COUNTRIES.TXT")
+        FillList(ComboBox2, "Select a state or province (optional)", SimName & "STATES.TXT")
+        If KeepSelection = True Then
+            ComboBox1.SelectedIndex = Math.Max(0, ComboBox1.FindStringExact(Country))
+            ComboBox2.SelectedIndex = Math.Max(0, ComboBox2.FindStringExact(State))
+        End If
+    End Sub
+
+    Private Sub FillList(ByVal Box As ComboBox, ByVal Prompt As String, ByVal FileName As String)
+        Box.Items.Clear()
+        Box.Items.Add(Prompt)
+        If System.IO.File.Exists(FileName) Then
+            For Each Line As String In System.IO.File.ReadAllLines(FileName)
+                If Line <> "" Then Box.Items.Add(Line)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Returns every search box to its empty or "either" state. The country and state lists are
+    ''' filled later at start-up, so they are reset only when they hold items.
+    ''' </summary>
+    Sub ClearForm()
+        ComboBox4.Text = ""
+        ComboBox5.Text = ""
+        Label8.Text = ""
+        Label23.Text = ""
+        ToolTipStart = ""
+        ToolTipDestination = ""
+        ToolTip2.SetToolTip(Label8, "")
+        ToolTip2.SetToolTip(Label23, "")
+        For Each Box As TextBox In New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10, TextBox11, TextBox12}
+            Box.Text = ""
+        Next
+        For Each Box As CheckBox In New CheckBox() {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11, CheckBox12, CheckBox13, CheckBox14, CheckBox15, CheckBox16, CheckBox17, CheckBox18, CheckBox19, CheckBox20, CheckBox21, CheckBox22, CheckBox25, CheckBox26}
+            Box.Checked = False
+        Next
+        RadioButton3.Checked = True
+        RadioButton7.Checked = True
+        RadioButton12.Checked = True
+        If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
+        If ComboBox2.Items.Count > 0 Then ComboBox2.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Empties the results grid before a new search is written into it.
+    ''' </summary>
+    Sub ClearResultsGridAndForm()
+        formResultsGrid.DataGridView1.Rows.Clear()
+        formResultsGrid.DataGridView1.Columns(LastClicked).HeaderCell.SortGlyphDirection = SortOrder.None
+        formResultsGrid.Label9.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' The name of the airport whose ID is given, or Nothing when it is not in DataArray. The ID
+    ''' must match exactly, as in Go's own scan.
+    ''' </summary>
+    Function FindAirport(ByVal ID As String) As String
+        Dim n As Integer = FindAirportIndex(ID)
+        If n = -1 Then Return Nothing
+        If DataArray(n, 4) & "" = "" Then Return ID
+        Return DataArray(n, 4)
+    End Function
+
+    Private Function FindAirportIndex(ByVal ID As String) As Integer
+        For n As Integer = 0 To DataArray.GetUpperBound(0)
+            If DataArray(n, 0) & "" = ID Then Return n
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>
+    ''' The airport-details text shown by ToolTip2 over the airport name labels; "" when the ID is
+    ''' not in DataArray.
+    ''' </summary>
+    Function AirportToolTip(ByVal ID As String) As String
+        Dim n As Integer = FindAirportIndex(ID)
+        If n = -1 Then Return ""
+        Return DataArray(n, 0) & " (" & DataArray(n, 4) & ")" & vbCrLf & DataArray(n, 3) & ", " & DataArray(n, 2) & ", " & DataArray(n, 1) & vbCrLf & _
+            "Elevation: " & DataArray(n, 5) & " ft" & vbCrLf & vbCrLf & Replace(DataArray(n, 34) & "", "#", vbCrLf) & vbCrLf & vbCrLf & _
+            Replace(DataArray(n, 33) & "", "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(n, 36) & "", "#", vbCrLf)
+    End Function
+
+    ''' <summary>
+    ''' Switches the general tooltips (ToolTip1 and the tool strips) and the airport-details
+    ''' tooltip (ToolTip2) on or off and times them from the settings, as Options' Save does.
+    ''' </summary>
+    Sub InitialiseToolTips()
+        ToolStrip1.ShowItemToolTips = My.Settings.ToolTipsEnabled
+        ToolStrip2.ShowItemToolTips = My.Settings.ToolTipsEnabled
+        ToolTip1.Active = My.Settings.ToolTipsEnabled
+        ToolTip1.InitialDelay = My.Settings.ToolTipsDelay * 1000
+        ToolTip1.AutoPopDelay = My.Settings.ToolTipsDuration * 1000
+        ToolTip2.Active = My.Settings.ToolTipsEnabledAirportInfo
+        ToolTip2.InitialDelay = My.Settings.ToolTipsDelayAirportInfo * 1000
+        ToolTip2.AutoPopDelay = My.Settings.ToolTipsDurationAirportInfo * 1000
+    End Sub
+
+    ''' <summary>
+    ''' Sizes the main window's buttons to the interface font. Other windows copy Button2's size so
+    ''' that their buttons line up with these.
+    ''' </summary>
+    Sub ChangeButtonSize()
+        For Each Btn As Button In New Button() {Button1, Button2, Button6, Button7, Button15, Button16, Button17, Button19}
+            Btn.Height = Btn.Font.Height + 10
+            Btn.Width = Math.Max(75, TextRenderer.MeasureText(Btn.Text, Btn.Font).Width + 16)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Stores the criteria that StartCriteria 2 restores, puts the searched IDs at the top of the
+    ''' recent-airport lists, and saves the settings.
+    ''' </summary>
+    Sub SaveSettings()
+        My.Settings.Surface = If(RadioButton1.Checked, 1, If(RadioButton2.Checked, 2, 3))
+        My.Settings.CivilMilitary = If(RadioButton5.Checked, 1, If(RadioButton6.Checked, 2, 3))
+        My.Settings.ControlTower = If(RadioButton10.Checked, 1, If(RadioButton11.Checked, 2, 3))
+        My.Settings.RunwayStatusCL = CheckBox25.Checked
+        My.Settings.RunwayStatusCT = CheckBox26.Checked
+        My.Settings.HasILS = CheckBox1.Checked
+        My.Settings.CheckBox2 = CheckBox2.Checked
+        My.Settings.CheckBox3 = CheckBox3.Checked
+        My.Settings.CheckBox4 = CheckBox4.Checked
+        My.Settings.CheckBox5 = CheckBox5.Checked
+        My.Settings.CheckBox6 = CheckBox6.Checked
+        My.Settings.CheckBox7 = CheckBox7.Checked
+        My.Settings.CheckBox8 = CheckBox8.Checked
+        My.Settings.CheckBox9 = CheckBox9.Checked
+        My.Settings.CheckBox10 = CheckBox10.Checked
+        My.Settings.CheckBox11 = CheckBox11.Checked
+        My.Settings.CheckBox12 = CheckBox12.Checked
+        My.Settings.CheckBox13 = CheckBox13.Checked
+        My.Settings.CheckBox14 = CheckBox14.Checked
+        My.Settings.CheckBox15 = CheckBox15.Checked
+        My.Settings.CheckBox16 = CheckBox16.Checked
+        My.Settings.CheckBox17 = CheckBox17.Checked
+        My.Settings.CheckBox18 = CheckBox18.Checked
+        My.Settings.CheckBox19 = CheckBox19.Checked
+        My.Settings.CheckBox20 = CheckBox20.Checked
+        My.Settings.CheckBox21 = CheckBox21.Checked
+        My.Settings.CheckBox22 = CheckBox22.Checked
+        My.Settings.NumberOfResults = NumericUpDown1.Value
+        My.Settings.AirportNameStart = Label8.Text
+        My.Settings.AirportNameEnd = Label23.Text
+        My.Settings.MinRunway = TextBox1.Text
+        My.Settings.MaxRunway = TextBox2.Text
+        My.Settings.Distance = TextBox3.Text
+        My.Settings.Bearing = TextBox4.Text
+        My.Settings.ElevationMax = TextBox5.Text
+        My.Settings.ElevationMin = TextBox7.Text
+        My.Settings.MinDistance = TextBox6.Text
+        My.Settings.MaxDistance = TextBox8.Text
+        My.Settings.MinHeading = TextBox9.Text
+        My.Settings.MaxHeading = TextBox10.Text
+        My.Settings.CruiseSpeed = TextBox11.Text
+        My.Settings.AddedTime = TextBox12.Text
+        My.Settings.Airport = ComboBox4.Text
+        My.Settings.DestinationAirport = ComboBox5.Text
+        My.Settings.ComboChoiceCountry = ComboBox1.Text
+        My.Settings.ComboChoiceState = ComboBox2.Text
+        My.Settings.AirportArrayStart = AddRecentAirport(ComboBox4, StartArray)
+        My.Settings.AirportArrayDestination = AddRecentAirport(ComboBox5, DestArray)
+        My.Settings.Save()
+    End Sub
+
+    ''' <summary>
+    ''' Moves the box's ID to the top of its list and of the recent array, which holds at most 31
+    ''' IDs, and returns the array comma-joined.
+    ''' </summary>
+    Private Function AddRecentAirport(ByVal Box As ComboBox, ByVal Recent() As String) As String
+        Dim ID As String = Box.Text
+        Dim IDs As New List(Of String)
+        If ID <> "" Then IDs.Add(ID)
+        For Each Item As String In Recent
+            If Item <> "" AndAlso Item <> ID AndAlso IDs.Count <= Recent.GetUpperBound(0) Then IDs.Add(Item)
+        Next
+        Array.Clear(Recent, 0, Recent.Length)
+        IDs.CopyTo(Recent)
+        If ID <> "" AndAlso (Box.Items.Count = 0 OrElse CStr(Box.Items(0)) <> ID) Then
+            Box.Items.Remove(ID)
+            Box.Items.Insert(0, ID)
+            Box.Text = ID
+        End If
+        Return String.Join(",", IDs)
+    End Function
+
+    ''' <summary>
+    ''' True when airport row n meets every ticked parking requirement. Empty counts, as in a
+    ''' database built without G5.CSV, count as none.
+    ''' </summary>
+    Function Gates(ByVal n As Integer) As Boolean
+        Dim Count(32) As Integer
+        Dim AnyParking As Boolean = False
+        For j As Integer = 22 To 32
+            Integer.TryParse(DataArray(n, j) & "", Count(j))
+            If Count(j) > 0 Then AnyParking = True
+        Next
+        If CheckBox13.Checked AndAlso AnyParking = False Then Return False
+        If CheckBox2.Checked AndAlso Count(22) + Count(23) + Count(24) + Count(25) = 0 Then Return False
+        If CheckBox12.Checked AndAlso Count(29) + Count(30) + Count(31) = 0 Then Return False
+        ' Both lists run over the columns 23 to 31: GA small, medium and large, cargo, military
+        ' cargo, military combat, and small, medium and heavy gates.
+        Dim MustHave() As CheckBox = {CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11}
+        Dim MustNotHave() As CheckBox = {CheckBox14, CheckBox15, CheckBox16, CheckBox17, CheckBox18, CheckBox19, CheckBox20, CheckBox21, CheckBox22}
+        For k As Integer = 0 To 8
+            If MustHave(k).Checked AndAlso Count(23 + k) = 0 Then Return False
+            If MustNotHave(k).Checked AndAlso Count(23 + k) > 0 Then Return False
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Writes ResultsSortedFull into the results grid, one row per array row and in array order.
+    ''' The "#" lists are joined with ", " for single-line results and with line breaks otherwise.
+    ''' </summary>
+    Public Sub FillColumnsWithData()
+        ' Clearing the rows raises SelectionChanged, which must not read the selection flags of
+        ' rows that are gone; the callers set the flag again after the refill.
+        ResultsAreOutResultsGrid = False
+        Dim Grid As DataGridView = formResultsGrid.DataGridView1
+        Dim Separator As String = If(My.Settings.ResultsGridSingleRowChosen, ", ", vbCrLf)
+        ' Grid column k shows array column Source(k).
+        Dim Source() As Integer = {16, 8, 0, 9, 10, 5, 7, 4, 3, 2, 1, 14, 15, 6, 11, 13}
+        Grid.Rows.Clear()
+        For i As Integer = 0 To ResultsSortedFull.GetUpperBound(0)
+            Dim Cells(15) As Object
+            For k As Integer = 0 To 15
+                Dim Value As Object = ResultsSortedFull(i, Source(k))
+                Dim Number As Double
+                ' Distances and headings are shown as whole numbers, the magnetic heading
+                ' within 0 to 360.
+                If (k = 1 Or k = 3 Or k = 4 Or k = 11) AndAlso Double.TryParse(Value & "", Number) Then
+                    If k = 11 Then Number = (Number + 720) Mod 360
+                    Value = CInt(Number)
+                End If
+                Cells(k) = Replace(Value & "", "#", Separator)
+            Next
+            Grid.Rows.Add(Cells)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The simulator switch: loads the checked simulator's data and lists, and enables the filters
+    ''' that its database supports. A simulator without data is refused and the previous one stays.
+    ''' </summary>
+    Private Sub RadioButton8_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If RadioButton8.Checked Then SwitchSim("FS9", 1, RadioButton8)
+    End Sub
+
+    Private Sub RadioButton9_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If RadioButton9.Checked Then SwitchSim("FSX", 2, RadioButton9)
+    End Sub
+
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If RadioButton4.Checked Then SwitchSim("FS2002", 3, RadioButton4)
+    End Sub
+
+    Private Sub SwitchSim(ByVal SimName As String, ByVal SimNumber As Integer, ByVal Radio As RadioButton)
+        Dim PreviousSim As String = Sim
+        If LoadDataArray(SimName) = False Then
+            MsgBox("The " & SimName & "DATA.CSV file is missing from Destination Finder's application folder. Run the Database Creator (click 'Database' on the main interface) to create it.")
+            RemoveHandler RadioButton8.CheckedChanged, AddressOf RadioButton8_CheckedChanged
+            RemoveHandler RadioButton9.CheckedChanged, AddressOf RadioButton9_CheckedChanged
+            RemoveHandler RadioButton4.CheckedChanged, AddressOf RadioButton4_CheckedChanged
+            Radio.Checked = False
+            RadioButton8.Checked = (PreviousSim = "FS9")
+            RadioButton9.Checked = (PreviousSim = "FSX")
+            RadioButton4.Checked = (PreviousSim = "FS2002")
+            AddHandler RadioButton8.CheckedChanged, AddressOf RadioButton8_CheckedChanged
+            AddHandler RadioButton9.CheckedChanged, AddressOf RadioButton9_CheckedChanged
+            AddHandler RadioButton4.CheckedChanged, AddressOf RadioButton4_CheckedChanged
+            Exit Sub
+        End If
+        My.Settings.Sim = SimNumber
+        PopulateComboboxes(SimName, True)
+        TableLayoutPanel13.Enabled = (SimName <> "FS2002")
+        TableLayoutPanel8.Enabled = (SimName <> "FS2002")
+        CheckBox25.Enabled = (SimName = "FS9")
+        CheckBox26.Enabled = (SimName = "FS9")
+        ' The names in the labels came from the previous database, so Go looks the IDs up again.
+        Label8.Text = ""
+        Label23.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' A changed airport ID empties its cached name, so that Go looks the airport up again.
+    ''' </summary>
+    Private Sub ComboBox4_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Label8.Text = ""
+        ToolTipStart = ""
+        ToolTip2.SetToolTip(Label8, "")
+    End Sub
+
+    Private Sub ComboBox5_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Label23.Text = ""
+        ToolTipDestination = ""
+        ToolTip2.SetToolTip(Label23, "")
+    End Sub
+
+    ''' <summary>
+    ''' Dragging the border detaches SizeChanged until ResizeEnd, which saves the bounds once.
+    ''' Maximize and restore raise SizeChanged alone, so that saves them too.
+    ''' </summary>
+    Private Sub Form1_ResizeBegin(ByVal sender As Object, ByVal e As EventArgs)
+        RemoveHandler Me.SizeChanged, AddressOf Form1_SizeChanged
+    End Sub
+
+    Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As EventArgs)
+        AddHandler Me.SizeChanged, AddressOf Form1_SizeChanged
+        SaveForm1Size()
+    End Sub
+
+    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As EventArgs)
+        SaveForm1Size()
+    End Sub
+
+    ''' <summary>
+    ''' When maximized only the flag is stored, so the last normal bounds are kept. When minimized
+    ''' nothing is stored.
+    ''' </summary>
+    Private Sub SaveForm1Size()
+        If WindowState = FormWindowState.Minimized Then Exit Sub
+        If WindowState = FormWindowState.Maximized Then
+            My.Settings.StartMax = True
+        Else
+            My.Settings.StartMax = False
+            My.Settings.StartLocationX = Left
+            My.Settings.StartLocationY = Top
+            My.Settings.StartSizeWidth = Width
+            My.Settings.StartSizeHeight = Height
+        End If
+        If My.Settings.FontAutoSize = True Then ChangeFontsSize()
+        ChangeButtonSize()
+        My.Settings.Save()
+    End Sub
+
 End Class

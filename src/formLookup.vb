@@ -737,4 +737,24 @@ Public Class formLookup
     Private Sub FontDialog1_Apply(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontDialog1.Apply
         ApplyNewFontDataGridViews(FontDialog1.Font)
     End Sub
+    ''' <summary>
+    ''' Double-clicking a row sets that airport as the start airport, as the menu's first item does.
+    ''' </summary>
+    Private Sub DataGridView1_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected) > -1 Then
+            ToolStripMenuItem1_Click(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Close: the form is hosted inside Form1.Panel1, so after closing it is removed from that
+    ''' panel and the main layout is shown again.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Close()
+        Form1.Panel1.Visible = False
+        Form1.Panel1.Controls.Remove(Me)
+        Form1.TableLayoutPanel25.Visible = True
+    End Sub
+
 End Class

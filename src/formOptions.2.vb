@@ -609,4 +609,35 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
 
     End Sub
 
+    ''' <summary>
+    ''' The page being left is checked first (CheckPanels); with a mistake on it, that page stays
+    ''' shown and selected. Otherwise the chosen node's page is shown.
+    ''' </summary>
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeView1.AfterSelect
+        If CheckPanels(CurrentSelection) = False Then
+            ReturnToOriginalNode(CurrentSelection)
+            Exit Sub
+        End If
+        CurrentSelection = CShort(e.Node.Tag)
+        HideAllPanels()
+        ShowPanel(CurrentSelection)
+    End Sub
+
+    ''' <summary>
+    ''' Each path given must be an existing folder. The FS9, FSX and FS2002 paths are then stored.
+    ''' </summary>
+    Function CheckPaths() As Boolean
+        For Each Box As TextBox In New TextBox() {TextBox29, TextBox30, TextBox31}
+            If Box.Text <> "" AndAlso Directory.Exists(Box.Text) = False Then
+                MsgBox("The folder " & Box.Text & " does not exist. Use the 'Browse' button to choose your FS root folder, or leave the box empty.")
+                Box.Focus()
+                Return False
+            End If
+        Next
+        My.Settings.FS9Path = TextBox29.Text
+        My.Settings.FSXPath = TextBox30.Text
+        My.Settings.FS2002Path = TextBox31.Text
+        Return True
+    End Function
+
 End Class

@@ -42,4 +42,12 @@ Partial Class formOptions
     Friend WithEvents TableLayoutPanel26 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
+    Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
 End Class
