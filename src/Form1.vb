@@ -43,7 +43,7 @@ Partial Public Class Form1
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox13 As System.Windows.Forms.CheckBox
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs)
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The form stays hidden while settings are applied so controls do not visibly jump. It is
         ' shown again once setup is complete.
