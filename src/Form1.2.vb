@@ -627,8 +627,8 @@ Partial Public Class Form1
 
                 End If
 
-                ' An ExcludedArray whose only element is at index 0 counts as no list.
-                If ExcludedArray.GetUpperBound(0) > 0 Then
+                ' An ExcludedArray whose only element is empty counts as no list.
+                If ExcludedArray.GetUpperBound(0) > 0 OrElse ExcludedArray(0) <> "" Then
                     CountryListChosen = True
                 Else
                     CountryListChosen = False
@@ -1559,8 +1559,8 @@ Partial Public Class Form1
 
                             ElseIf CountryListChosen = True AndAlso Mode <> 3 Then
 
-                                ' With ExcludedArray in use, a destination is marked bad only when
-                                ' its country is listed and a chosen state differs. Otherwise
+                                ' With ExcludedArray in use, a destination is marked bad when its
+                                ' country is listed, unless a chosen state matches it. Otherwise
                                 ' CountryGood ends True.
                                 For ExcludedIndex = 0 To ExcludedArray.GetUpperBound(0)
                                     If StrComp(ExcludedArray(ExcludedIndex), DestinationCountry, CompareMethod.Text) = 0 Then
@@ -1573,6 +1573,10 @@ Partial Public Class Form1
                                                 Rejected = True
                                                 Exit For
                                             End If
+                                        Else
+                                            CountryGood = False
+                                            Rejected = True
+                                            Exit For
                                         End If
                                     End If
                                     CountryGood = True

@@ -306,9 +306,9 @@ Partial Public Class Form1
         ' which leads to the "No data available" placeholders below.
         If RadioButton8.Checked = True Then
 
-            If LoadFS9Array() = True Then 'set to FSX by default and FS9 if exists
+            If LoadFS9Array() = True Then
 
-                My.Settings.Sim = 2
+                My.Settings.Sim = 1
                 Sim = "FS9"
 
                 'this procedure loads the fs9 database of airports
@@ -322,9 +322,9 @@ Partial Public Class Form1
             End If
         ElseIf RadioButton9.Checked = True Then
 
-            If LoadFSXArray() = True Then 'set to FSX by default and FS9 if exists
+            If LoadFSXArray() = True Then
 
-                My.Settings.Sim = 1
+                My.Settings.Sim = 2
                 Sim = "FSX"
                 'this procedure loads the fsx database of airports
 

@@ -50,11 +50,25 @@ Public Class BuildTests
 
     <Fact>
     Public Sub FillColumnsWithDataPutsTheResultsIntoTheGrid()
-        Dim F As Form1 = StartWithFSX()
-        F.ComboBox4.Text = "KLAX"
-        Answering(Sub() F.Button1.PerformClick())
-        Assert.Equal(New List(Of String) From {"KSMO", "KVNY", "KSBD", "CYVR"}, GridColumn(2))
-        Assert.Equal(New List(Of String) From {"1", "2", "3", "4"}, GridColumn(0))
+        StartWithFSX()
+        DestinationFinder.My.MyProject.Forms.formResultsGrid.Show()
+        ReDim ResultsSortedFull(1, 17)
+        For i As Integer = 0 To 1
+            For k As Integer = 0 To 15
+                ResultsSortedFull(i, k) = "c" & k
+            Next
+            ResultsSortedFull(i, 16) = i + 1
+            ResultsSortedFull(i, 9) = "12.6"
+            ResultsSortedFull(i, 14) = -10.0
+        Next
+        ResultsSortedFull(1, 7) = "Rwy 01#Rwy 19"
+        Main.FillColumnsWithData()
+        Assert.Equal(New List(Of String) From {"1", "2"}, GridColumn(0))
+        Assert.Equal(New List(Of String) From {"c0", "c0"}, GridColumn(2))
+        Assert.Equal(New List(Of String) From {"13", "13"}, GridColumn(3))
+        Assert.Equal(New List(Of String) From {"350", "350"}, GridColumn(11))
+        Assert.Equal("Rwy 01" & vbCrLf & "Rwy 19", GridColumn(6)(1))
+        Assert.Equal(New List(Of String) From {"c13", "c13"}, GridColumn(15))
     End Sub
 
 End Class
