@@ -596,7 +596,12 @@ Partial Public Class Form1
         ComboBox4.Select(0, 0)
         ComboBox5.Select(0, 0)
 
+        ' Under Mono, showing a maximized form from its own Load never returns, so the window is
+        ' shown in its normal state and then given back the state chosen above.
+        Dim LoadedState As FormWindowState = Me.WindowState
+        Me.WindowState = FormWindowState.Normal
         Me.Visible = True
+        Me.WindowState = LoadedState
 
         ' FirstTimeOpen is cleared here, so the options page and path message appear only on this
         ' first run.
