@@ -104,6 +104,8 @@ Partial Public Class formResultsGrid
             Case 5, 8, 9, 10, 14, 16
                 'if the last sort index was one of above, return to sorting by column with string merge functions
                 ColumnOrder(LastSortIndex(0))
+                ' The bearing keys are rotated after the sort, as the header click does.
+                If LastSortIndex(0) = 10 Or LastSortIndex(0) = 14 Then ColumnOrderBearing(LastSortIndex(0))
             Case 0, 1, 2, 3, 4, 13
                 'if the last sort index was one of above, return to sorting by column with text merge functions
                 ColumnOrderText(LastSortIndex(0))
@@ -117,6 +119,7 @@ Partial Public Class formResultsGrid
     Public Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         'Call cut/copy function to put data on the clipboard
         ResultsCopyString()
+        ResultsCopyStringHTML()
 
         'get airportID of selected row and input into flight planner and count legs
         Dim row As Short

@@ -108,7 +108,7 @@ Partial Public Class formResultsGrid
                         ColumnOrder(10)
                         ColumnOrderBearing(10)
                         LastSortIndex(0) = 10
-                        LastSortIndex(1) = 1
+                        LastSortIndex(1) = 0
                     End If
                     LastClicked = 4
 
@@ -301,6 +301,7 @@ Partial Public Class formResultsGrid
 
     Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click
         Call ResultsCopyString()
+        Call ResultsCopyStringHTML()
 
         ' GetFirstRow returns -1 when no row is selected, so this expects a selected row. The grid
         ' row index is used directly as the row of ResultsSortedFull, so the grid must be filled

@@ -128,12 +128,11 @@ Partial Public Class formResultsGrid
         End If
     End Function
     ''' <summary>
-    ''' Whether the start shows as "Current Position" depends on StartAirportIndex, not on start.
-    ''' Callers must keep the two in step.
+    ''' A start of -1 (a search from the current position) shows as "Current Position".
     ''' </summary>
     Public Function FlightString(ByVal start As Integer, ByVal ends As Integer, ByVal r1 As Short)
         Dim StAID As String
-        If StartAirportIndex = -1 Then
+        If start = -1 Then
             StAID = "Current Position"
         Else
             StAID = DataArray(start, 0) & " (" & Trim(DataArray(start, 4)) & ")"

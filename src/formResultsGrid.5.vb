@@ -14,6 +14,9 @@ Partial Public Class formResultsGrid
 
         Dim InfoString As String
 
+        ' A search from the current position has no start airport row (index -1).
+        If airportindex = -1 Then Return "Current Position" & vbCrLf & strStartLat & ", " & strStartLon & vbCrLf & vbCrLf & vbCrLf
+
         Dim CivMil As String
         ' Column 7 is a flag: True gives "Civil" and any other value gives "Military".
         If DataArray(airportindex, 7) = True Then

@@ -454,8 +454,8 @@ Partial Public Class formResultsGrid
     End Sub
 
     ''' <summary>
-    ''' start and ends are DataArray rows and r1 is a ResultsSortedFull row. When StartAirportIndex
-    ''' is -1 the flight starts from "Current Position" and start is not read.
+    ''' start and ends are DataArray rows and r1 is a ResultsSortedFull row. When start is -1 the
+    ''' flight starts from "Current Position".
     ''' </summary>
     Public Function FlightStringHTML(ByVal start As Integer, ByVal ends As Integer, ByVal r1 As Short)
         ' r1 = resultssortedfull row number
@@ -463,7 +463,7 @@ Partial Public Class formResultsGrid
         Dim str As String
         Dim c As String
 
-        If StartAirportIndex = -1 Then
+        If start = -1 Then
             c = "Current Position"
         Else
             c = DataArray(start, 0) & " " & "(" & Trim(DataArray(start, 4)) & ")" ' Full ident
@@ -485,6 +485,8 @@ Partial Public Class formResultsGrid
     Public Function AirportInfoStringHTML(ByVal airportindex As Integer)
         Dim str As String
         Dim str1 As String
+        ' A search from the current position has no start airport row (index -1).
+        If airportindex = -1 Then Return "<p style='line-height:125%'><b>Current Position</b></p><p style='line-height:125%;margin-left:1.0cm'>" & strStartLat & ", " & strStartLon & "</p>"
         If DataArray(airportindex, 7) = True Then
             str1 = "Civil"
         Else

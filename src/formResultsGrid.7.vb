@@ -43,9 +43,9 @@ Partial Class formResultsGrid
             End If
         Else
             ' The alternate branch only rebuilds the secondary flight and the alternate airport.
-            ' It reuses PrimaryFlightStringHTML and the start and end airport HTML left by an
-            ' earlier call made while AlternateAirportIndex was -1. Both Reverse branches here
-            ' build the same output.
+            ' It reuses PrimaryFlightStringHTML and the start and end airport HTML that the
+            ' alternates handlers built before the search. Both Reverse branches here build the
+            ' same output.
             If Reverse = False Then
                 SecondaryFlightStringHTML = FlightStringHTML(AlternateAirportIndex, EndIndex, LastSelectedRowIndex)
                 AlternateAirportInfoStringHTML = AirportInfoStringHTML(EndIndex)
