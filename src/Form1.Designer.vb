@@ -747,7 +747,7 @@ Partial Class Form1
         '
         'TextBox1
         '
-        Me.TextBox1.Size = New System.Drawing.Size(50, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(45, 20)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 50
         '
@@ -761,7 +761,7 @@ Partial Class Form1
         '
         'TextBox2
         '
-        Me.TextBox2.Size = New System.Drawing.Size(50, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(45, 20)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.TabIndex = 52
         '
@@ -775,7 +775,7 @@ Partial Class Form1
         '
         'TextBox7
         '
-        Me.TextBox7.Size = New System.Drawing.Size(50, 20)
+        Me.TextBox7.Size = New System.Drawing.Size(45, 20)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.TabIndex = 54
         '
@@ -789,7 +789,7 @@ Partial Class Form1
         '
         'TextBox5
         '
-        Me.TextBox5.Size = New System.Drawing.Size(50, 20)
+        Me.TextBox5.Size = New System.Drawing.Size(45, 20)
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.TabIndex = 56
         '
@@ -1004,7 +1004,7 @@ Partial Class Form1
         '
         'ComboBox3
         '
-        Me.ComboBox3.Size = New System.Drawing.Size(110, 21)
+        Me.ComboBox3.Size = New System.Drawing.Size(90, 21)
         Me.ComboBox3.Name = "ComboBox3"
         Me.ComboBox3.TabIndex = 79
         '
@@ -1124,7 +1124,7 @@ Partial Class Form1
         '
         'CheckBox14
         '
-        Me.CheckBox14.Text = "No ga ramp small"
+        Me.CheckBox14.Text = "No GA ramp small"
         Me.CheckBox14.AutoSize = True
         Me.CheckBox14.Name = "CheckBox14"
         Me.CheckBox14.TabIndex = 90
@@ -1138,7 +1138,7 @@ Partial Class Form1
         '
         'CheckBox15
         '
-        Me.CheckBox15.Text = "No ga ramp medium"
+        Me.CheckBox15.Text = "No GA ramp medium"
         Me.CheckBox15.AutoSize = True
         Me.CheckBox15.Name = "CheckBox15"
         Me.CheckBox15.TabIndex = 92
@@ -1152,7 +1152,7 @@ Partial Class Form1
         '
         'CheckBox16
         '
-        Me.CheckBox16.Text = "No ga ramp large"
+        Me.CheckBox16.Text = "No GA ramp large"
         Me.CheckBox16.AutoSize = True
         Me.CheckBox16.Name = "CheckBox16"
         Me.CheckBox16.TabIndex = 94

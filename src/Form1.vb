@@ -935,6 +935,8 @@ Partial Public Class Form1
     ''' The "#" lists are joined with ", " for single-line results and with line breaks otherwise.
     ''' </summary>
     Public Sub FillColumnsWithData()
+        ' Before a search there is no results grid and no result to write.
+        If ResultsGridIsCreated = False OrElse ResultsSortedFull.GetUpperBound(1) < 16 Then Exit Sub
         ' Clearing the rows raises SelectionChanged, which must not read the selection flags of
         ' rows that are gone; the callers set the flag again after the refill.
         ResultsAreOutResultsGrid = False
@@ -1053,6 +1055,116 @@ Partial Public Class Form1
         If My.Settings.FontAutoSize = True Then ChangeFontsSize()
         ChangeButtonSize()
         My.Settings.Save()
+    End Sub
+
+    ''' <summary>
+    ''' Options, Database and Lookup each show their form inside Panel1 in place of the search
+    ''' layout, as the first-run options page does; their own Save or Close buttons undo it.
+    ''' </summary>
+    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
+        ShowInPanel1(formOptions)
+    End Sub
+
+    Private Sub ToolStripButton2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton2.Click
+        ShowInPanel1(formDatabase)
+    End Sub
+
+    Private Sub ToolStripButton3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton3.Click
+        ' The lookup reads the chosen simulator's data and lists.
+        If RadioButton4.Checked = False And RadioButton8.Checked = False And RadioButton9.Checked = False Then
+            MsgBox("You must choose which Sim you are using, in the Sim box.")
+            Exit Sub
+        End If
+        ShowInPanel1(formLookup)
+    End Sub
+
+    Private Sub ShowInPanel1(ByVal Page As Form)
+        ' A page already shown is closed first, so only one fills the panel.
+        For Each Shown As Form In Panel1.Controls.OfType(Of Form)().ToList()
+            If Shown IsNot Page Then Shown.Close()
+        Next
+        TableLayoutPanel25.Hide()
+        Page.TopLevel = False
+        Panel1.Controls.Add(Page)
+        Page.Dock = DockStyle.Fill
+        Page.Show()
+        Panel1.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Random start (Caller 1) and random destination (Caller 2): Go puts a random airport that
+    ''' meets the criteria into the start or destination box.
+    ''' </summary>
+    Private Sub ToolStripButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton5.Click
+        Caller = 1
+        Go(6)
+    End Sub
+
+    Private Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton6.Click
+        Caller = 2
+        Go(6)
+    End Sub
+
+    ''' <summary>Opens README.HTM from the program folder with the system's viewer.</summary>
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button6.Click
+        Process.Start(New ProcessStartInfo(System.IO.Path.Combine(AppPath, "README.HTM")) With {.UseShellExecute = True})
+    End Sub
+
+    Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton4.Click
+        formAbout.ShowDialog(Me)
+    End Sub
+
+    ''' <summary>
+    ''' The degree display: the clicked item alone is checked and its place (0, 1 or 2) is stored
+    ''' as DegreeDisplay.
+    ''' </summary>
+    Private Sub DegreeDisplay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem12.Click, ToolStripMenuItem13.Click, ToolStripMenuItem14.Click
+        Dim Items() As ToolStripMenuItem = {ToolStripMenuItem12, ToolStripMenuItem13, ToolStripMenuItem14}
+        For i As Integer = 0 To 2
+            Items(i).Checked = (Items(i) Is sender)
+            If Items(i) Is sender Then My.Settings.DegreeDisplay = i
+        Next
+        My.Settings.Save()
+    End Sub
+
+    ''' <summary>The Clear buttons return the country and state boxes to their prompt items.</summary>
+    Private Sub Button15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button15.Click
+        If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
+    End Sub
+
+    Private Sub Button16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button16.Click
+        If ComboBox2.Items.Count > 0 Then ComboBox2.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Ticking a must-have parking box unticks the must-not-have boxes of the same kind, so no
+    ''' search asks for a parking type both present and absent.
+    ''' </summary>
+    Private Sub MustHave_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox2.CheckedChanged, CheckBox3.CheckedChanged, CheckBox4.CheckedChanged, CheckBox5.CheckedChanged, CheckBox6.CheckedChanged, CheckBox7.CheckedChanged, CheckBox12.CheckedChanged
+        If sender.Checked = False Then Exit Sub
+        Dim Twins() As CheckBox
+        If sender Is CheckBox2 Then
+            Twins = {CheckBox14, CheckBox15, CheckBox16}
+        ElseIf sender Is CheckBox12 Then
+            Twins = {CheckBox20, CheckBox21, CheckBox22}
+        Else
+            ' CheckBox3 to CheckBox7 pair with CheckBox14 to CheckBox18.
+            Twins = {New CheckBox() {CheckBox14, CheckBox15, CheckBox16, CheckBox17, CheckBox18}(Array.IndexOf(New CheckBox() {CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7}, sender))}
+        End If
+        For Each Twin As CheckBox In Twins
+            Twin.Checked = False
+        Next
+    End Sub
+
+    ''' <summary>Setting SelectedIndex leaves the text highlighted, which is cleared.</summary>
+    Private Sub CountryState_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox2.SelectedIndexChanged
+        sender.Select(0, 0)
+    End Sub
+
+    ''' <summary>Selecting all the text on entry lets a new value be typed over the old one.</summary>
+    Private Sub SelectText_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.Enter, TextBox2.Enter, TextBox5.Enter, NumericUpDown1.Enter, ComboBox3.Enter
+        If sender.Text = Nothing Then Return
+        sender.Select(0, sender.Text.Length)
     End Sub
 
 End Class

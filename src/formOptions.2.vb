@@ -340,7 +340,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
 
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         ' Settings are saved before the form closes, so changes made on any page persist.
         My.Settings.Save()
@@ -360,7 +360,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
 
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         ' Caller is 1 here for the interface font, and 2 in Button5_Click for the grid font.
         Caller = 1
@@ -403,7 +403,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
     ''' Checking the box ties the grid font to the interface font and disables the grid-only font
     ''' controls, Button5 and Button7.
     ''' </summary>
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
 
         If Me.CheckBox2.Checked = True Then
             Me.Label33.Enabled = False
@@ -429,7 +429,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
         Caller = 2
 
@@ -461,7 +461,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         My.Settings.FontInterface = My.Settings.FontInterfaceDefault
 
@@ -488,7 +488,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
         My.Settings.Save()
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
         My.Settings.FontResultsGrid = My.Settings.FontResultsGridDefault
         My.Settings.Save()
@@ -503,7 +503,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
     ''' mirrors Hard and ListBox2 mirrors Soft index for index. That holds because both lists are
     ''' refilled from the front of the compacted arrays below.
     ''' </summary>
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
         Dim ints1 As Short = 1
         Dim ints2 As Short = 1
@@ -639,5 +639,172 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
         My.Settings.FS2002Path = TextBox31.Text
         Return True
     End Function
+
+    ''' <summary>
+    ''' Fills every page from the settings, so that Save reads no empty box, and shows the page of
+    ''' the selected node (FS paths when none is chosen yet).
+    ''' </summary>
+    Private Sub formOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ApplyNewFontformOptions(My.Settings.FontInterface)
+
+        TextBox29.Text = My.Settings.FS9Path
+        TextBox30.Text = My.Settings.FSXPath
+        TextBox31.Text = My.Settings.FS2002Path
+
+        ' The start-up scenarios are the titles of the main window's saved scenarios.
+        For x As Integer = 0 To NoOfAircraft
+            ComboBox1.Items.Add(AircraftArray(x, 0))
+        Next
+        ComboBox1.SelectedIndex = ComboBox1.FindStringExact(My.Settings.StartSituation)
+        RadioButton3.Enabled = (NoOfAircraft > -1)
+        RadioButton1.Checked = (My.Settings.StartCriteria = 1)
+        RadioButton2.Checked = (My.Settings.StartCriteria = 2)
+        RadioButton3.Checked = (My.Settings.StartCriteria = 3)
+
+        TextBox2.Text = My.Settings.SaveAirportDetailsPath
+
+        CheckBox1.Checked = My.Settings.ToolTipsEnabled
+        NumericUpDown1.Value = My.Settings.ToolTipsDuration
+        NumericUpDown2.Value = My.Settings.ToolTipsDelay
+        CheckBox6.Checked = My.Settings.ToolTipsEnabledAirportInfo
+        NumericUpDown4.Value = My.Settings.ToolTipsDelayAirportInfo
+        NumericUpDown5.Value = My.Settings.ToolTipsDurationAirportInfo
+        CheckBox6_CheckedChanged(CheckBox6, EventArgs.Empty)
+
+        ' The box is set without its handler, which would save and apply the fonts again.
+        RemoveHandler CheckBox2.CheckedChanged, AddressOf CheckBox2_CheckedChanged
+        CheckBox2.Checked = My.Settings.FontSame
+        AddHandler CheckBox2.CheckedChanged, AddressOf CheckBox2_CheckedChanged
+        Label33.Enabled = Not CheckBox2.Checked
+        Button5.Enabled = Not CheckBox2.Checked
+        Label35.Enabled = Not CheckBox2.Checked
+        Button7.Enabled = Not CheckBox2.Checked
+        CheckBox4.Checked = My.Settings.FontAutoSize
+        CheckBox5.Checked = Not My.Settings.FontAutoSize
+
+        RadioButton5.Checked = My.Settings.ResultsGridSingleRowChosen
+        RadioButton4.Checked = Not My.Settings.ResultsGridSingleRowChosen
+        RadioButton6.Checked = My.Settings.ResultsGridHideEmptyColumns
+        RadioButton7.Checked = Not My.Settings.ResultsGridHideEmptyColumns
+        RadioButton8.Checked = Not My.Settings.ProgressBarHide
+        RadioButton9.Checked = My.Settings.ProgressBarHide
+        NumericUpDown3.Value = My.Settings.MaxResults
+
+        ' ALLCOUNTRIES.TXT is written by the Database Creator.
+        If File.Exists("ALLCOUNTRIES.TXT") Then
+            Dim Excluded() As String = My.Settings.ExcludedCountries.Split(","c)
+            For Each Country As String In File.ReadAllLines("ALLCOUNTRIES.TXT")
+                If Country <> "" Then CheckedListBox1.Items.Add(Country, Array.IndexOf(Excluded, Country) > -1)
+            Next
+        End If
+
+        TextBox3.Text = My.Settings.DescSizeDescVeryLarge
+        TextBox4.Text = My.Settings.DescSizeBoundaryLarge
+        TextBox5.Text = My.Settings.DescSizeDescLarge
+        TextBox6.Text = My.Settings.DescSizeBoundaryMedium
+        TextBox7.Text = My.Settings.DescSizeDescMedium
+        TextBox8.Text = My.Settings.DescSizeBoundarySmall
+        TextBox9.Text = My.Settings.DescSizeDescSmall
+        TextBox10.Text = My.Settings.DescActivityDescVeryBusy
+        TextBox11.Text = My.Settings.DescActivityBoundaryBusy
+        TextBox12.Text = My.Settings.DescActivityDescBusy
+        TextBox13.Text = My.Settings.DescActivityBoundaryModerate
+        TextBox14.Text = My.Settings.DescActivityDescModerate
+        TextBox15.Text = My.Settings.DescActivityBoundaryLight
+        TextBox16.Text = My.Settings.DescActivityDescLight
+        TextBox18.Text = My.Settings.DescActivityDescUnused
+        TextBox19.Text = My.Settings.DescTypeDescGA
+        TextBox20.Text = My.Settings.DescTypeDescCommercial
+        TextBox21.Text = My.Settings.DescTypeDescCargo
+        TextBox22.Text = My.Settings.DescTypeDescMilitary
+        TextBox23.Text = My.Settings.DescTypeDescMixed
+        TextBox24.Text = CInt(My.Settings.DescTypeBoundaryUpper * 100)
+        TextBox25.Text = CInt(My.Settings.DescTypeBoundaryLower * 100)
+        TextBox17.Text = My.Settings.DescTypeDescClosed
+        TextBox27.Text = My.Settings.DescMilitary
+        TextBox28.Text = My.Settings.DescCivil
+
+        ' SurfacesUser holds name and category pairs. Hard and Soft are sized so that Button8 can
+        ' move every surface into either list.
+        SurfacesArray = My.Settings.SurfacesUser.Split(","c)
+        ReDim Hard(SurfacesArray.Length)
+        ReDim Soft(SurfacesArray.Length)
+        For i As Integer = 0 To SurfacesArray.GetUpperBound(0) - 1 Step 2
+            If SurfacesArray(i + 1) = "Hard" Then
+                Hard(ListBox1.Items.Count) = SurfacesArray(i)
+                ListBox1.Items.Add(SurfacesArray(i))
+            ElseIf SurfacesArray(i + 1) = "Soft" Then
+                Soft(ListBox2.Items.Count) = SurfacesArray(i)
+                ListBox2.Items.Add(SurfacesArray(i))
+            End If
+        Next
+
+        MilitaryArray = My.Settings.MilitaryUser.Split(","c)
+        For Each Word As String In MilitaryArray
+            If Word <> "" Then ListBox3.Items.Add(Word)
+        Next
+
+        If TreeView1.SelectedNode Is Nothing Then TreeView1.SelectedNode = TreeView1.Nodes(0)
+        CurrentSelection = CShort(TreeView1.SelectedNode.Tag)
+        HideAllPanels()
+        ShowPanel(CurrentSelection)
+    End Sub
+
+    ''' <summary>Tick all and tick none of the excluded countries.</summary>
+    Private Sub Button21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button21.Click, Button22.Click
+        For i As Integer = 0 To CheckedListBox1.Items.Count - 1
+            CheckedListBox1.SetItemChecked(i, sender Is Button21)
+        Next
+    End Sub
+
+    ''' <summary>Browse for the FS9, FSX and FS2002 root folders.</summary>
+    Private Sub BrowseFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button23.Click, Button25.Click, Button27.Click
+        Dim Box As TextBox = If(sender Is Button23, TextBox29, If(sender Is Button25, TextBox30, TextBox31))
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
+            Box.Text = FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
+
+    ''' <summary>Open the FS9, FSX and FS2002 root folders, as the Database Creator's buttons do.</summary>
+    Private Sub OpenFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button24.Click, Button26.Click, Button28.Click
+        Dim Box As TextBox = If(sender Is Button24, TextBox29, If(sender Is Button26, TextBox30, TextBox31))
+        If Box.Text = Nothing Or Not Directory.Exists(Box.Text) Then
+            MsgBox("The path you specified does not exist. Use the Browse button to find the correct path to your root FS folder.")
+            Exit Sub
+        End If
+        Dim myRunProcess As System.Diagnostics.Process = New System.Diagnostics.Process()
+        myRunProcess.StartInfo.FileName = Box.Text
+        myRunProcess.Start()
+    End Sub
+
+    ''' <summary>Browse for "My file".</summary>
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox2.Text = OpenFileDialog1.FileName
+        End If
+    End Sub
+
+    ''' <summary>The airport-details tooltip boxes are used only while that tooltip is on.</summary>
+    Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox6.CheckedChanged
+        Label47.Enabled = CheckBox6.Checked
+        Label48.Enabled = CheckBox6.Checked
+        NumericUpDown4.Enabled = CheckBox6.Checked
+        NumericUpDown5.Enabled = CheckBox6.Checked
+    End Sub
+
+    ''' <summary>
+    ''' CheckBox4 scales the interface font with the window (FontAutoSize), CheckBox5 keeps it;
+    ''' one is ticked at a time.
+    ''' </summary>
+    Private Sub CheckBox4_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox4.CheckedChanged
+        CheckBox5.Checked = Not CheckBox4.Checked
+        If My.Settings.FontAutoSize = CheckBox4.Checked Then Exit Sub
+        My.Settings.FontAutoSize = CheckBox4.Checked
+        If CheckBox4.Checked Then ChangeFontsSize() Else ApplyNewFontForm1(My.Settings.FontInterface)
+    End Sub
+
+    Private Sub CheckBox5_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox5.CheckedChanged
+        CheckBox4.Checked = Not CheckBox5.Checked
+    End Sub
 
 End Class

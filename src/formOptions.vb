@@ -57,7 +57,7 @@ Partial Public Class formOptions
     ''' Validates the input first, so a blank required field saves nothing and leaves the form open.
     ''' It then applies each option to the open forms, saves all settings in one call, and closes.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         ' If, for any of the criteria selected, the corresponding input field is blank, exit the sub, leaving the form open
 
@@ -148,6 +148,10 @@ Partial Public Class formOptions
             ' Disable tooltips on the lookup form
 
             formLookup.ToolTip1.Active = False
+
+            ' Disable tooltips on the Results Browser form
+
+            formResultsBrowser.ToolTip1.Active = False
 
             ' Save changes to the General Tooltips
 
@@ -457,8 +461,7 @@ Partial Public Class formOptions
 
         If ExcludedCountriesCount > 0 Then
 
-            ' ExcludedArray is resized only when something is checked. With nothing checked it
-            ' keeps whatever it held before.
+            ' ExcludedArray holds the checked countries. With nothing checked it is emptied below.
             ReDim ExcludedArray(ExcludedCountriesCount - 1)
 
             Array.Clear(ExcludedArray, 0, ExcludedArray.GetUpperBound(0))
@@ -477,6 +480,11 @@ Partial Public Class formOptions
             ' Count > 0 guarantees at least one trailing comma, so TextLength - 1 is never
             ' negative.
             CountriesCombined = Strings.Left(CountriesCombined, TextLength - 1)
+
+        Else
+
+            ' A single empty entry is what the start-up split of an empty list gives: no list.
+            ExcludedArray = New String() {""}
 
         End If
 
@@ -500,7 +508,7 @@ Partial Public Class formOptions
 
     End Sub
 
-    Private Sub formOptions_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub formOptions_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         'retrun focus to the departure airport textfeild on the main form
         Form1.ComboBox4.Focus()
