@@ -1787,10 +1787,11 @@ CancelledEntry:
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        ' Only the FS9 and FSX paths are saved here. The form is hosted inside Form1.Panel1, so
-        ' after closing it is removed from that panel and the main layout is shown again.
+        ' The three paths are saved here. The form is hosted inside Form1.Panel1, so after
+        ' closing it is removed from that panel and the main layout is shown again.
         My.Settings.FS9Path = TextBox1.Text
         My.Settings.FSXPath = TextBox2.Text
+        My.Settings.FS2002Path = TextBox3.Text
         My.Settings.Save() 'Save Settings.
         formResultsGrid.Button2.Enabled = True
         Me.Close()
@@ -1980,6 +1981,7 @@ CancelledEntry:
 
         My.Settings.FS9Path = TextBox1.Text
         My.Settings.FSXPath = FSXPath
+        My.Settings.FS2002Path = TextBox3.Text
         My.Settings.Save() 'Save Settings.
 
         NamesMissing = False
@@ -2143,7 +2145,7 @@ CancelledEntry:
         If Not System.IO.Directory.Exists(TextBox3.Text) Then
             Me.DialogResult = DialogResult.None
             Dim FS2002Path As String = "The folder you specified in the third box does not exist. " & _
-            "You must enter your root FS2002 folder in the second box. " & _
+            "You must enter your root FS2002 folder in the third box. " & _
             "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine & _
             "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\FS2002"
@@ -2298,6 +2300,18 @@ CancelledEntry:
         InputArray(1) = FSXPath
         InputArray(2) = "MR"
 
+        ' This is a relative name, looked up in the current directory. RunMakeRwys itself looks
+        ' for the tool in AppPath and in the sim folder. It is checked before the screen changes,
+        ' so a missing file leaves the folder screen in place.
+        If File.Exists("MAKERWYS.EXE") = False Then
+            Dim converted10 As String = "The file MAKERWYS.EXE is missing from Destination Finder's application folder." _
+                & " You will need to download Destination Finder again to obtain a fresh copy of MAKERWYS.EXE." _
+                & " Alternatively, you can download it direct from Tom Fairley's homepage." _
+                & " You will need version 4.28 or greater of MAKERWYS.EXE."
+            MsgBox(converted10)
+            Exit Sub
+        End If
+
         TableLayoutPanel1.Hide()
         ProgressBar1.Hide()
         Button2.Hide()
@@ -2308,16 +2322,6 @@ CancelledEntry:
         TableLayoutPanel2.Left = TableLayoutPanel1.Left
         TableLayoutPanel2.Update()
 
-        ' This is a relative name, looked up in the current directory. RunMakeRwys itself looks
-        ' for the tool in AppPath and in the sim folder.
-        If File.Exists("MAKERWYS.EXE") = False Then
-            Dim converted10 As String = "The file MAKERWYS.EXE is missing from Destination Finder's application folder." _
-                & " You will need to download Destination Finder again to obtain a fresh copy of MAKERWYS.EXE." _
-                & " Alternatively, you can download it direct from Tom Fairley's homepage." _
-                & " You will need version 4.28 or greater of MAKERWYS.EXE."
-            MsgBox(converted10)
-            Exit Sub
-        End If
         BackgroundWorker1.RunWorkerAsync(InputArray)
     End Sub
 
@@ -2393,6 +2397,7 @@ CancelledEntry:
 
         My.Settings.FS9Path = FS9Path
         My.Settings.FSXPath = TextBox2.Text
+        My.Settings.FS2002Path = TextBox3.Text
         My.Settings.Save() 'Save Settings.
 
         NamesMissing = False
