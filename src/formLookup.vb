@@ -14,6 +14,9 @@ Public Class formLookup
     End Sub
 
     Private Sub formLookup_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Disposing the grid changes its selection under Mono, while no row is selected, so the
+        ' details handler is detached first.
+        RemoveHandler DataGridView1.SelectionChanged, AddressOf DataGridView1_SelectionChanged
         SaveLookupSettings()
         ' ResultsAreOutLookup is True only while a search has rows listed.
         ResultsAreOutLookup = False
@@ -234,6 +237,7 @@ Public Class formLookup
             index = CShort(ComboBox1.FindStringExact(ComboBox1.Text))
             If index = -1 Then
                 MsgBox("‘" & ComboBox1.Text & "’ is not in the database of cities. If you are unsure of the name of the city, then try searching for it by entering it in the first box, or select it from the first drop-down list.")
+                Label1.Text = ""
                 Exit Sub
             Else
                 ComboBox1.SelectedIndex = index
@@ -248,6 +252,7 @@ Public Class formLookup
             index = CShort(ComboBox2.FindStringExact(ComboBox2.Text))
             If index = -1 Then
                 MsgBox("‘" & ComboBox2.Text & "’ is not in the database of states/provinces. If you are unsure of the name of the state or province, then try searching for it by entering it in the first box, or select it from the second drop-down list.")
+                Label1.Text = ""
                 Exit Sub
             Else
                 ComboBox2.SelectedIndex = index
@@ -262,6 +267,7 @@ Public Class formLookup
             index = CShort(ComboBox3.FindStringExact(ComboBox3.Text))
             If index = -1 Then
                 MsgBox("‘" & ComboBox3.Text & "’ is not in the database of countries. If you are unsure of the name of the country, then try searching for it by entering it in the first box, or select it from the third drop-down list.")
+                Label1.Text = ""
                 Exit Sub
             Else
                 ComboBox3.SelectedIndex = index
@@ -299,10 +305,10 @@ Public Class formLookup
         Dim a As Int32
 
         For a1 As Int32 = 0 To DataArray.GetUpperBound(0)
-            ' A row is considered only when its ID differs from the row before it, so a run of
-            ' rows sharing an ID yields one result, built from the first row of the run. Row 0 is
-            ' never considered.
-            If a1 > 0 AndAlso DataArray(a1, 0) <> DataArray(a1 - 1, 0) Then
+            ' A row is considered only when it is the first row or its ID differs from the row
+            ' before it, so a run of rows sharing an ID yields one result, built from the first
+            ' row of the run.
+            If a1 = 0 OrElse DataArray(a1, 0) <> DataArray(a1 - 1, 0) Then
                 ValueExistsAlready = False
 
                 If SearchTerm <> Nothing Then           'Check to see if Search Term matches
