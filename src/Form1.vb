@@ -1167,4 +1167,36 @@ Partial Public Class Form1
         sender.Select(0, sender.Text.Length)
     End Sub
 
+    ''' <summary>
+    ''' FS: reads the aircraft's position through FSUIPC (opening the connection once) and searches
+    ''' from it with the start box empty, which Go turns into the nearest search. When no simulator
+    ''' answers, the reason is shown and nothing changes.
+    ''' </summary>
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button7.Click
+        Try
+            If FSIsActive = False Then
+                FSUIPCConnection.Open()
+                FSIsActive = True
+            End If
+            FSUIPCConnection.Process()
+        Catch ex As Exception
+            FSUIPCError = ex.Message
+            MsgBox("Destination Finder cannot read your aircraft's position from FS." & vbCrLf & vbCrLf & FSUIPCError)
+            Exit Sub
+        End Try
+
+        ' FSUIPC units: latitude in 90 / (10001750 * 65536 * 65536) degrees, longitude in
+        ' 360 / 65536^4 degrees, and magnetic variation in the low 16 bits, signed, in 360 / 65536
+        ' degrees. North, east and east variation are positive, as DataArray and Go expect.
+        Dim Variation As Integer = MagVarFS.Value And &HFFFF
+        If Variation > 32767 Then Variation -= 65536
+        strStartLat = (LatFS.Value * 90.0 / (10001750.0 * 65536.0 * 65536.0)).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        strStartLon = (LonFS.Value * 360.0 / (65536.0 * 65536.0 * 65536.0 * 65536.0)).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        MagVar = Variation * 360.0 / 65536.0
+
+        ComboBox4.Text = ""
+        Position = True
+        Go(0)
+    End Sub
+
 End Class

@@ -163,11 +163,9 @@ Public Class ResultsTests
     <Fact>
     Public Sub DetailsAndAlternatesWorkAfterASearchFromThePosition()
         Dim F As Form1 = StartWithFSX()
-        strStartLat = "33.95"
-        strStartLon = "-118.40"
-        MagVar = 12
-        Position = True
-        Answering(Sub() F.Go(0))
+        Environment.SetEnvironmentVariable("FSUIPC_STANDIN_POSITION", "33.95,-118.40,12")
+        Answering(Sub() F.Button7.PerformClick())
+        Environment.SetEnvironmentVariable("FSUIPC_STANDIN_POSITION", Nothing)
         Assert.Equal(-1, StartAirportIndex)
         SelectRows(1)
         Grid.ClipboardToolStripMenuItem.PerformClick()
