@@ -1199,4 +1199,52 @@ Partial Public Class Form1
         Go(0)
     End Sub
 
+    ''' <summary>
+    ''' Save: asks for a title; a new title adds a scenario and an existing one is overwritten.
+    ''' The list is then sorted and refilled with the saved scenario selected.
+    ''' </summary>
+    Private Sub Button17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button17.Click
+        Dim Title As String = InputBox("Enter a title for the search criteria shown. An existing title is overwritten.", "Save scenario", ComboBox3.Text)
+        If Title = "" Then Exit Sub
+        AircraftToBeEdited = -1
+        For x As Short = 0 To NoOfAircraft
+            If AircraftArray(x, 0) = Title Then
+                AircraftToBeEdited = x
+                SetDefault(x)
+            End If
+        Next
+        SavedScenario(Title)
+        SortAircraftArray()
+        PopulateComboBox()
+        SetComboBoxSelection()
+        EnableButtons()
+    End Sub
+
+    ''' <summary>
+    ''' Choosing a scenario fills the form from it. A selection made by the program after saving
+    ''' (ComboboxFlag False) fills nothing.
+    ''' </summary>
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox3.SelectedIndexChanged
+        If ComboboxFlag = False Then
+            ComboboxFlag = True
+            Exit Sub
+        End If
+        If ComboBox3.SelectedIndex = -1 Then Exit Sub
+        SetDefault(ComboBox3.SelectedIndex)
+        FillInUserCriteria()
+    End Sub
+
+    ''' <summary>
+    ''' Delete: removes the chosen scenario, rewrites SAVEDDATA.TXT (or deletes it when none are
+    ''' left) and refills the list.
+    ''' </summary>
+    Private Sub Button19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button19.Click
+        If ComboBox3.SelectedIndex = -1 Then Exit Sub
+        SetDefault(ComboBox3.SelectedIndex)
+        ReduceAircraftArraySize()
+        SaveData()
+        PopulateComboBox()
+        EnableButtons()
+    End Sub
+
 End Class

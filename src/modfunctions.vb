@@ -19,9 +19,9 @@ Module modFunctions
             x = x + 1
         Loop
         myStreamReader.Close()
-        ' The record count comes from the line count. "/" yields a Double that is rounded into a
-        ' Short. An empty file gives -1, which means no scenarios.
-        y = (x / (SituationFields + 1)) - 1 'this uses the no. of rows and columns to work out how many articles there are and from there
+        ' The record count comes from the line count, SituationFields lines a record. "/" yields a
+        ' Double that is rounded into a Short. An empty file gives -1, which means no scenarios.
+        y = (x / SituationFields) - 1 'this uses the no. of rows and columns to work out how many articles there are and from there
         'the level to which the Articles array must be redimensioned
         NoOfAircraft = y
         ReDim AircraftArray(y, SituationFields)
