@@ -958,7 +958,11 @@ Partial Public Class Form1
                 End If
                 Cells(k) = Replace(Value & "", "#", Separator)
             Next
-            Grid.Rows.Add(Cells)
+            Dim Row As Integer = Grid.Rows.Add(Cells)
+            ' Mono sizes rows without the cell padding, and then draws no text at all, so each row
+            ' keeps room for its longest list and the padding.
+            Dim Lines As Integer = Cells.Max(Function(c) Split(CStr(c), vbCrLf).Length)
+            Grid.Rows(Row).MinimumHeight = Lines * If(Grid.DefaultCellStyle.Font, Grid.Font).Height + Grid.DefaultCellStyle.Padding.Vertical + 2
         Next
     End Sub
 
