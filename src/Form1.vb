@@ -1056,8 +1056,11 @@ Partial Public Class Form1
             My.Settings.StartSizeWidth = Width
             My.Settings.StartSizeHeight = Height
         End If
-        If My.Settings.FontAutoSize = True Then ChangeFontsSize()
-        ChangeButtonSize()
+        ' Only a font that follows the window changes the buttons' size.
+        If My.Settings.FontAutoSize = True Then
+            ChangeFontsSize()
+            ChangeButtonSize()
+        End If
         My.Settings.Save()
     End Sub
 
@@ -1146,15 +1149,14 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub MustHave_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox2.CheckedChanged, CheckBox3.CheckedChanged, CheckBox4.CheckedChanged, CheckBox5.CheckedChanged, CheckBox6.CheckedChanged, CheckBox7.CheckedChanged, CheckBox12.CheckedChanged
         If sender.Checked = False Then Exit Sub
-        Dim Twins() As CheckBox
-        If sender Is CheckBox2 Then
-            Twins = {CheckBox14, CheckBox15, CheckBox16}
-        ElseIf sender Is CheckBox12 Then
-            Twins = {CheckBox20, CheckBox21, CheckBox22}
-        Else
-            ' CheckBox3 to CheckBox7 pair with CheckBox14 to CheckBox18.
-            Twins = {New CheckBox() {CheckBox14, CheckBox15, CheckBox16, CheckBox17, CheckBox18}(Array.IndexOf(New CheckBox() {CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7}, sender))}
-        End If
+        Dim Twins() As CheckBox = {}
+        If sender Is CheckBox2 Then Twins = {CheckBox14, CheckBox15, CheckBox16}
+        If sender Is CheckBox3 Then Twins = {CheckBox14}
+        If sender Is CheckBox4 Then Twins = {CheckBox15}
+        If sender Is CheckBox5 Then Twins = {CheckBox16}
+        If sender Is CheckBox6 Then Twins = {CheckBox17}
+        If sender Is CheckBox7 Then Twins = {CheckBox18}
+        If sender Is CheckBox12 Then Twins = {CheckBox20, CheckBox21, CheckBox22}
         For Each Twin As CheckBox In Twins
             Twin.Checked = False
         Next
