@@ -938,7 +938,8 @@ Partial Public Class Form1
         ' Before a search there is no results grid and no result to write.
         If ResultsGridIsCreated = False OrElse ResultsSortedFull.GetUpperBound(1) < 16 Then Exit Sub
         ' Clearing the rows raises SelectionChanged, which must not read the selection flags of
-        ' rows that are gone; the callers set the flag again after the refill.
+        ' rows that are gone; the flag gets its value back after the refill.
+        Dim ResultsWereOut As Boolean = ResultsAreOutResultsGrid
         ResultsAreOutResultsGrid = False
         Dim Grid As DataGridView = formResultsGrid.DataGridView1
         Dim Separator As String = If(My.Settings.ResultsGridSingleRowChosen, ", ", vbCrLf)
@@ -962,8 +963,9 @@ Partial Public Class Form1
             ' Mono sizes rows without the cell padding, and then draws no text at all, so each row
             ' keeps room for its longest list and the padding.
             Dim Lines As Integer = Cells.Max(Function(c) Split(CStr(c), vbCrLf).Length)
-            Grid.Rows(Row).MinimumHeight = Lines * If(Grid.DefaultCellStyle.Font, Grid.Font).Height + Grid.DefaultCellStyle.Padding.Vertical + 2
+            Grid.Rows(Row).MinimumHeight = LinesHeight(Grid, Lines)
         Next
+        ResultsAreOutResultsGrid = ResultsWereOut
     End Sub
 
     ''' <summary>

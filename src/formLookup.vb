@@ -197,6 +197,13 @@ Public Class formLookup
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid never opens the menu set on a row, so a right click on a row opens it here.
+    ''' </summary>
+    Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
+        If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 Then ContextMenuStrip1.Show(MousePosition)
+    End Sub
+
     Private Sub DataGridView1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.Resize
         ' FormIsInitialised stops Resize events raised before the columns exist from reaching
         ' Autofit, which indexes columns 0 to 5.
@@ -526,10 +533,12 @@ Public Class formLookup
     End Function
     Private Sub DataGridView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
         Dim type, text As String
-        ' GetFirstRow returns -1 when no row is selected, and Rows(-1) throws. This handler stays
-        ' detached whenever that can happen: while a search clears, fills and sorts the grid, when
-        ' a search finds nothing, and after Clear All.
+        ' GetFirstRow returns -1 when no row is selected, and Rows(-1) throws. This handler is
+        ' detached while a search clears, fills and sorts the grid, when a search finds nothing,
+        ' and after Clear All; Mono also raises it while it clears the old selection, with no row
+        ' selected, and then there is nothing to show.
         Dim index As Int16 = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)         'Get array element number from hidden seventh column
+        If index = -1 Then Exit Sub
         ' Sorting reorders the grid, so a row's position says nothing about where it came from.
         ' The hidden seventh column carries the DataArray row index that was stored when the row
         ' was added.

@@ -359,7 +359,7 @@ Partial Public Class formResultsGrid
         Dim cellPadding As System.Windows.Forms.Padding
 
         'font first as some subsequent calculations depend on font size
-        DataGridView1.Font = My.Settings.FontResultsGrid
+        SetGridFont(DataGridView1, My.Settings.FontResultsGrid)
 
         'Set padding for cell
         cellPadding.Left = CInt(PaddingResultsGrid)

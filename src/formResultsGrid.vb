@@ -688,6 +688,18 @@ Partial Public Class formResultsGrid
 
     End Function
 
+    ''' <summary>
+    ''' Mono's grid never opens the menu set on a row, so a right click on a row opens it here, as
+    ''' a right click on a header opens ContextMenuStrip2.
+    ''' </summary>
+    Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
+        If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 Then ContextMenuStrip1.Show(MousePosition)
+    End Sub
+
+    Private Sub DataGridView1_ColumnHeadersHeightChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.ColumnHeadersHeightChanged
+        FitColumnHeaders(DataGridView1)
+    End Sub
+
 #End Region
 
 End Class

@@ -505,14 +505,35 @@ Module modFunctions
 
     Public Sub ApplyNewFontDataGridViews(ByRef newFont As Font)
         'procedure to apply the right font to the Grid shwoing the results and the grid showing the record
-        formResultsGrid.DataGridView1.Font = newFont
+        SetGridFont(formResultsGrid.DataGridView1, newFont)
         formResultsGrid.DataGridView1.Refresh()
-        formLookup.DataGridView1.Font = newFont
+        SetGridFont(formLookup.DataGridView1, newFont)
         formLookup.DataGridView1.Refresh()
         formLookup.RichTextBox1.Font = newFont
         formLookup.RichTextBox1.Refresh()
         ' Row heights depend on the grid font, so they are recomputed after it changes.
         RowHeight()
+    End Sub
+
+    ''' <summary>
+    ''' Gives a grid the font. A font that its cell styles hold (the designer's, or Mono's copy of
+    ''' the first font) is not replaced by the grid's, so the cells and headers get it too.
+    ''' </summary>
+    Public Sub SetGridFont(ByVal Grid As DataGridView, ByVal newFont As Font)
+        Grid.Font = newFont
+        Grid.DefaultCellStyle.Font = newFont
+        Grid.ColumnHeadersDefaultCellStyle.Font = newFont
+        FitColumnHeaders(Grid)
+    End Sub
+
+    ''' <summary>
+    ''' Mono keeps the header row's height when the font changes, and sizes it to the text alone,
+    ''' and then draws no header text, which needs 2 more pixels. Where the header row sizes itself,
+    ''' the height set here is ignored.
+    ''' </summary>
+    Public Sub FitColumnHeaders(ByVal Grid As DataGridView)
+        Dim Needed As Integer = TextRenderer.MeasureText("X", Grid.ColumnHeadersDefaultCellStyle.Font).Height + 2
+        If Grid.ColumnHeadersHeight < Needed Then Grid.ColumnHeadersHeight = Needed
     End Sub
 
     Public Sub ChangeFontsSize()
@@ -560,11 +581,17 @@ Module modFunctions
         Dim counter As Short, MyRowHeight As Short, CurrentNoCells As Short, counter3 As Short, MyRowHeight2 As Short, CurrentNoCells2 As Short
         'adjust row height so that all vertical cells show up.
         If ResultsAreOutResultsGrid = True Then
+            ' Each row keeps room for its longest list in the grid's present font. Mono does not
+            ' size the rows again after a font change, so they are given that height; a grid that
+            ' sizes its rows itself ignores it.
+            For Each Row As DataGridViewRow In formResultsGrid.DataGridView1.Rows
+                Row.MinimumHeight = LinesHeight(formResultsGrid.DataGridView1, Row.Cells.Cast(Of DataGridViewCell)().Max(Function(c) Split(c.Value & "", vbCrLf).Length))
+                Row.Height = Row.MinimumHeight
+            Next
             If My.Settings.ResultsGridSingleRowChosen = True Then
                 ' Autosizing is switched off first so the fixed heights set below are kept.
                 formResultsGrid.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
-                ' Example: a font height of 15 with margins of 3 and 3 gives 21.
-                MyRowHeight = formResultsGrid.DataGridView1.Font.Height + formResultsGrid.DataGridView1.Margin.Top + formResultsGrid.DataGridView1.Margin.Bottom
+                MyRowHeight = LinesHeight(formResultsGrid.DataGridView1, 1)
                 CurrentNoCells = formResultsGrid.DataGridView1.RowCount
                 For counter = 0 To CurrentNoCells - 1
                     formResultsGrid.DataGridView1.Rows(counter).Height = MyRowHeight
@@ -575,13 +602,22 @@ Module modFunctions
         End If
         ' The lookup grid always uses the fixed single-line height.
         If ResultsAreOutLookup = True Then
-            MyRowHeight2 = formLookup.DataGridView1.Font.Height + formLookup.DataGridView1.Margin.Top + formLookup.DataGridView1.Margin.Bottom
+            MyRowHeight2 = LinesHeight(formLookup.DataGridView1, 1)
             CurrentNoCells2 = formLookup.DataGridView1.RowCount
             For counter3 = 0 To CurrentNoCells2 - 1
                 formLookup.DataGridView1.Rows(counter3).Height = MyRowHeight2
             Next
         End If
     End Sub
+
+    ''' <summary>
+    ''' The height a grid row needs to show the given number of lines in the grid's cell font:
+    ''' the lines as drawn, the cell padding, and the 4 pixels of border and inner margin that
+    ''' Mono keeps below the text. Mono draws no text at all in a cell shorter than that.
+    ''' </summary>
+    Public Function LinesHeight(ByVal Grid As DataGridView, ByVal Lines As Integer) As Integer
+        Return Lines * TextRenderer.MeasureText("X", If(Grid.DefaultCellStyle.Font, Grid.Font)).Height + Grid.DefaultCellStyle.Padding.Vertical + 4
+    End Function
 
     Public Sub AllCountries()
         Dim mystring As String, totallength As Short = 0, myStreamReader As System.IO.StreamReader, x As Short, y As String

@@ -40,6 +40,22 @@ Public Class LookupTests
     End Sub
 
     <Fact>
+    Public Sub SecondRowShowsItsDetailsAndItsMenuSetsTheDestination()
+        Dim F As Form1 = StartWithFSX()
+        F.ToolStripButton3.PerformClick()
+        Search("Monica Angeles", False)
+        Lookup.DataGridView1.CurrentCell = Lookup.DataGridView1.Rows(0).Cells(0)
+        Lookup.DataGridView1.CurrentCell = Lookup.DataGridView1.Rows(1).Cells(0)
+        Assert.Contains("Santa Monica Muni", Lookup.RichTextBox1.Text)
+        Dim Click As MethodInfo = GetType(formLookup).GetMethod("DataGridView1_CellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Click.Invoke(Lookup, New Object() {Lookup.DataGridView1, New DataGridViewCellMouseEventArgs(1, 1, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))})
+        Assert.True(Lookup.ContextMenuStrip1.Visible)
+        Lookup.ToolStripMenuItem2.PerformClick()
+        Lookup.ContextMenuStrip1.Close()
+        Assert.Equal("KSMO", F.ComboBox5.Text)
+    End Sub
+
+    <Fact>
     Public Sub NoMatchAndUnknownCityShowTheMessages()
         Dim F As Form1 = StartWithFSX()
         F.ToolStripButton3.PerformClick()

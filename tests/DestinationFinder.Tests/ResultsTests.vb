@@ -24,6 +24,21 @@ Public Class ResultsTests
         Grid.ContextMenuStrip2.Close()
     End Sub
 
+    ''' <summary>A click on a cell, through the grid's own handler.</summary>
+    Private Sub ClickCell(ByVal Row As Integer, ByVal Button As MouseButtons)
+        Dim Handler As MethodInfo = GetType(formResultsGrid).GetMethod("DataGridView1_CellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Handler.Invoke(Grid, New Object() {Grid.DataGridView1, New DataGridViewCellMouseEventArgs(2, Row, 0, 0, New MouseEventArgs(Button, 1, 0, 0, 0))})
+    End Sub
+
+    ''' <summary>Each cell's lines, in its own font, fit in its row with the padding and Mono's 4 pixels.</summary>
+    Private Sub AssertRowsFitTheirLines()
+        For Each Row As DataGridViewRow In Grid.DataGridView1.Rows
+            For Each Cell As DataGridViewCell In Row.Cells
+                Assert.InRange(TextRenderer.MeasureText(CStr(Cell.Value), Cell.InheritedStyle.Font).Height + Cell.InheritedStyle.Padding.Vertical + 4, 0, Row.Height)
+            Next
+        Next
+    End Sub
+
     Private Sub SelectRows(ParamArray Rows() As Integer)
         Grid.DataGridView1.ClearSelection()
         For Each Row As Integer In Rows
@@ -61,6 +76,29 @@ Public Class ResultsTests
         Assert.DoesNotContain(vbCrLf, String.Join("", GridColumn(13)))
         Grid.ToolStripMenuItem9.PerformClick()
         Assert.False(DestinationFinder.My.Settings.ResultsGridSingleRowChosen)
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnARowOpensTheRowMenu()
+        SearchFromKLAX()
+        ClickCell(1, MouseButtons.Right)
+        Assert.True(Grid.ContextMenuStrip1.Visible)
+        Grid.ContextMenuStrip1.Close()
+        ClickCell(1, MouseButtons.Left)
+        Assert.False(Grid.ContextMenuStrip1.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub RowsFitTheirLinesInBothModesAndInTheChosenFont()
+        SearchFromKLAX()
+        AssertRowsFitTheirLines()
+        Grid.ToolStripMenuItem9.PerformClick()
+        AssertRowsFitTheirLines()
+        Grid.FontDialog1.Font = New Drawing.Font("Microsoft Sans Serif", 14)
+        GetType(formResultsGrid).GetMethod("FontDialog1_Apply", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {Grid.FontDialog1, EventArgs.Empty})
+        Assert.Equal(14, Grid.DataGridView1.Rows(0).Cells(2).InheritedStyle.Font.Size)
+        Assert.Equal(14, Grid.DataGridView1.Columns(2).HeaderCell.InheritedStyle.Font.Size)
+        AssertRowsFitTheirLines()
     End Sub
 
     <Fact>
