@@ -1938,7 +1938,7 @@ Partial Public Class Form1
                         ' give 95.
                         ResultsSortedFull(TimeCounter, Fields + 1) = CDbl(ResultsSortedFull(TimeCounter, 10)) - MagVar
                     Else
-                        ResultsSortedFull(TimeCounter, Fields + 1) = CDbl(ResultsSortedFull(TimeCounter, 10)) - CDbl(LinesArray(LoopCounter2, 12))
+                        ResultsSortedFull(TimeCounter, Fields + 1) = CDbl(ResultsSortedFull(TimeCounter, 10)) - CDbl(ResultsSortedFull(TimeCounter, 12))
                     End If
 
                     If TextBox11.Text <> Nothing Then

@@ -1036,7 +1036,7 @@ Partial Class Form1
         'TableLayoutPanel8
         '
         Me.TableLayoutPanel8.ColumnCount = 2
-        Me.TableLayoutPanel8.RowCount = 12
+        Me.TableLayoutPanel8.RowCount = 13
         Me.TableLayoutPanel8.AutoSize = True
         Me.TableLayoutPanel8.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.TableLayoutPanel8.Dock = System.Windows.Forms.DockStyle.Top
@@ -1052,11 +1052,12 @@ Partial Class Form1
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel8.Controls.Add(Me.Label17, 0, 0)
         Me.TableLayoutPanel8.Controls.Add(Me.Label18, 1, 0)
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox13, 0, 1)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox2, 1, 1)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox12, 0, 2)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox2, 0, 2)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox12, 0, 9)
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox3, 0, 3)
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox14, 1, 3)
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox4, 0, 4)
@@ -1069,12 +1070,12 @@ Partial Class Form1
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox18, 1, 7)
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox8, 0, 8)
         Me.TableLayoutPanel8.Controls.Add(Me.CheckBox19, 1, 8)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox9, 0, 9)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox20, 1, 9)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox10, 0, 10)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox21, 1, 10)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox11, 0, 11)
-        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox22, 1, 11)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox9, 0, 10)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox20, 1, 10)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox10, 0, 11)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox21, 1, 11)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox11, 0, 12)
+        Me.TableLayoutPanel8.Controls.Add(Me.CheckBox22, 1, 12)
         Me.TableLayoutPanel8.Name = "TableLayoutPanel8"
         Me.TableLayoutPanel8.TabIndex = 83
         '

@@ -73,6 +73,8 @@ Partial Public Class Form1
                 ' Saved bounds are applied only when both sizes meet the minimum. A saved 640 x
                 ' 480, for example, keeps the designer size and location.
                 If My.Settings.StartSizeWidth >= 800 And My.Settings.StartSizeHeight >= 584 Then
+                    ' Mono would centre the window again after Load.
+                    Me.StartPosition = FormStartPosition.Manual
                     Me.Left = My.Settings.StartLocationX
                     Me.Top = My.Settings.StartLocationY
                     Me.Width = My.Settings.StartSizeWidth
@@ -86,6 +88,9 @@ Partial Public Class Form1
             Me.WindowState = FormWindowState.Maximized
 
         End If
+
+        ' The largest number of results is chosen in Options.
+        NumericUpDown1.Maximum = My.Settings.MaxResults
 
         InitialiseToolTips() 'turn on tooltips before any checks are made
 
@@ -798,6 +803,7 @@ Partial Public Class Form1
         Dim n As Integer = FindAirportIndex(ID)
         If n = -1 Then Return ""
         Return DataArray(n, 0) & " (" & DataArray(n, 4) & ")" & vbCrLf & DataArray(n, 3) & ", " & DataArray(n, 2) & ", " & DataArray(n, 1) & vbCrLf & _
+            DegreeString(DataArray(n, 9), True) & ", " & DegreeString(DataArray(n, 10), False) & vbCrLf & _
             "Elevation: " & DataArray(n, 5) & " ft" & vbCrLf & vbCrLf & Replace(DataArray(n, 34) & "", "#", vbCrLf) & vbCrLf & vbCrLf & _
             Replace(DataArray(n, 33) & "", "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(n, 36) & "", "#", vbCrLf)
     End Function
@@ -1212,7 +1218,7 @@ Partial Public Class Form1
     ''' The list is then sorted and refilled with the saved scenario selected.
     ''' </summary>
     Private Sub Button17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button17.Click
-        Dim Title As String = InputBox("Enter a title for the search criteria shown. An existing title is overwritten.", "Save scenario", ComboBox3.Text)
+        Dim Title As String = InputBox("Title (an existing title is overwritten):", "Save scenario", ComboBox3.Text)
         If Title = "" Then Exit Sub
         AircraftToBeEdited = -1
         For x As Short = 0 To NoOfAircraft

@@ -447,6 +447,7 @@ Partial Public Class formOptions
 
         'max results
         My.Settings.MaxResults = NumericUpDown3.Value
+        Form1.NumericUpDown1.Maximum = My.Settings.MaxResults
 
         'excluded countries
 

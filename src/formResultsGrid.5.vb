@@ -15,7 +15,7 @@ Partial Public Class formResultsGrid
         Dim InfoString As String
 
         ' A search from the current position has no start airport row (index -1).
-        If airportindex = -1 Then Return "Current Position" & vbCrLf & strStartLat & ", " & strStartLon & vbCrLf & vbCrLf & vbCrLf
+        If airportindex = -1 Then Return "Current Position" & vbCrLf & DegreeString(strStartLat, True) & ", " & DegreeString(strStartLon, False) & vbCrLf & vbCrLf & vbCrLf
 
         Dim CivMil As String
         ' Column 7 is a flag: True gives "Civil" and any other value gives "Military".

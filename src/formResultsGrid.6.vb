@@ -486,7 +486,7 @@ Partial Public Class formResultsGrid
         Dim str As String
         Dim str1 As String
         ' A search from the current position has no start airport row (index -1).
-        If airportindex = -1 Then Return "<p style='line-height:125%'><b>Current Position</b></p><p style='line-height:125%;margin-left:1.0cm'>" & strStartLat & ", " & strStartLon & "</p>"
+        If airportindex = -1 Then Return "<p style='line-height:125%'><b>Current Position</b></p><p style='line-height:125%;margin-left:1.0cm'>" & DegreeString(strStartLat, True) & ", " & DegreeString(strStartLon, False) & "</p>"
         If DataArray(airportindex, 7) = True Then
             str1 = "Civil"
         Else

@@ -619,6 +619,28 @@ Module modFunctions
         Return Lines * TextRenderer.MeasureText("X", If(Grid.DefaultCellStyle.Font, Grid.Font)).Height + Grid.DefaultCellStyle.Padding.Vertical + 4
     End Function
 
+    ''' <summary>
+    ''' A latitude or longitude in decimal degrees, shown in the format chosen in the degree display
+    ''' menu (DegreeDisplay 0: decimal degrees, 1: degrees and minutes, 2: degrees, minutes and
+    ''' seconds), after N or S, E or W. Example: -118.408075 as a longitude gives W 118.408075°,
+    ''' W 118° 24.484' or W 118° 24' 29.1".
+    ''' </summary>
+    Public Function DegreeString(ByVal Degrees As String, ByVal Latitude As Boolean) As String
+        Dim Value As Double = Val(Degrees)
+        Dim Hemisphere As String = If(Latitude, If(Value < 0, "S ", "N "), If(Value < 0, "W ", "E "))
+        Value = Math.Abs(Value)
+        Select Case My.Settings.DegreeDisplay
+            Case 1
+                Dim Minutes As Double = Math.Round(Value * 60, 3)
+                Return Hemisphere & Int(Minutes / 60) & "° " & (Minutes - Int(Minutes / 60) * 60).ToString("0.000", Globalization.CultureInfo.InvariantCulture) & "'"
+            Case 2
+                Dim Seconds As Double = Math.Round(Value * 3600, 1)
+                Return Hemisphere & Int(Seconds / 3600) & "° " & Int(Seconds / 60) Mod 60 & "' " & (Seconds - Int(Seconds / 60) * 60).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & Chr(34)
+            Case Else
+                Return Hemisphere & Value.ToString("0.000000", Globalization.CultureInfo.InvariantCulture) & "°"
+        End Select
+    End Function
+
     Public Sub AllCountries()
         Dim mystring As String, totallength As Short = 0, myStreamReader As System.IO.StreamReader, x As Short, y As String
         ' This first pass only counts lines across the three files to size the array, and a

@@ -42,6 +42,21 @@ Public Class MainControlsTests
     End Sub
 
     <Fact>
+    Public Sub AirportTooltipShowsThePositionInTheChosenFormat()
+        Dim Formats() As String = {"N 33.942536°, W 118.408075°", "N 33° 56.552', W 118° 24.484'", "N 33° 56' 33.1"", W 118° 24' 29.1"""}
+        Dim F As Form1 = StartWithFSX(Sub()
+                                          DestinationFinder.My.Settings.StartCriteria = 2
+                                          DestinationFinder.My.Settings.Airport = "KLAX"
+                                      End Sub)
+        For i As Integer = 0 To 2
+            Dim Items() As ToolStripMenuItem = {F.ToolStripMenuItem12, F.ToolStripMenuItem13, F.ToolStripMenuItem14}
+            Items(i).PerformClick()
+            F = Restart()
+            Assert.Contains(Formats(i), F.ToolTip2.GetToolTip(F.Label8))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub OpenersPutTheirFormInPanel1()
         Dim F As Form1 = StartWithFSX()
         F.ToolStripButton2.PerformClick()

@@ -44,6 +44,8 @@ Public Class MainWindowTests
         F.TextBox8.Text = "100"
         Answering(Sub() F.Button1.PerformClick())
         Assert.Equal(New List(Of String) From {"KLAX", "KVNY", "KSBD"}, GridColumn(2))
+        ' Each airport's magnetic heading is its true heading less its own variation (12).
+        Assert.Equal(GridColumn(4).Select(Function(t) CStr((CInt(t) + 348) Mod 360)).ToList(), GridColumn(11))
         F.ComboBox4.Text = "KLAX"
         Answering(Sub() F.Button1.PerformClick())
         Assert.Equal(New List(Of String) From {"KSMO"}, GridColumn(2))
@@ -118,6 +120,7 @@ Public Class MainWindowTests
         F = Restart()
         Assert.Equal(900, F.Width)
         Assert.Equal(650, F.Height)
+        Assert.Equal(New Drawing.Point(20, 30), F.Location)
         ' A maximized start must come up (Xvfb has no window manager to report the state).
         DestinationFinder.My.Settings.StartMax = True
         F = Restart()

@@ -59,6 +59,16 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub LargestNumberOfResultsBoundsTheNumberOfResults()
+        Dim F As Form1 = StartWithFSX()
+        OpenPage(F, "1")
+        Options.NumericUpDown3.Value = 500
+        Options.Button1.PerformClick()
+        F.NumericUpDown1.Value = 300
+        Assert.Equal(500, Restart().NumericUpDown1.Maximum)
+    End Sub
+
+    <Fact>
     Public Sub SizeBoundariesOutOfOrderShowTheMessageAndKeepThePage()
         Dim F As Form1 = StartWithFSX()
         OpenPage(F, "4")

@@ -208,6 +208,7 @@ Public Class ResultsTests
         SelectRows(1)
         Grid.ClipboardToolStripMenuItem.PerformClick()
         Assert.StartsWith("From Current Position to KSMO", Clipboard.GetText())
+        Assert.Contains("Current Position" & vbCrLf & "N 33.950000°, W 118.400000°", Clipboard.GetText())
         Grid.ToolStripMenuItem5.PerformClick()
         SelectRows(0)
         Grid.ClipboardToolStripMenuItem.PerformClick()
