@@ -1064,11 +1064,8 @@ Partial Public Class Form1
             My.Settings.StartSizeWidth = Width
             My.Settings.StartSizeHeight = Height
         End If
-        ' Only a font that follows the window changes the buttons' size.
-        If My.Settings.FontAutoSize = True Then
-            ChangeFontsSize()
-            ChangeButtonSize()
-        End If
+        ' Only a font that follows the window, and with it the buttons' size, changes.
+        If My.Settings.FontAutoSize = True Then ChangeFontsSize()
         My.Settings.Save()
     End Sub
 

@@ -306,7 +306,7 @@ Partial Class formOptions
         'TableLayoutPanel25
         '
         Me.TableLayoutPanel25.ColumnCount = 4
-        Me.TableLayoutPanel25.RowCount = 4
+        Me.TableLayoutPanel25.RowCount = 5
         Me.TableLayoutPanel25.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel25.AutoScroll = True
         Me.TableLayoutPanel25.Visible = False
@@ -315,6 +315,7 @@ Partial Class formOptions
         Me.TableLayoutPanel25.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel25.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel25.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel25.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel25.Controls.Add(Me.Label52, 0, 0)
         Me.TableLayoutPanel25.SetColumnSpan(Me.Label52, 4)
         Me.TableLayoutPanel25.Controls.Add(Me.Label53, 0, 1)
@@ -750,7 +751,7 @@ Partial Class formOptions
         'TableLayoutPanel5
         '
         Me.TableLayoutPanel5.ColumnCount = 2
-        Me.TableLayoutPanel5.RowCount = 4
+        Me.TableLayoutPanel5.RowCount = 5
         Me.TableLayoutPanel5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel5.AutoScroll = True
         Me.TableLayoutPanel5.Visible = False
@@ -759,6 +760,7 @@ Partial Class formOptions
         Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel5.Controls.Add(Me.GroupBox1, 0, 0)
         Me.TableLayoutPanel5.SetColumnSpan(Me.GroupBox1, 2)
         Me.TableLayoutPanel5.Controls.Add(Me.GroupBox2, 0, 1)
@@ -956,7 +958,7 @@ Partial Class formOptions
         'TableLayoutPanel6
         '
         Me.TableLayoutPanel6.ColumnCount = 2
-        Me.TableLayoutPanel6.RowCount = 8
+        Me.TableLayoutPanel6.RowCount = 9
         Me.TableLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel6.AutoScroll = True
         Me.TableLayoutPanel6.Visible = False
@@ -969,6 +971,7 @@ Partial Class formOptions
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel6.Controls.Add(Me.Label6, 0, 0)
         Me.TableLayoutPanel6.SetColumnSpan(Me.Label6, 2)
         Me.TableLayoutPanel6.Controls.Add(Me.Label7, 0, 1)
@@ -1097,7 +1100,7 @@ Partial Class formOptions
         'TableLayoutPanel7
         '
         Me.TableLayoutPanel7.ColumnCount = 2
-        Me.TableLayoutPanel7.RowCount = 9
+        Me.TableLayoutPanel7.RowCount = 10
         Me.TableLayoutPanel7.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel7.AutoScroll = True
         Me.TableLayoutPanel7.Visible = False
@@ -1111,6 +1114,7 @@ Partial Class formOptions
         Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel7.Controls.Add(Me.Label14, 0, 0)
         Me.TableLayoutPanel7.SetColumnSpan(Me.Label14, 2)
         Me.TableLayoutPanel7.Controls.Add(Me.Label15, 0, 1)
@@ -1255,7 +1259,7 @@ Partial Class formOptions
         'TableLayoutPanel8
         '
         Me.TableLayoutPanel8.ColumnCount = 2
-        Me.TableLayoutPanel8.RowCount = 8
+        Me.TableLayoutPanel8.RowCount = 9
         Me.TableLayoutPanel8.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel8.AutoScroll = True
         Me.TableLayoutPanel8.Visible = False
@@ -1268,6 +1272,7 @@ Partial Class formOptions
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel8.Controls.Add(Me.Label23, 0, 0)
         Me.TableLayoutPanel8.SetColumnSpan(Me.Label23, 2)
         Me.TableLayoutPanel8.Controls.Add(Me.Label24, 0, 1)
@@ -1396,12 +1401,13 @@ Partial Class formOptions
         'TableLayoutPanel9
         '
         Me.TableLayoutPanel9.ColumnCount = 2
-        Me.TableLayoutPanel9.RowCount = 1
+        Me.TableLayoutPanel9.RowCount = 2
         Me.TableLayoutPanel9.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel9.AutoScroll = True
         Me.TableLayoutPanel9.Visible = False
         Me.TableLayoutPanel9.Tag = "9"
         Me.TableLayoutPanel9.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel9.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel9.Controls.Add(Me.Label36, 0, 0)
         Me.TableLayoutPanel9.Controls.Add(Me.TextBox17, 1, 0)
         Me.TableLayoutPanel9.Name = "TableLayoutPanel9"
@@ -1424,7 +1430,7 @@ Partial Class formOptions
         'TableLayoutPanel24
         '
         Me.TableLayoutPanel24.ColumnCount = 2
-        Me.TableLayoutPanel24.RowCount = 3
+        Me.TableLayoutPanel24.RowCount = 4
         Me.TableLayoutPanel24.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel24.AutoScroll = True
         Me.TableLayoutPanel24.Visible = False
@@ -1432,6 +1438,7 @@ Partial Class formOptions
         Me.TableLayoutPanel24.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel24.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         Me.TableLayoutPanel24.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TableLayoutPanel24.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel24.Controls.Add(Me.Label49, 0, 0)
         Me.TableLayoutPanel24.Controls.Add(Me.TextBox28, 1, 0)
         Me.TableLayoutPanel24.Controls.Add(Me.Label50, 0, 1)

@@ -224,12 +224,13 @@ Partial Public Class formOptions
 
             TextLength = Len(TextBox2.Text)
 
-            ' Scans from the end for the last backslash and keeps the i characters after it. For
-            ' "C:\data\out.txt" (15 characters), i = 7 finds the backslash at position 8, and
-            ' Mid(text, 9, 7) gives "out.txt".
-            For i = 0 To TextLength
+            ' Scans from the end for the last backslash or slash and keeps the i characters after
+            ' it. For "C:\data\out.txt" (15 characters), i = 7 finds the backslash at position 8,
+            ' and Mid(text, 9, 7) gives "out.txt". A name with neither is the file name itself.
+            FileName = TextBox2.Text
+            For i = 0 To TextLength - 1
 
-                If Mid(TextBox2.Text, TextLength - i, 1) = "\" Then
+                If Mid(TextBox2.Text, TextLength - i, 1) = "\" OrElse Mid(TextBox2.Text, TextLength - i, 1) = "/" Then
                     FileName = Mid(TextBox2.Text, TextLength - i + 1, i)
                     Exit For
                 End If

@@ -215,11 +215,11 @@ Partial Public Class formResultsGrid
                     FileName = OpenFileDialog1.FileName
                     Dim lnFileName, i As Short
                     lnFileName = Len(FileName)
-                    ' Walks back from the last character to the final backslash and keeps only the
-                    ' text after it. Example: "C:\a\b.txt" has length 10, the backslash is found
-                    ' at i = 5, and Mid(FileName, 6, 5) gives "b.txt".
-                    For i = 0 To lnFileName
-                        If Mid(FileName, (lnFileName - i), 1) = "\" Then
+                    ' Walks back from the last character to the final backslash or slash and keeps
+                    ' only the text after it. Example: "C:\a\b.txt" has length 10, the backslash is
+                    ' found at i = 5, and Mid(FileName, 6, 5) gives "b.txt".
+                    For i = 0 To lnFileName - 1
+                        If Mid(FileName, (lnFileName - i), 1) = "\" OrElse Mid(FileName, (lnFileName - i), 1) = "/" Then
                             FileName = Mid(FileName, (FileName.Length - i + 1), i)
                             Exit For
                         End If
@@ -299,9 +299,9 @@ Partial Public Class formResultsGrid
                     FileName = OpenFileDialog1.FileName
                     Dim lnFileName, i As Short
                     lnFileName = Len(FileName)
-                    ' Same backslash scan as above: keeps only the file name after the last "\".
-                    For i = 0 To lnFileName
-                        If Mid(FileName, (lnFileName - i), 1) = "\" Then
+                    ' Same scan as above: keeps only the file name after the last "\" or "/".
+                    For i = 0 To lnFileName - 1
+                        If Mid(FileName, (lnFileName - i), 1) = "\" OrElse Mid(FileName, (lnFileName - i), 1) = "/" Then
                             FileName = Mid(FileName, (FileName.Length - i + 1), i)
                             Exit For
                         End If

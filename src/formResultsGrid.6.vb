@@ -151,14 +151,14 @@ Partial Public Class formResultsGrid
 
                     ' get file name
                     strfile1 = OpenFileDialog1.FileName
-                    ' Finds the last backslash and keeps what follows it as the bare file name.
+                    ' Finds the last backslash or slash and keeps what follows it as the bare name.
                     ' For "C:\a\b.txt" (k = 10) the loop stops at i = 5, where the character at
                     ' position 5 is "\", and Mid(s, 6, 5) gives "b.txt". Short limits k to 32767.
                     Dim i, k As Short
 
                     k = CShort(Len(strfile1))
-                    For i = 0 To k
-                        If Mid(strfile1, k - i, 1) = "\" Then
+                    For i = 0 To k - 1
+                        If Mid(strfile1, k - i, 1) = "\" OrElse Mid(strfile1, k - i, 1) = "/" Then
                             tempstring = Mid(strfile1, (k - i) + 1, i)
                             Exit For
                         End If
@@ -250,8 +250,8 @@ Partial Public Class formResultsGrid
                     Dim i, k As Short
 
                     k = CShort(Len(strfile1))
-                    For i = 0 To k
-                        If Mid(strfile1, k - i, 1) = "\" Then
+                    For i = 0 To k - 1
+                        If Mid(strfile1, k - i, 1) = "\" OrElse Mid(strfile1, k - i, 1) = "/" Then
                             tempstring = Mid(strfile1, (k - i) + 1, i)
                             Exit For
                         End If

@@ -140,11 +140,7 @@ Partial Public Class formResultsGrid
             Next
         End If
 
-        ' The button row and columns are sized from the main window's Button2, so the buttons in
-        ' both windows match.
-        TableLayoutPanel1.RowStyles(0).Height = Form1.Button2.Height + Button2.Margin.Top + Button2.Margin.Bottom
-        TableLayoutPanel1.ColumnStyles(1).Width = Form1.Button2.Width + Button2.Margin.Left + Button2.Margin.Right
-        TableLayoutPanel1.ColumnStyles(2).Width = Form1.Button2.Width + Button2.Margin.Left + Button2.Margin.Right
+        SizeButtons()
 
         ToolTip1.Active = My.Settings.ToolTipsEnabled
         ' The settings hold seconds and the ToolTip delays are in milliseconds, so 2 becomes 2000.
@@ -673,6 +669,16 @@ Partial Public Class formResultsGrid
         ResultsSortedFull = ArraySortedReverse
 
     End Function
+
+    ''' <summary>
+    ''' The button row and columns are sized from the main window's Button2, so the buttons in
+    ''' both windows match.
+    ''' </summary>
+    Public Sub SizeButtons()
+        TableLayoutPanel1.RowStyles(0).Height = Form1.Button2.Height + Button2.Margin.Top + Button2.Margin.Bottom
+        TableLayoutPanel1.ColumnStyles(1).Width = Form1.Button2.Width + Button2.Margin.Left + Button2.Margin.Right
+        TableLayoutPanel1.ColumnStyles(2).Width = Form1.Button2.Width + Button2.Margin.Left + Button2.Margin.Right
+    End Sub
 
     Public Function ContextMenus()
 

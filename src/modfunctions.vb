@@ -449,6 +449,8 @@ Module modFunctions
         Form1.ToolStripButton3.Font = New Font(newFont, FontStyle.Bold)
         Form1.ToolStripButton5.Font = New Font(newFont, FontStyle.Bold)
         Form1.ToolStripButton6.Font = New Font(newFont, FontStyle.Bold)
+        ' The buttons are sized to the new font.
+        Form1.ChangeButtonSize()
     End Sub
 
     Public Sub ApplyNewFontformAbout(ByRef newFont As Font)
@@ -490,6 +492,8 @@ Module modFunctions
         For Each ctl In formOptions.Controls
             ctl.Font = newFont
         Next
+        ' Its Save and Close buttons take the height of the main window's, which follow the font.
+        formOptions.TableLayoutPanel12.RowStyles(1).Height = Form1.Button2.Height + Form1.Button2.Margin.Vertical
     End Sub
 
     Public Sub ApplyNewFontformResultsGrid(ByRef newFont As Font)
@@ -501,6 +505,8 @@ Module modFunctions
                 ctl.Font = newFont
             End If
         Next
+        ' Its buttons copy the size of the main window's, which follow the interface font.
+        formResultsGrid.SizeButtons()
     End Sub
 
     Public Sub ApplyNewFontDataGridViews(ByRef newFont As Font)

@@ -83,6 +83,32 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub MyFileWithASlashPathNamesTheFileInTheMenus()
+        Dim F As Form1 = StartWithFSX()
+        Dim MyFile As String = Path.GetFullPath("flights.txt").Replace("\", "/")
+        File.WriteAllText(MyFile, "")
+        OpenPage(F, "6")
+        Options.TextBox2.Text = MyFile
+        Options.Button1.PerformClick()
+        Assert.Equal(MyFile, DestinationFinder.My.Settings.SaveAirportDetailsPath)
+        Assert.Equal("flights.txt (append)", DestinationFinder.My.MyProject.Forms.formResultsGrid.MyFileToolStripMenuItem.Text)
+        Assert.Equal("flights.txt (overwrite)", DestinationFinder.My.MyProject.Forms.formResultsBrowser.ToolStripMenuItem5.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ButtonsFollowALargerInterfaceFont()
+        Dim F As Form1 = StartWithFSX()
+        F.ComboBox4.Text = "KLAX"
+        Answering(Sub() F.Button1.PerformClick())
+        F.Bounds = New Drawing.Rectangle(0, 0, 1600, 1168)
+        OpenPage(F, "11")
+        Options.CheckBox4.Checked = True
+        Assert.True(F.Button1.Font.Size > 12)
+        Assert.InRange(TextRenderer.MeasureText(F.Button1.Text, F.Button1.Font).Height + 6, 0, F.Button1.Height)
+        Assert.InRange(F.Button2.Height, 0, DestinationFinder.My.MyProject.Forms.formResultsGrid.TableLayoutPanel1.RowStyles(0).Height)
+    End Sub
+
+    <Fact>
     Public Sub TooltipsSwitchedOffEverywhere()
         Dim F As Form1 = StartWithFSX()
         OpenPage(F, "10")
