@@ -448,7 +448,9 @@ Partial Public Class formOptions
 
         'max results
         My.Settings.MaxResults = NumericUpDown3.Value
+        ' The main window's number of results follows it, and so does the number restored at start.
         Form1.NumericUpDown1.Maximum = My.Settings.MaxResults
+        My.Settings.NumberOfResults = Math.Min(My.Settings.NumberOfResults, My.Settings.MaxResults)
 
         'excluded countries
 

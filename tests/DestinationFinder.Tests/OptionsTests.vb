@@ -60,12 +60,18 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub LargestNumberOfResultsBoundsTheNumberOfResults()
-        Dim F As Form1 = StartWithFSX()
+        Dim F As Form1 = StartWithFSX(Sub() DestinationFinder.My.Settings.StartCriteria = 2)
         OpenPage(F, "1")
         Options.NumericUpDown3.Value = 500
         Options.Button1.PerformClick()
         F.NumericUpDown1.Value = 300
-        Assert.Equal(500, Restart().NumericUpDown1.Maximum)
+        F = Restart()
+        Assert.Equal(500, F.NumericUpDown1.Maximum)
+        ' A smaller largest number also bounds the number (25) restored at the next start.
+        OpenPage(F, "1")
+        Options.NumericUpDown3.Value = 10
+        Options.Button1.PerformClick()
+        Assert.Equal(10, Restart().NumericUpDown1.Value)
     End Sub
 
     <Fact>
