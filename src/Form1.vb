@@ -576,8 +576,6 @@ Partial Public Class Form1
         FormIsLoaded = True
         Position = False
 
-        ChangeButtonSize()
-
         ' DegreeDisplay 0, 1 and 2 check items 12, 13 and 14. Any other value leaves the designer
         ' check states.
         If My.Settings.DegreeDisplay = 0 Then
@@ -968,8 +966,7 @@ Partial Public Class Form1
             Dim Row As Integer = Grid.Rows.Add(Cells)
             ' Mono sizes rows without the cell padding, and then draws no text at all, so each row
             ' keeps room for its longest list and the padding.
-            Dim Lines As Integer = Cells.Max(Function(c) Split(CStr(c), vbCrLf).Length)
-            Grid.Rows(Row).MinimumHeight = LinesHeight(Grid, Lines)
+            Grid.Rows(Row).MinimumHeight = LinesHeight(Grid, Grid.Rows(Row))
         Next
         ResultsAreOutResultsGrid = ResultsWereOut
     End Sub

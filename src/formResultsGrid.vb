@@ -81,6 +81,7 @@ Partial Public Class formResultsGrid
 
         Me.Icon = My.Resources.icon1
 
+        ' This also sizes the buttons like the main window's.
         ApplyNewFontformResultsGrid(My.Settings.FontInterface)
         Label9.Font = My.Settings.FontInterface
 
@@ -139,8 +140,6 @@ Partial Public Class formResultsGrid
                 DataGridView1.Rows(lngR).Height = (My.Settings.FontResultsGrid.Size + DataGridView1.Margin.Top) + DataGridView1.Margin.Bottom
             Next
         End If
-
-        SizeButtons()
 
         ToolTip1.Active = My.Settings.ToolTipsEnabled
         ' The settings hold seconds and the ToolTip delays are in milliseconds, so 2 becomes 2000.

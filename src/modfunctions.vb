@@ -591,7 +591,7 @@ Module modFunctions
             ' size the rows again after a font change, so they are given that height; a grid that
             ' sizes its rows itself ignores it.
             For Each Row As DataGridViewRow In formResultsGrid.DataGridView1.Rows
-                Row.MinimumHeight = LinesHeight(formResultsGrid.DataGridView1, Row.Cells.Cast(Of DataGridViewCell)().Max(Function(c) Split(c.Value & "", vbCrLf).Length))
+                Row.MinimumHeight = LinesHeight(formResultsGrid.DataGridView1, Row)
                 Row.Height = Row.MinimumHeight
             Next
             If My.Settings.ResultsGridSingleRowChosen = True Then
@@ -623,6 +623,11 @@ Module modFunctions
     ''' </summary>
     Public Function LinesHeight(ByVal Grid As DataGridView, ByVal Lines As Integer) As Integer
         Return Lines * TextRenderer.MeasureText("X", If(Grid.DefaultCellStyle.Font, Grid.Font)).Height + Grid.DefaultCellStyle.Padding.Vertical + 4
+    End Function
+
+    ''' <summary>The height a grid row needs for the longest list that one of its cells holds.</summary>
+    Public Function LinesHeight(ByVal Grid As DataGridView, ByVal Row As DataGridViewRow) As Integer
+        Return LinesHeight(Grid, Row.Cells.Cast(Of DataGridViewCell)().Max(Function(c) Split(c.Value & "", vbCrLf).Length))
     End Function
 
     ''' <summary>
