@@ -230,6 +230,7 @@ Partial Public Class Form1
                         Label8.Text = StartTempString
                         Label8.Update()
                         ToolTipStart = StartTempString
+                        ToolTip2.SetToolTip(Label8, AirportToolTip(ComboBox4.Text))
                     Else
                         MsgBox(ComboBox4.Text + " airport is not in the " + Sim + " database.")
                         ComboBox4.Focus()
@@ -247,6 +248,7 @@ Partial Public Class Form1
                         Label23.Text = DestinationTempString
                         Label23.Update()
                         ToolTipDestination = DestinationTempString
+                        ToolTip2.SetToolTip(Label23, AirportToolTip(ComboBox5.Text))
                     Else
                         MsgBox(ComboBox5.Text + " airport is not in the " + Sim + " database.")
                         ComboBox5.Focus()

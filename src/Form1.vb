@@ -1133,6 +1133,9 @@ Partial Public Class Form1
             Items(i).Checked = (Items(i) Is sender)
             If Items(i) Is sender Then My.Settings.DegreeDisplay = i
         Next
+        ' The airport tooltips show their positions in the new format.
+        If ToolTip2.GetToolTip(Label8) <> "" Then ToolTip2.SetToolTip(Label8, AirportToolTip(ComboBox4.Text))
+        If ToolTip2.GetToolTip(Label23) <> "" Then ToolTip2.SetToolTip(Label23, AirportToolTip(ComboBox5.Text))
         My.Settings.Save()
     End Sub
 

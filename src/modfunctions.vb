@@ -335,9 +335,9 @@ Module modFunctions
         End If
         Form1.TextBox11.Text = AircraftArray(y, 50)
         Form1.TextBox12.Text = AircraftArray(y, 51)
-        ' Column 52 must hold a number within the control's Minimum and Maximum, otherwise setting
-        ' Value throws.
-        Form1.NumericUpDown1.Value = CDec(AircraftArray(y, 52))
+        ' Column 52 is kept within the control's Minimum and Maximum, which a lower largest number
+        ' of results (Options) may have moved below it.
+        Form1.NumericUpDown1.Value = Math.Max(Form1.NumericUpDown1.Minimum, Math.Min(Form1.NumericUpDown1.Maximum, CDec(AircraftArray(y, 52))))
         ' A simulator's option is restored only when its data file exists. Otherwise the radio
         ' button keeps its current state.
         If System.IO.File.Exists("FSXDATA.CSV") = True Then
@@ -507,6 +507,7 @@ Module modFunctions
         Next
         ' Its buttons copy the size of the main window's, which follow the interface font.
         formResultsGrid.SizeButtons()
+        formResultsGrid.Label9.Font = newFont
     End Sub
 
     Public Sub ApplyNewFontDataGridViews(ByRef newFont As Font)
@@ -587,13 +588,6 @@ Module modFunctions
         Dim counter As Short, MyRowHeight As Short, CurrentNoCells As Short, counter3 As Short, MyRowHeight2 As Short, CurrentNoCells2 As Short
         'adjust row height so that all vertical cells show up.
         If ResultsAreOutResultsGrid = True Then
-            ' Each row keeps room for its longest list in the grid's present font. Mono does not
-            ' size the rows again after a font change, so they are given that height; a grid that
-            ' sizes its rows itself ignores it.
-            For Each Row As DataGridViewRow In formResultsGrid.DataGridView1.Rows
-                Row.MinimumHeight = LinesHeight(formResultsGrid.DataGridView1, Row)
-                Row.Height = Row.MinimumHeight
-            Next
             If My.Settings.ResultsGridSingleRowChosen = True Then
                 ' Autosizing is switched off first so the fixed heights set below are kept.
                 formResultsGrid.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
@@ -605,6 +599,14 @@ Module modFunctions
             Else
                 formResultsGrid.DataGridView1.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
             End If
+            ' Each row keeps room for its longest list in the grid's present font. Mono does not
+            ' size the rows again after a font change, so they are given that height; a grid that
+            ' sizes its rows itself ignores it. This comes after the mode is set, because Mono sizes
+            ' the rows without their cell padding when AllCells is set.
+            For Each Row As DataGridViewRow In formResultsGrid.DataGridView1.Rows
+                Row.MinimumHeight = LinesHeight(formResultsGrid.DataGridView1, Row)
+                Row.Height = Row.MinimumHeight
+            Next
         End If
         ' The lookup grid always uses the fixed single-line height.
         If ResultsAreOutLookup = True Then

@@ -51,9 +51,10 @@ Public Class MainControlsTests
         For i As Integer = 0 To 2
             Dim Items() As ToolStripMenuItem = {F.ToolStripMenuItem12, F.ToolStripMenuItem13, F.ToolStripMenuItem14}
             Items(i).PerformClick()
-            F = Restart()
             Assert.Contains(Formats(i), F.ToolTip2.GetToolTip(F.Label8))
         Next
+        F = Restart()
+        Assert.Contains(Formats(2), F.ToolTip2.GetToolTip(F.Label8))
     End Sub
 
     <Fact>

@@ -49,6 +49,9 @@ Public Class MainWindowTests
         F.ComboBox4.Text = "KLAX"
         Answering(Sub() F.Button1.PerformClick())
         Assert.Equal(New List(Of String) From {"KSMO"}, GridColumn(2))
+        ' The names Go looked up carry their airports' details.
+        Assert.StartsWith("KLAX", F.ToolTip2.GetToolTip(F.Label8))
+        Assert.StartsWith("KSMO", F.ToolTip2.GetToolTip(F.Label23))
     End Sub
 
     <Fact>

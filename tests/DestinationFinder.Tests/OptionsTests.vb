@@ -112,6 +112,7 @@ Public Class OptionsTests
         Assert.True(F.Button1.Font.Size > 12)
         Assert.InRange(TextRenderer.MeasureText(F.Button1.Text, F.Button1.Font).Height + 6, 0, F.Button1.Height)
         Assert.InRange(F.Button2.Height, 0, DestinationFinder.My.MyProject.Forms.formResultsGrid.TableLayoutPanel1.RowStyles(0).Height)
+        Assert.Equal(F.Button1.Font, DestinationFinder.My.MyProject.Forms.formResultsGrid.Label9.Font)
     End Sub
 
     <Fact>

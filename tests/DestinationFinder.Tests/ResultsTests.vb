@@ -94,6 +94,8 @@ Public Class ResultsTests
         AssertRowsFitTheirLines()
         Grid.ToolStripMenuItem9.PerformClick()
         AssertRowsFitTheirLines()
+        Grid.ToolStripMenuItem9.PerformClick()
+        AssertRowsFitTheirLines()
         Grid.FontDialog1.Font = New Drawing.Font("Microsoft Sans Serif", 14)
         GetType(formResultsGrid).GetMethod("FontDialog1_Apply", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {Grid.FontDialog1, EventArgs.Empty})
         Assert.Equal(14, Grid.DataGridView1.Rows(0).Cells(2).InheritedStyle.Font.Size)

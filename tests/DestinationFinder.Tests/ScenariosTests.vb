@@ -68,10 +68,13 @@ Public Class ScenariosTests
         WriteScenarios(2)
         DestinationFinder.My.Settings.StartCriteria = 3
         DestinationFinder.My.Settings.StartSituation = "Scenario 02"
+        ' A number of results (25) above a since lowered largest number is filled in as that number.
+        DestinationFinder.My.Settings.MaxResults = 10
         Dim F As Form1 = Restart()
         Assert.Equal("Scenario 02", F.ComboBox3.Text)
         Assert.Equal("KSMO", F.ComboBox4.Text)
         Assert.Equal("2", F.TextBox8.Text)
+        Assert.Equal(10, F.NumericUpDown1.Value)
     End Sub
 
     <Fact>
