@@ -26,8 +26,7 @@ Module DestinationCoordinates
         Dim z() As String
         Dim dme As Double           'change in longitude in radians
 
-        ' Input longitude is west-positive: a W suffix is dropped and an E suffix is replaced by a
-        ' minus sign.
+        ' A W suffix is dropped and an E suffix is replaced by a minus sign.
         lat1ds = Replace(lat1ds, "N", "")
         lat1ds = Replace(lat1ds, "S", "-")
         lon1ds = Replace(lon1ds, "W", "")
@@ -39,8 +38,9 @@ Module DestinationCoordinates
         tc = CDbl(tcds)
         d = CDbl(dnms)
 
-        ' The sign is flipped so the trigonometry runs east-positive; the result is flipped back
-        ' before formatting.
+        ' Callers pass signed decimals, east positive. The sign is flipped so the trigonometry
+        ' runs west-positive, as lon1 - dme below expects; the result is flipped back before
+        ' formatting.
         lon2s = lon2s * -1
 
         re = 3437.746771
@@ -61,15 +61,18 @@ Module DestinationCoordinates
         ' dme is the change in longitude along the course, taken away from the start longitude
         ' below.
         dme = Math.Atan2(Math.Sin(tc1) * Math.Sin(dr) * Math.Cos(lat2), Math.Cos(dr) - Math.Sin(lat2) * Math.Sin(lat1))
-        lon1 = ((lon1 - dme + Math.PI) Mod (2 * Math.PI)) - Math.PI
+        ' VB Mod keeps the sign of the dividend, so 2 pi is added before the second Mod to keep
+        ' the result within plus or minus 180 degrees.
+        lon1 = (((lon1 - dme + Math.PI) Mod (2 * Math.PI) + 2 * Math.PI) Mod (2 * Math.PI)) - Math.PI
 
         lat1d = lat1 * 180 / Math.PI
         lon1d = lon1 * 180 / Math.PI
 
         lon1d = lon1d * -1
 
-        lat1ns = CStr(lat1d)
-        lon1ns = CStr(lon1d)
+        ' Fixed-point text, since a value near zero would otherwise be written with an exponent.
+        lat1ns = Format(lat1d, "0.###############")
+        lon1ns = Format(lon1d, "0.###############")
 
 
         ' Place only six decimal places after period mark

@@ -1135,9 +1135,11 @@ Partial Public Class Form1
                                 MinHeading1 = CShort(BaseHeading - My.Settings.HeadingTolerance)
                                 MaxHeading3 = CShort(BaseHeading)
                                 MinHeading3 = CShort(BaseHeading - My.Settings.HeadingTolerance)
-                                If BaseHeading < MinHeading1 Then
+                                ' A minimum below 0 crosses north: heading 10 and tolerance 20 give
+                                ' 350–360 and 0–10.
+                                If MinHeading1 < 0 Then
                                     MaxHeading1 = 360
-                                    MinHeading1 = CShort(BaseHeading - My.Settings.HeadingTolerance)
+                                    MinHeading1 = CShort(BaseHeading - My.Settings.HeadingTolerance + 360)
                                     MaxHeading3 = CShort(BaseHeading)
                                     MinHeading3 = 0
                                 End If
@@ -1145,10 +1147,12 @@ Partial Public Class Form1
                                 MinHeading2 = CShort(BaseHeading)
                                 MaxHeading4 = CShort(BaseHeading + My.Settings.HeadingTolerance)
                                 MinHeading4 = CShort(BaseHeading)
-                                If BaseHeading > MaxHeading2 Then
+                                ' A maximum above 360 crosses north: heading 350 and tolerance 20
+                                ' give 350–360 and 0–10.
+                                If MaxHeading2 > 360 Then
                                     MaxHeading2 = 360
                                     MinHeading2 = CShort(BaseHeading)
-                                    MaxHeading4 = CShort(BaseHeading + My.Settings.HeadingTolerance)
+                                    MaxHeading4 = CShort(BaseHeading + My.Settings.HeadingTolerance - 360)
                                     MinHeading4 = 0
                                 End If
                             End If
@@ -1936,11 +1940,11 @@ Partial Public Class Form1
                     Next
 
                     If Reverse = False Then
-                        ' Magnetic heading is the true heading minus the start's MagVar: 100 and 5
-                        ' give 95.
-                        ResultsSortedFull(TimeCounter, Fields + 1) = CDbl(ResultsSortedFull(TimeCounter, 10)) - MagVar
+                        ' Magnetic heading is the true heading minus the start's MagVar, within 0
+                        ' to 360: 100 and 5 give 95, 2 and 5 give 357.
+                        ResultsSortedFull(TimeCounter, Fields + 1) = (CDbl(ResultsSortedFull(TimeCounter, 10)) - MagVar + 360) Mod 360
                     Else
-                        ResultsSortedFull(TimeCounter, Fields + 1) = CDbl(ResultsSortedFull(TimeCounter, 10)) - CDbl(ResultsSortedFull(TimeCounter, 12))
+                        ResultsSortedFull(TimeCounter, Fields + 1) = (CDbl(ResultsSortedFull(TimeCounter, 10)) - CDbl(ResultsSortedFull(TimeCounter, 12)) + 360) Mod 360
                     End If
 
                     If TextBox11.Text <> Nothing Then

@@ -548,8 +548,8 @@ Module modFunctions
         Dim FontInterfaceSize As Font, FontInterfaceSizeActual As Font, fsize As Short, fsizeSingle As Double, propor As Double, properheight As Double, properwidth As Double
 
         ' A minimized window is skipped because its small size would round the font size to 0,
-        ' which the Font constructor rejects. The same happens for any height below 67 or width
-        ' below 92.
+        ' which the Font constructor rejects. So is any other size that rounds it to 0, a height
+        ' below 67 or a width below 92.
         If Form1.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
 
 
@@ -563,6 +563,7 @@ Module modFunctions
             ' 10.9375, and Int gives size 10. At 800 x 584 the size is 8.
             fsizeSingle = propor * 8.75
             fsize = Int(fsizeSingle)
+            If fsize < 1 Then Exit Sub
             FontInterfaceSizeActual = New Font(FontInterfaceSize.Name, fsize, FontInterfaceSize.Style)
             ' The new font is saved on every resize, and with FontSame the results grid font
             ' follows it.

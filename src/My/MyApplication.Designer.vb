@@ -13,6 +13,9 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
+            ' The data files are read by bare name, so the program works in its own folder
+            ' wherever it is started from.
+            Global.System.IO.Directory.SetCurrentDirectory(Global.System.Windows.Forms.Application.StartupPath)
             Me.MainForm = Global.DestinationFinder.Form1
         End Sub
     End Class

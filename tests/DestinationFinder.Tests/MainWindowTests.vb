@@ -55,6 +55,29 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub NumericHeadingsCrossNorthAndAimAtTheProjectedPoint()
+        ' From KLAX, KBUR lies at 9°, KVNY at 346° and CYVR at 348°; EQTG is 60 nm due east of
+        ' EQST on the equator.
+        Dim KSMO As String = FSXData.Split(CChar(vbLf))(1)
+        Dim F As Form1 = StartWithFSX(Sub() File.AppendAllText("FSXDATA.CSV",
+            KSMO.Replace("KSMO", "KBUR").Replace("34.0158,-118.4513", "34.2007,-118.3585") & vbLf &
+            KSMO.Replace("KSMO", "EQST").Replace("34.0158,-118.4513", "0,30") & vbLf &
+            KSMO.Replace("KSMO", "EQTG").Replace("34.0158,-118.4513", "0,31") & vbLf))
+        F.ComboBox4.Text = "KLAX"
+        For Each Heading As String In {"5", "355"}
+            F.TextBox4.Text = Heading
+            Answering(Sub() F.Button1.PerformClick())
+            Assert.Equal(New List(Of String) From {"KBUR", "KVNY", "CYVR"}, GridColumn(2))
+        Next
+        F.ComboBox4.Text = "EQST"
+        F.TextBox4.Text = "90"
+        F.TextBox3.Text = "60"
+        Answering(Sub() F.Button1.PerformClick())
+        Assert.Equal("EQTG", GridColumn(2)(0))
+        Assert.Equal("0", GridColumn(1)(0))
+    End Sub
+
+    <Fact>
     Public Sub MistakesShowTheMessageAndNoGrid()
         Dim F As Form1 = StartWithFSX()
         Dim Texts = Answering(Sub() F.Button1.PerformClick())
