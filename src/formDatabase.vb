@@ -58,6 +58,11 @@ Public Class formDatabase
         Button2.Show()
         Label1.Text = ""
         TableLayoutPanel2.Hide()
+        ' A job that failed says why, and the data it did not make is not reloaded.
+        If e.Error IsNot Nothing Then
+            MsgBox("The job could not be completed:" & vbNewLine & vbNewLine & e.Error.Message)
+            Exit Sub
+        End If
         ' Reloads data for the sim selected on the main form, which need not be the sim just
         ' processed.
         If Form1.RadioButton8.Checked = True Then
@@ -451,7 +456,7 @@ Public Class formDatabase
                             DataArray(i, 13) = DataArray(i - k2, 13)
                         End If
                         Exit For
-                    ElseIf i < DataArray.GetUpperBound(0) - (k2 + 1) AndAlso DataArray(i, 0) = DataArray(i + k2, 0) AndAlso DataArray(i, 9) = DataArray(i + k2, 9) Then
+                    ElseIf i <= DataArray.GetUpperBound(0) - k2 AndAlso DataArray(i, 0) = DataArray(i + k2, 0) AndAlso DataArray(i, 9) = DataArray(i + k2, 9) Then
                         If DataArray(i, 1) = Nothing Then
                             DataArray(i, 1) = DataArray(i + k2, 1)
                         End If

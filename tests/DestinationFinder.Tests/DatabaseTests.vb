@@ -62,6 +62,12 @@ Public Class DatabaseTests
         ' The main window now searches the new data.
         Assert.Equal(2, DataArray.GetUpperBound(0))
         Assert.Equal("North Island NAS", F.FindAirport("KNZY"))
+        ' A runway line that can't be read: the reason shows, and the data files stay as they were.
+        File.WriteAllText(Path.Combine(Folder, "R5.CSV"), "KLAX,0061,,,abc,69,10285,,,12,33.94,-118.41,,," & vbCrLf)
+        Texts = RunAndWait(Creator.Button10)
+        Assert.Single(Texts)
+        Assert.StartsWith("The job could not be completed", Texts(0))
+        Assert.Equal(3, File.ReadAllLines("FSXDATA.CSV").Length)
     End Sub
 
     <Fact>
