@@ -53,6 +53,9 @@ Public Class LookupTests
         Lookup.ToolStripMenuItem2.PerformClick()
         Lookup.ContextMenuStrip1.Close()
         Assert.Equal("KSMO", F.ComboBox5.Text)
+        ' Deselecting the only selected row leaves its details shown.
+        Lookup.DataGridView1.ClearSelection()
+        Assert.Contains("Santa Monica Muni", Lookup.RichTextBox1.Text)
     End Sub
 
     <Fact>
