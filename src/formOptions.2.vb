@@ -125,8 +125,9 @@ TextBox14.Text = Nothing Or TextBox15.Text = Nothing Or TextBox16.Text = Nothing
             End If
 
             'First, check that the "Time per NM >50%" box is equal to a whole number.
+            ' These boxes are saved as Short, so a number outside -32768 to 32767 is refused here.
             Try
-                Dim NumCheck As Integer = CInt(TextBox11.Text)
+                Dim NumCheck As Short = CShort(TextBox11.Text)
             Catch ex As Exception
                 MsgBox("Use a whole number for the value in the second box.")
                 Return False
@@ -134,7 +135,7 @@ TextBox14.Text = Nothing Or TextBox15.Text = Nothing Or TextBox16.Text = Nothing
 
             'Then, check that the "Time per NM 50%-10%" box is equal to a whole number.
             Try
-                Dim NumCheck As Integer = CInt(TextBox13.Text)
+                Dim NumCheck As Short = CShort(TextBox13.Text)
             Catch ex As Exception
                 MsgBox("Use a whole number for the value in the fourth box.")
                 Return False
@@ -142,7 +143,7 @@ TextBox14.Text = Nothing Or TextBox15.Text = Nothing Or TextBox16.Text = Nothing
 
             'Then, check that the "Time per NM<10%" box is equal to a whole number.
             Try
-                Dim NumCheck As Integer = CInt(TextBox15.Text)
+                Dim NumCheck As Short = CShort(TextBox15.Text)
             Catch ex As Exception
                 MsgBox("Use a whole number for the value in the sixth box.")
                 Return False
@@ -162,8 +163,8 @@ TextBox14.Text = Nothing Or TextBox15.Text = Nothing Or TextBox16.Text = Nothing
                 Return False
             End If
 
-            'Next, check that the sixth box is not equal to zero.
-            If CInt(TextBox15.Text) = 0 Then
+            'Next, check that the sixth box is above zero.
+            If CInt(TextBox15.Text) <= 0 Then
                 ' With the two checks above, all three values must be at least 1. The smallest set
                 ' that passes is 3, 2, 1.
                 MsgBox("The value in the sixth box must be greater than zero.")

@@ -86,6 +86,13 @@ Public Class OptionsTests
         ' Leaving the page is refused too.
         Answering(Sub() Options.TreeView1.SelectedNode = Options.TreeView1.Nodes(0))
         Assert.Equal(4, Options.CurrentSelection)
+        ' A busy boundary beyond what its setting holds is refused the same way.
+        Options.TextBox6.Text = "5000"
+        OpenPage(F, "7")
+        Options.TextBox11.Text = "40000"
+        Texts = Answering(Sub() Options.Button1.PerformClick())
+        Assert.Equal(New List(Of String) From {"Use a whole number for the value in the second box."}, Texts)
+        Assert.Equal(7, Options.CurrentSelection)
     End Sub
 
     <Fact>
