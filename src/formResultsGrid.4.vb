@@ -107,7 +107,7 @@ Partial Public Class formResultsGrid
             End If
             Dim temp As String
             ' Unlike the normal branch, this text begins with two blank lines.
-            temp = vbCrLf & vbCrLf & "From " & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & " to " & DataArray(AlternateAirportIndex, 0) & " (" & DataArray(AlternateAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(rt, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(rt, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(rt, 14)) & "°" & vbCrLf
+            temp = vbCrLf & vbCrLf & "From " & DataArray(AlternateAirportIndex, 0) & " (" & DataArray(AlternateAirportIndex, 4) & ")" & " to " & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(rt, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(rt, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(rt, 14)) & "°" & vbCrLf
             If ResultsSortedFull(rt, 15) <> Nothing Then
                 temp = temp & "Estimated Time Enroute = " & ResultsSortedFull(rt, 15) & vbCrLf
             End If

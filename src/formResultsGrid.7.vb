@@ -77,11 +77,11 @@ Partial Class formResultsGrid
         If My.Settings.ResultsGridHideEmptyColumns = True Then
             'column 1
             ColumnEmpty = True
-            For MyIndex1 = 0 To ResultsSortedFull.GetUpperBound(0)
+            For MyIndex1 = 0 To ResultsSortedFullBackup.GetUpperBound(0)
                 ' A column counts as empty only when every result holds "–" in the matching data
                 ' column. Grid column 1 is checked against data column 8, grid column 12 against
                 ' data column 15, and grid column 9 against data column 2.
-                If ResultsSortedFull(MyIndex1, 8) <> "–" Then
+                If ResultsSortedFullBackup(MyIndex1, 8) <> "–" Then
                     ColumnEmpty = False
                     Exit For
                 Else
@@ -96,8 +96,8 @@ Partial Class formResultsGrid
             End If
             'column 12
             ColumnEmpty = True
-            For MyIndex1 = 0 To ResultsSortedFull.GetUpperBound(0)
-                If ResultsSortedFull(MyIndex1, 15) <> "–" Then
+            For MyIndex1 = 0 To ResultsSortedFullBackup.GetUpperBound(0)
+                If ResultsSortedFullBackup(MyIndex1, 15) <> "–" Then
                     ColumnEmpty = False
                     Exit For
                 Else
@@ -110,8 +110,8 @@ Partial Class formResultsGrid
             End If
             'column 9
             ColumnEmpty = True
-            For MyIndex1 = 0 To ResultsSortedFull.GetUpperBound(0)
-                If ResultsSortedFull(MyIndex1, 2) <> "–" Then
+            For MyIndex1 = 0 To ResultsSortedFullBackup.GetUpperBound(0)
+                If ResultsSortedFullBackup(MyIndex1, 2) <> "–" Then
                     ColumnEmpty = False
                     Exit For
                 Else
