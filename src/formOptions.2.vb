@@ -653,11 +653,11 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
         TextBox31.Text = My.Settings.FS2002Path
 
         ' The start-up scenarios are the titles of the main window's saved scenarios.
-        For x As Integer = 0 To NoOfAircraft
-            ComboBox1.Items.Add(AircraftArray(x, 0))
+        For x As Integer = 0 To NoOfScenarios
+            ComboBox1.Items.Add(ScenarioArray(x, 0))
         Next
         ComboBox1.SelectedIndex = ComboBox1.FindStringExact(My.Settings.StartSituation)
-        RadioButton3.Enabled = (NoOfAircraft > -1)
+        RadioButton3.Enabled = (NoOfScenarios > -1)
         RadioButton1.Checked = (My.Settings.StartCriteria = 1)
         RadioButton2.Checked = (My.Settings.StartCriteria = 2)
         RadioButton3.Checked = (My.Settings.StartCriteria = 3)

@@ -1,13 +1,13 @@
 Option Strict On
 Module modVariables
     Public FormIsLoaded As Boolean = False
-    Public NoOfAircraft As Short
-    Public AircraftToBeEdited As Short
+    Public NoOfScenarios As Short
+    Public ScenarioToBeEdited As Short
 
 
     Public Field As Short = 37 'Maximum field no. in the Data Array - starts at 0. "AppraochHeading is no. 37
     Public Fields As Short = 13 'Number of gridview columns
-    Public SituationFields As Short = 56 'number of situational fields in the Aircraft Array
+    Public SituationFields As Short = 56 'number of situational fields in the scenario array
 
     ''' <summary>
     ''' Declared after Field, so Field's value of 37 sets the upper bound here: columns 0 to 37, 38
@@ -18,7 +18,7 @@ Module modVariables
     ''' SituationFields works the same way: 57 columns, 0 to 56. Row 0 is the only row until the
     ''' array is redimensioned, and ReDim Preserve can only change the last dimension.
     ''' </summary>
-    Public AircraftArray(0, SituationFields) As String
+    Public ScenarioArray(0, SituationFields) As String
 
     Public AirportsArray(0, 5) As String
     Public NoOfAirports As Integer = 0
@@ -137,11 +137,11 @@ Module modVariables
 
     Public Position As Boolean 'Needed for CheckAirports procedure call - I need to kow whether we have been here before
 
-    Public StartAirport As String 'Needed to pass the airport name to the aircraft form opener - no other way as 
-    Public StartAirportIndex As Integer 'Needed to find the Start Airpirt info in AirportsArray
-    Public Alternate As String 'Needed to pass the airport name to the aircraft form opener - no other way as 
-    Public AlternateAirportIndex As Integer 'Needed to pass the airport info array index to the aircraft form opener - no other way as, see line above
-    Public EndAirportIndex As Integer 'Needed to save the Primary Target or End Airport ind ex number
+    Public StartAirport As String
+    Public StartAirportIndex As Integer 'Needed to find the Start Airport info in DataArray
+    Public Alternate As String
+    Public AlternateAirportIndex As Integer 'Needed to find the Alternate airport info in DataArray
+    Public EndAirportIndex As Integer 'Needed to save the Primary Target or End Airport index number
 
     Public Mission As Boolean
 

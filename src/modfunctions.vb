@@ -2,7 +2,7 @@ Option Compare Text
 
 ''' <summary>
 ''' Option Compare Text makes StrComp, "=" and "&lt;&gt;" on strings in this file ignore case.
-''' AircraftArray holds one scenario per row, and NoOfAircraft is the last row index, -1 when there
+''' ScenarioArray holds one scenario per row, and NoOfScenarios is the last row index, -1 when there
 ''' are none.
 ''' </summary>
 Module modFunctions
@@ -21,10 +21,10 @@ Module modFunctions
         myStreamReader.Close()
         ' The record count comes from the line count, SituationFields lines a record. "/" yields a
         ' Double that is rounded into a Short. An empty file gives -1, which means no scenarios.
-        y = (x / SituationFields) - 1 'this uses the no. of rows and columns to work out how many articles there are and from there
-        'the level to which the Articles array must be redimensioned
-        NoOfAircraft = y
-        ReDim AircraftArray(y, SituationFields)
+        y = (x / SituationFields) - 1 'this uses the no. of rows and columns to work out how many scenarios there are and from there
+        'the level to which the scenario array must be redimensioned
+        NoOfScenarios = y
+        ReDim ScenarioArray(y, SituationFields)
         x = 0 'Defines the row to be Read into
         y = 0 'Defines the column to be read into
         myStreamReader = New System.IO.StreamReader("SAVEDDATA.TXT")
@@ -36,142 +36,140 @@ Module modFunctions
             ' Only the first "=" splits key from value, so any later "=" stays in the value, and a
             ' line with no "=" is taken whole. Example: "Distance=250" gives z = 9 and Mid(s, 10,
             ' 3) = "250".
-            AircraftArray(x, y) = Mid(mystring, z + 1, TotalLength - z) 'works out the string to be entered into the array
+            ScenarioArray(x, y) = Mid(mystring, z + 1, TotalLength - z) 'works out the string to be entered into the array
             y = y + 1 'moves up one field as every line read in is a field
             ' Each row takes SituationFields lines, so column SituationFields is never read from
             ' the file.
-            If y > SituationFields - 1 Then x = x + 1 : y = 0 'when all fields are filled move up a row in the Articles array
+            If y > SituationFields - 1 Then x = x + 1 : y = 0 'when all fields are filled move up a row in the scenario array
         Loop
         myStreamReader.Close()
     End Function
 
     Public Function PopulateComboBox()
         Dim c As Short
-        'this puts the articles titles into the ComboBox
+        'this puts the scenario titles into the ComboBox
         Form1.ComboBox3.Items.Clear()
-        For c = 0 To NoOfAircraft
-            Form1.ComboBox3.Items.Add(AircraftArray(c, 0))
+        For c = 0 To NoOfScenarios
+            Form1.ComboBox3.Items.Add(ScenarioArray(c, 0))
         Next
     End Function
 
-    Public Function IncreaseAircraftArraySize()
-        Dim SAAux(,) As String, x As Short, y As Short
-        ReDim SAAux(NoOfAircraft, SituationFields)
-        ' This makes SAAux refer to the current array, so the ReDim below leaves the old rows
-        ' reachable through SAAux for copying. It also works from empty: -1 becomes 0 and nothing
+    Public Function IncreaseScenarioArraySize()
+        Dim ScenarioAux(,) As String, x As Short, y As Short
+        ReDim ScenarioAux(NoOfScenarios, SituationFields)
+        ' This makes ScenarioAux refer to the current array, so the ReDim below leaves the old rows
+        ' reachable through ScenarioAux for copying. It also works from empty: -1 becomes 0 and nothing
         ' is copied.
-        SAAux = AircraftArray
-        NoOfAircraft = NoOfAircraft + 1 'increase the array by one
-        ReDim AircraftArray(NoOfAircraft, SituationFields)
-        'the next section repopulates the Articles array with the data that has been duplicated into the AAux array
-        For x = 0 To NoOfAircraft - 1
+        ScenarioAux = ScenarioArray
+        NoOfScenarios = NoOfScenarios + 1 'increase the array by one
+        ReDim ScenarioArray(NoOfScenarios, SituationFields)
+        'the next section repopulates the scenario array with the data that has been duplicated into the ScenarioAux array
+        For x = 0 To NoOfScenarios - 1
             For y = 0 To SituationFields
-                AircraftArray(x, y) = SAAux(x, y)
+                ScenarioArray(x, y) = ScenarioAux(x, y)
             Next
         Next
     End Function
 
-    Public Function SortAircraftArray()
-        'V1.6.1
-        'SAAux Array containing the sorted results
-        Dim SAAux(,) As String, c, d As String, x, y, t As Short, b As Short
-        ReDim SAAux(NoOfAircraft, SituationFields)
+    Public Function SortScenarioArray()
+        'ScenarioAux Array containing the sorted results
+        Dim ScenarioAux(,) As String, c, d As String, x, y, t As Short, b As Short
+        ReDim ScenarioAux(NoOfScenarios, SituationFields)
         d = ""
         c = ""
-        For x = 0 To NoOfAircraft
+        For x = 0 To NoOfScenarios
             ' c ends as the largest title, so every pass below starts from an upper bound.
-            If StrComp(AircraftArray(x, 0), c) = 1 Then c = AircraftArray(x, 0)
+            If StrComp(ScenarioArray(x, 0), c) = 1 Then c = ScenarioArray(x, 0)
         Next
-        For x = 0 To NoOfAircraft
+        For x = 0 To NoOfScenarios
             d = c
-            For y = 0 To NoOfAircraft
+            For y = 0 To NoOfScenarios
                 ' Picks the smallest remaining title, and with equal titles the later row wins.
                 ' Rows already taken are set to Nothing and skipped. Rows with an empty title are
                 ' skipped the same way, so every row needs a non-empty title to be placed.
-                If AircraftArray(y, 0) <> Nothing And (StrComp(AircraftArray(y, 0), d) = -1 Or StrComp(AircraftArray(y, 0), d) = 0) Then
-                    d = AircraftArray(y, 0)
+                If ScenarioArray(y, 0) <> Nothing And (StrComp(ScenarioArray(y, 0), d) = -1 Or StrComp(ScenarioArray(y, 0), d) = 0) Then
+                    d = ScenarioArray(y, 0)
                     t = y
                 End If
             Next
             ' The loop runs to SituationFields so the default flag moves with its row, and
             ' FindDefault still finds it after sorting.
             For b = 0 To SituationFields
-                SAAux(x, b) = AircraftArray(t, b)  'put the results for the current record into the adequate record for the displayed values
-                AircraftArray(t, b) = Nothing
+                ScenarioAux(x, b) = ScenarioArray(t, b)  'put the results for the current record into the adequate record for the displayed values
+                ScenarioArray(t, b) = Nothing
             Next
         Next
-        AircraftArray = SAAux
+        ScenarioArray = ScenarioAux
     End Function
 
     Public Function SaveData()
-        'original procedure copied from Expenditure 
         Dim WriteString As String, v As Short
-        ' NoOfAircraft -1 means no scenarios, and the file is removed instead of written empty.
-        If NoOfAircraft <> -1 Then
+        ' NoOfScenarios -1 means no scenarios, and the file is removed instead of written empty.
+        If NoOfScenarios <> -1 Then
             Dim myStreamWriter As System.IO.StreamWriter
             ' CreateText replaces any existing file.
             myStreamWriter = System.IO.File.CreateText("SAVEDDATA.TXT")
-            For v = 0 To NoOfAircraft
+            For v = 0 To NoOfScenarios
                 ' ReadDataIntoVariables ignores these key names and fills columns by line
                 ' position, so this line order must match the column numbers. A value holding a
                 ' line break would shift every later field on reload.
                 WriteString = _
-                "ScenarioTitle=" + AircraftArray(v, 0) + vbCrLf + _
-                "StartAirportID=" + AircraftArray(v, 1) + vbCrLf + _
-                "DestinationAirportID=" + AircraftArray(v, 2) + vbCrLf + _
-                "StartAirportName=" + AircraftArray(v, 3) + vbCrLf + _
-                "DestinationAirportName=" + AircraftArray(v, 4) + vbCrLf + _
-                "Distance=" + AircraftArray(v, 5) + vbCrLf + _
-                "MinDistance=" + AircraftArray(v, 6) + vbCrLf + _
-                "MaxDistance=" + AircraftArray(v, 7) + vbCrLf + _
-                "Heading=" + AircraftArray(v, 8) + vbCrLf + _
-                "MinHeading=" + AircraftArray(v, 9) + vbCrLf + _
-                "MaxHeading=" + AircraftArray(v, 10) + vbCrLf + _
-                "MinRunwayLength=" + AircraftArray(v, 11) + vbCrLf + _
-                "MaxRunwayLength=" + AircraftArray(v, 12) + vbCrLf + _
-                "MaxElevation=" + AircraftArray(v, 13) + vbCrLf + _
-                "MinElevation=" + AircraftArray(v, 14) + vbCrLf + _
-                "HasILS=" + AircraftArray(v, 15) + vbCrLf + _
-                "Civil=" + AircraftArray(v, 16) + vbCrLf + _
-                "Military=" + AircraftArray(v, 17) + vbCrLf + _
-                "CivilOrMilitary=" + AircraftArray(v, 18) + vbCrLf + _
-                "Hard=" + AircraftArray(v, 19) + vbCrLf + _
-                "Soft=" + AircraftArray(v, 20) + vbCrLf + _
-                "HardOrSoft=" + AircraftArray(v, 21) + vbCrLf + _
-                "Tower=" + AircraftArray(v, 22) + vbCrLf + _
-                "NoTower=" + AircraftArray(v, 23) + vbCrLf + _
-                "TowerOrNoTower=" + AircraftArray(v, 24) + vbCrLf + _
-                "AtLeastOneRunwayOpenForLanding=" + AircraftArray(v, 25) + vbCrLf + _
-                "AtLeastOneRunwayOpenForTakeoff=" + AircraftArray(v, 26) + vbCrLf + _
-                "MustHaveAny=" + AircraftArray(v, 27) + vbCrLf + _
-                "MustHaveAnyRampGA=" + AircraftArray(v, 28) + vbCrLf + _
-                "MustHaveRampGASmall=" + AircraftArray(v, 29) + vbCrLf + _
-                "MustHaveRampGAMedium=" + AircraftArray(v, 30) + vbCrLf + _
-                "MustHaveRampGALarge=" + AircraftArray(v, 31) + vbCrLf + _
-                "MustHaveRampCargo=" + AircraftArray(v, 32) + vbCrLf + _
-                "MustHaveRampMilitaryCargo=" + AircraftArray(v, 33) + vbCrLf + _
-                "MustHaveRampMilitaryCombat=" + AircraftArray(v, 34) + vbCrLf + _
-                "MustHaveGateSmall=" + AircraftArray(v, 35) + vbCrLf + _
-                "MustHaveGateMedium=" + AircraftArray(v, 36) + vbCrLf + _
-                "MustHaveGateHeavy=" + AircraftArray(v, 37) + vbCrLf + _
-                "MustHaveAnyGate=" + AircraftArray(v, 38) + vbCrLf + _
-                "MustNotHaveRampGASmall=" + AircraftArray(v, 39) + vbCrLf + _
-                "MustNotHaveRampGAMedium=" + AircraftArray(v, 40) + vbCrLf + _
-                "MustNotHaveRampGALarge=" + AircraftArray(v, 41) + vbCrLf + _
-                "MustNotHaveRampCargo=" + AircraftArray(v, 42) + vbCrLf + _
-                "MustNotHaveRampMilitaryCargo=" + AircraftArray(v, 43) + vbCrLf + _
-                "MustNotHaveRampMilitaryCombat=" + AircraftArray(v, 44) + vbCrLf + _
-                "MustNotHaveGateSmall=" + AircraftArray(v, 45) + vbCrLf + _
-                "MustNotHaveGateMedium=" + AircraftArray(v, 46) + vbCrLf + _
-                "MustNotHaveGateHeavy=" + AircraftArray(v, 47) + vbCrLf + _
-                "Country=" + AircraftArray(v, 48) + vbCrLf + _
-                "StateProvince=" + AircraftArray(v, 49) + vbCrLf + _
-                "CruiseSpeed=" + AircraftArray(v, 50) + vbCrLf + _
-                "ExtraTime=" + AircraftArray(v, 51) + vbCrLf + _
-                "MaxNoOfResults=" + AircraftArray(v, 52) + vbCrLf + _
-                "SimFSX=" + AircraftArray(v, 53) + vbCrLf + _
-                "SimFS9=" + AircraftArray(v, 54) + vbCrLf + _
-                "SimFS2002=" + AircraftArray(v, 55) + vbCrLf
+                "ScenarioTitle=" + ScenarioArray(v, 0) + vbCrLf + _
+                "StartAirportID=" + ScenarioArray(v, 1) + vbCrLf + _
+                "DestinationAirportID=" + ScenarioArray(v, 2) + vbCrLf + _
+                "StartAirportName=" + ScenarioArray(v, 3) + vbCrLf + _
+                "DestinationAirportName=" + ScenarioArray(v, 4) + vbCrLf + _
+                "Distance=" + ScenarioArray(v, 5) + vbCrLf + _
+                "MinDistance=" + ScenarioArray(v, 6) + vbCrLf + _
+                "MaxDistance=" + ScenarioArray(v, 7) + vbCrLf + _
+                "Heading=" + ScenarioArray(v, 8) + vbCrLf + _
+                "MinHeading=" + ScenarioArray(v, 9) + vbCrLf + _
+                "MaxHeading=" + ScenarioArray(v, 10) + vbCrLf + _
+                "MinRunwayLength=" + ScenarioArray(v, 11) + vbCrLf + _
+                "MaxRunwayLength=" + ScenarioArray(v, 12) + vbCrLf + _
+                "MaxElevation=" + ScenarioArray(v, 13) + vbCrLf + _
+                "MinElevation=" + ScenarioArray(v, 14) + vbCrLf + _
+                "HasILS=" + ScenarioArray(v, 15) + vbCrLf + _
+                "Civil=" + ScenarioArray(v, 16) + vbCrLf + _
+                "Military=" + ScenarioArray(v, 17) + vbCrLf + _
+                "CivilOrMilitary=" + ScenarioArray(v, 18) + vbCrLf + _
+                "Hard=" + ScenarioArray(v, 19) + vbCrLf + _
+                "Soft=" + ScenarioArray(v, 20) + vbCrLf + _
+                "HardOrSoft=" + ScenarioArray(v, 21) + vbCrLf + _
+                "Tower=" + ScenarioArray(v, 22) + vbCrLf + _
+                "NoTower=" + ScenarioArray(v, 23) + vbCrLf + _
+                "TowerOrNoTower=" + ScenarioArray(v, 24) + vbCrLf + _
+                "AtLeastOneRunwayOpenForLanding=" + ScenarioArray(v, 25) + vbCrLf + _
+                "AtLeastOneRunwayOpenForTakeoff=" + ScenarioArray(v, 26) + vbCrLf + _
+                "MustHaveAny=" + ScenarioArray(v, 27) + vbCrLf + _
+                "MustHaveAnyRampGA=" + ScenarioArray(v, 28) + vbCrLf + _
+                "MustHaveRampGASmall=" + ScenarioArray(v, 29) + vbCrLf + _
+                "MustHaveRampGAMedium=" + ScenarioArray(v, 30) + vbCrLf + _
+                "MustHaveRampGALarge=" + ScenarioArray(v, 31) + vbCrLf + _
+                "MustHaveRampCargo=" + ScenarioArray(v, 32) + vbCrLf + _
+                "MustHaveRampMilitaryCargo=" + ScenarioArray(v, 33) + vbCrLf + _
+                "MustHaveRampMilitaryCombat=" + ScenarioArray(v, 34) + vbCrLf + _
+                "MustHaveGateSmall=" + ScenarioArray(v, 35) + vbCrLf + _
+                "MustHaveGateMedium=" + ScenarioArray(v, 36) + vbCrLf + _
+                "MustHaveGateHeavy=" + ScenarioArray(v, 37) + vbCrLf + _
+                "MustHaveAnyGate=" + ScenarioArray(v, 38) + vbCrLf + _
+                "MustNotHaveRampGASmall=" + ScenarioArray(v, 39) + vbCrLf + _
+                "MustNotHaveRampGAMedium=" + ScenarioArray(v, 40) + vbCrLf + _
+                "MustNotHaveRampGALarge=" + ScenarioArray(v, 41) + vbCrLf + _
+                "MustNotHaveRampCargo=" + ScenarioArray(v, 42) + vbCrLf + _
+                "MustNotHaveRampMilitaryCargo=" + ScenarioArray(v, 43) + vbCrLf + _
+                "MustNotHaveRampMilitaryCombat=" + ScenarioArray(v, 44) + vbCrLf + _
+                "MustNotHaveGateSmall=" + ScenarioArray(v, 45) + vbCrLf + _
+                "MustNotHaveGateMedium=" + ScenarioArray(v, 46) + vbCrLf + _
+                "MustNotHaveGateHeavy=" + ScenarioArray(v, 47) + vbCrLf + _
+                "Country=" + ScenarioArray(v, 48) + vbCrLf + _
+                "StateProvince=" + ScenarioArray(v, 49) + vbCrLf + _
+                "CruiseSpeed=" + ScenarioArray(v, 50) + vbCrLf + _
+                "ExtraTime=" + ScenarioArray(v, 51) + vbCrLf + _
+                "MaxNoOfResults=" + ScenarioArray(v, 52) + vbCrLf + _
+                "SimFSX=" + ScenarioArray(v, 53) + vbCrLf + _
+                "SimFS9=" + ScenarioArray(v, 54) + vbCrLf + _
+                "SimFS2002=" + ScenarioArray(v, 55) + vbCrLf
 
                 myStreamWriter.Write(WriteString)
             Next
@@ -183,47 +181,47 @@ Module modFunctions
         End If
     End Function
 
-    Public Function ReduceAircraftArraySize()
-        'this deals with the removal of an entry from the Article Summary
-        Dim AAux(,) As Object, a, b, c As Short, g
-        ' Removes the row FindDefault returns. A flagged row must exist, since AAux has one row
-        ' fewer than AircraftArray. Example: with rows 0 to 2 and row 1 flagged, rows 0 and 2
+    Public Function ReduceScenarioArraySize()
+        'this deals with the removal of an entry from the scenario list
+        Dim ScenarioAux(,) As Object, a, b, c As Short, g
+        ' Removes the row FindDefault returns. A flagged row must exist, since ScenarioAux has one row
+        ' fewer than ScenarioArray. Example: with rows 0 to 2 and row 1 flagged, rows 0 and 2
         ' become rows 0 and 1.
-        ReDim AAux(NoOfAircraft - 1, SituationFields)
+        ReDim ScenarioAux(NoOfScenarios - 1, SituationFields)
         c = 0
         g = FindDefault()
-        For a = 0 To NoOfAircraft
+        For a = 0 To NoOfScenarios
             If a <> g Then
                 For b = 0 To SituationFields
-                    AAux(c, b) = AircraftArray(a, b)
+                    ScenarioAux(c, b) = ScenarioArray(a, b)
                 Next
                 c = c + 1
             End If
         Next
         ' The removed row was the flagged one, so with SetDefault's single flag no row is flagged
-        ' afterwards. Removing the only row leaves NoOfAircraft at -1.
-        NoOfAircraft = NoOfAircraft - 1
-        ReDim AircraftArray(NoOfAircraft, SituationFields)
-        'the next section transfers back the main Articles array from the Aux Array not including the Artice deleted
-        For a = 0 To NoOfAircraft
+        ' afterwards. Removing the only row leaves NoOfScenarios at -1.
+        NoOfScenarios = NoOfScenarios - 1
+        ReDim ScenarioArray(NoOfScenarios, SituationFields)
+        'the next section transfers back the main scenario array from the Aux Array not including the scenario deleted
+        For a = 0 To NoOfScenarios
             For b = 0 To SituationFields
-                AircraftArray(a, b) = AAux(a, b)
+                ScenarioArray(a, b) = ScenarioAux(a, b)
             Next
         Next
     End Function
 
     ''' <summary>
-    ''' Column SituationFields holds the default flag. Exactly one row gets True, or none when x2 is
+    ''' Column SituationFields holds the default flag. Exactly one row gets True, or none when DefaultRow is
     ''' out of range.
     ''' </summary>
-    Public Function SetDefault(ByVal x2 As Short)
-        'this procedure sets the specified article to default
+    Public Function SetDefault(ByVal DefaultRow As Short)
+        'this procedure sets the specified scenario to default
         Dim x As Short
-        For x = 0 To NoOfAircraft
-            If x <> x2 Then
-                AircraftArray(x, SituationFields) = False 'set to not default
+        For x = 0 To NoOfScenarios
+            If x <> DefaultRow Then
+                ScenarioArray(x, SituationFields) = False 'set to not default
             Else
-                AircraftArray(x, SituationFields) = True 'set to default
+                ScenarioArray(x, SituationFields) = True 'set to default
             End If
         Next
     End Function
@@ -232,10 +230,10 @@ Module modFunctions
     ''' Returns the last flagged row, or -1 when none is flagged.
     ''' </summary>
     Public Function FindDefault()
-        'this function is supposed to find the default item in the articles array and pass the row where this default item is found
+        'this function is supposed to find the default item in the scenario array and pass the row where this default item is found
         Dim x As Short, y As Short = -1
-        For x = 0 To NoOfAircraft
-            If CBool(AircraftArray(x, SituationFields)) = True Then y = x
+        For x = 0 To NoOfScenarios
+            If CBool(ScenarioArray(x, SituationFields)) = True Then y = x
         Next
         FindDefault = y
     End Function
@@ -251,7 +249,7 @@ Module modFunctions
     End Function
 
     Public Sub EnableButtons()
-        If NoOfAircraft > -1 Then
+        If NoOfScenarios > -1 Then
             Form1.Button19.Enabled = True
             My.Settings.UserCriteriaDefined = True
         Else
@@ -266,169 +264,168 @@ Module modFunctions
         Position = False
         ' The column order here mirrors SavedScenario and SaveData. A flagged row must exist,
         ' since y = -1 is out of range.
-        Form1.ComboBox4.Text = AircraftArray(y, 1)
-        Form1.ComboBox5.Text = AircraftArray(y, 2)
-        Form1.Label8.Text = AircraftArray(y, 3)
-        Form1.Label23.Text = AircraftArray(y, 4)
-        Form1.TextBox3.Text = AircraftArray(y, 5)
-        Form1.TextBox6.Text = AircraftArray(y, 6)
-        Form1.TextBox8.Text = AircraftArray(y, 7)
-        Form1.TextBox4.Text = AircraftArray(y, 8)
-        Form1.TextBox9.Text = AircraftArray(y, 9)
-        Form1.TextBox10.Text = AircraftArray(y, 10)
-        Form1.TextBox1.Text = AircraftArray(y, 11)
-        Form1.TextBox2.Text = AircraftArray(y, 12)
-        Form1.TextBox5.Text = AircraftArray(y, 13)
-        Form1.TextBox7.Text = AircraftArray(y, 14)
-        Form1.CheckBox1.Checked = CBool(AircraftArray(y, 15))
-        Form1.RadioButton5.Checked = CBool(AircraftArray(y, 16))
-        Form1.RadioButton6.Checked = CBool(AircraftArray(y, 17))
-        Form1.RadioButton7.Checked = CBool(AircraftArray(y, 18))
-        Form1.RadioButton1.Checked = CBool(AircraftArray(y, 19))
-        Form1.RadioButton2.Checked = CBool(AircraftArray(y, 20))
-        Form1.RadioButton3.Checked = CBool(AircraftArray(y, 21))
-        Form1.RadioButton10.Checked = CBool(AircraftArray(y, 22))
-        Form1.RadioButton11.Checked = CBool(AircraftArray(y, 23))
-        Form1.RadioButton12.Checked = CBool(AircraftArray(y, 24))
-        Form1.CheckBox25.Checked = CBool(AircraftArray(y, 25))
-        Form1.CheckBox26.Checked = CBool(AircraftArray(y, 26))
-        Form1.CheckBox13.Checked = CBool(AircraftArray(y, 27))
-        Form1.CheckBox2.Checked = CBool(AircraftArray(y, 28))
-        Form1.CheckBox3.Checked = CBool(AircraftArray(y, 29))
-        Form1.CheckBox4.Checked = CBool(AircraftArray(y, 30))
-        Form1.CheckBox5.Checked = CBool(AircraftArray(y, 31))
-        Form1.CheckBox6.Checked = CBool(AircraftArray(y, 32))
-        Form1.CheckBox7.Checked = CBool(AircraftArray(y, 33))
-        Form1.CheckBox8.Checked = CBool(AircraftArray(y, 34))
-        Form1.CheckBox9.Checked = CBool(AircraftArray(y, 35))
-        Form1.CheckBox10.Checked = CBool(AircraftArray(y, 36))
-        Form1.CheckBox11.Checked = CBool(AircraftArray(y, 37))
-        Form1.CheckBox12.Checked = CBool(AircraftArray(y, 38))
-        Form1.CheckBox14.Checked = CBool(AircraftArray(y, 39))
-        Form1.CheckBox15.Checked = CBool(AircraftArray(y, 40))
-        Form1.CheckBox16.Checked = CBool(AircraftArray(y, 41))
-        Form1.CheckBox17.Checked = CBool(AircraftArray(y, 42))
-        Form1.CheckBox18.Checked = CBool(AircraftArray(y, 43))
-        Form1.CheckBox19.Checked = CBool(AircraftArray(y, 44))
-        Form1.CheckBox20.Checked = CBool(AircraftArray(y, 45))
-        Form1.CheckBox21.Checked = CBool(AircraftArray(y, 46))
-        Form1.CheckBox22.Checked = CBool(AircraftArray(y, 47))
+        Form1.ComboBox4.Text = ScenarioArray(y, 1)
+        Form1.ComboBox5.Text = ScenarioArray(y, 2)
+        Form1.Label8.Text = ScenarioArray(y, 3)
+        Form1.Label23.Text = ScenarioArray(y, 4)
+        Form1.TextBox3.Text = ScenarioArray(y, 5)
+        Form1.TextBox6.Text = ScenarioArray(y, 6)
+        Form1.TextBox8.Text = ScenarioArray(y, 7)
+        Form1.TextBox4.Text = ScenarioArray(y, 8)
+        Form1.TextBox9.Text = ScenarioArray(y, 9)
+        Form1.TextBox10.Text = ScenarioArray(y, 10)
+        Form1.TextBox1.Text = ScenarioArray(y, 11)
+        Form1.TextBox2.Text = ScenarioArray(y, 12)
+        Form1.TextBox5.Text = ScenarioArray(y, 13)
+        Form1.TextBox7.Text = ScenarioArray(y, 14)
+        Form1.CheckBox1.Checked = CBool(ScenarioArray(y, 15))
+        Form1.RadioButton5.Checked = CBool(ScenarioArray(y, 16))
+        Form1.RadioButton6.Checked = CBool(ScenarioArray(y, 17))
+        Form1.RadioButton7.Checked = CBool(ScenarioArray(y, 18))
+        Form1.RadioButton1.Checked = CBool(ScenarioArray(y, 19))
+        Form1.RadioButton2.Checked = CBool(ScenarioArray(y, 20))
+        Form1.RadioButton3.Checked = CBool(ScenarioArray(y, 21))
+        Form1.RadioButton10.Checked = CBool(ScenarioArray(y, 22))
+        Form1.RadioButton11.Checked = CBool(ScenarioArray(y, 23))
+        Form1.RadioButton12.Checked = CBool(ScenarioArray(y, 24))
+        Form1.CheckBox25.Checked = CBool(ScenarioArray(y, 25))
+        Form1.CheckBox26.Checked = CBool(ScenarioArray(y, 26))
+        Form1.CheckBox13.Checked = CBool(ScenarioArray(y, 27))
+        Form1.CheckBox2.Checked = CBool(ScenarioArray(y, 28))
+        Form1.CheckBox3.Checked = CBool(ScenarioArray(y, 29))
+        Form1.CheckBox4.Checked = CBool(ScenarioArray(y, 30))
+        Form1.CheckBox5.Checked = CBool(ScenarioArray(y, 31))
+        Form1.CheckBox6.Checked = CBool(ScenarioArray(y, 32))
+        Form1.CheckBox7.Checked = CBool(ScenarioArray(y, 33))
+        Form1.CheckBox8.Checked = CBool(ScenarioArray(y, 34))
+        Form1.CheckBox9.Checked = CBool(ScenarioArray(y, 35))
+        Form1.CheckBox10.Checked = CBool(ScenarioArray(y, 36))
+        Form1.CheckBox11.Checked = CBool(ScenarioArray(y, 37))
+        Form1.CheckBox12.Checked = CBool(ScenarioArray(y, 38))
+        Form1.CheckBox14.Checked = CBool(ScenarioArray(y, 39))
+        Form1.CheckBox15.Checked = CBool(ScenarioArray(y, 40))
+        Form1.CheckBox16.Checked = CBool(ScenarioArray(y, 41))
+        Form1.CheckBox17.Checked = CBool(ScenarioArray(y, 42))
+        Form1.CheckBox18.Checked = CBool(ScenarioArray(y, 43))
+        Form1.CheckBox19.Checked = CBool(ScenarioArray(y, 44))
+        Form1.CheckBox20.Checked = CBool(ScenarioArray(y, 45))
+        Form1.CheckBox21.Checked = CBool(ScenarioArray(y, 46))
+        Form1.CheckBox22.Checked = CBool(ScenarioArray(y, 47))
         ' An empty value, or one missing from the list, selects item 0. SavedScenario stores item
         ' 0 as "", so the two map to each other.
-        If AircraftArray(y, 48) <> Nothing Then
-            If Form1.ComboBox1.FindStringExact(AircraftArray(y, 48)) > -1 Then
-                Form1.ComboBox1.SelectedIndex = Form1.ComboBox1.FindStringExact(AircraftArray(y, 48))
+        If ScenarioArray(y, 48) <> Nothing Then
+            If Form1.ComboBox1.FindStringExact(ScenarioArray(y, 48)) > -1 Then
+                Form1.ComboBox1.SelectedIndex = Form1.ComboBox1.FindStringExact(ScenarioArray(y, 48))
             Else
                 Form1.ComboBox1.SelectedIndex = 0
             End If
         Else
             Form1.ComboBox1.SelectedIndex = 0
         End If
-        If AircraftArray(y, 49) <> Nothing Then
-            If Form1.ComboBox2.FindStringExact(AircraftArray(y, 49)) > -1 Then
-                Form1.ComboBox2.SelectedIndex = Form1.ComboBox2.FindStringExact(AircraftArray(y, 49))
+        If ScenarioArray(y, 49) <> Nothing Then
+            If Form1.ComboBox2.FindStringExact(ScenarioArray(y, 49)) > -1 Then
+                Form1.ComboBox2.SelectedIndex = Form1.ComboBox2.FindStringExact(ScenarioArray(y, 49))
             Else
                 Form1.ComboBox2.SelectedIndex = 0
             End If
         Else
             Form1.ComboBox2.SelectedIndex = 0
         End If
-        Form1.TextBox11.Text = AircraftArray(y, 50)
-        Form1.TextBox12.Text = AircraftArray(y, 51)
+        Form1.TextBox11.Text = ScenarioArray(y, 50)
+        Form1.TextBox12.Text = ScenarioArray(y, 51)
         ' Column 52 is kept within the control's Minimum and Maximum, which a lower largest number
         ' of results (Options) may have moved below it.
-        Form1.NumericUpDown1.Value = Math.Max(Form1.NumericUpDown1.Minimum, Math.Min(Form1.NumericUpDown1.Maximum, CDec(AircraftArray(y, 52))))
+        Form1.NumericUpDown1.Value = Math.Max(Form1.NumericUpDown1.Minimum, Math.Min(Form1.NumericUpDown1.Maximum, CDec(ScenarioArray(y, 52))))
         ' A simulator's option is restored only when its data file exists. Otherwise the radio
         ' button keeps its current state.
         If System.IO.File.Exists("FSXDATA.CSV") = True Then
-            Form1.RadioButton9.Checked = CBool(AircraftArray(y, 53))
+            Form1.RadioButton9.Checked = CBool(ScenarioArray(y, 53))
         End If
         If System.IO.File.Exists("FS9DATA.CSV") = True Then
-            Form1.RadioButton8.Checked = CBool(AircraftArray(y, 54))
+            Form1.RadioButton8.Checked = CBool(ScenarioArray(y, 54))
         End If
         If System.IO.File.Exists("FS2002DATA.CSV") = True Then
-            Form1.RadioButton4.Checked = CBool(AircraftArray(y, 55))
+            Form1.RadioButton4.Checked = CBool(ScenarioArray(y, 55))
         End If
     End Sub
 
     Public Sub SavedScenario(ByVal CurrentText As String)
-        'V1.6.1
-        'this adds in the data in the personal database into the Aircraft Array ready to be preserved
+        'this adds in the data in the personal database into the scenario array ready to be preserved
         Dim x As Short
         ' -1 appends a new row. Any other value overwrites the flagged row, not the row numbered
-        ' by AircraftToBeEdited.
-        If AircraftToBeEdited = -1 Then
-            IncreaseAircraftArraySize()
-            x = NoOfAircraft
+        ' by ScenarioToBeEdited.
+        If ScenarioToBeEdited = -1 Then
+            IncreaseScenarioArraySize()
+            x = NoOfScenarios
         Else
             x = FindDefault()
         End If
-        AircraftArray(x, 0) = CurrentText
-        AircraftArray(x, 1) = Form1.ComboBox4.Text
-        AircraftArray(x, 2) = Form1.ComboBox5.Text
+        ScenarioArray(x, 0) = CurrentText
+        ScenarioArray(x, 1) = Form1.ComboBox4.Text
+        ScenarioArray(x, 2) = Form1.ComboBox5.Text
         ' Airport names are kept only when an ID is entered, so a cleared ID does not leave a
         ' stale name.
         If Form1.ComboBox4.Text = Nothing Then
-            AircraftArray(x, 3) = ""
+            ScenarioArray(x, 3) = ""
         Else
-            AircraftArray(x, 3) = Form1.Label8.Text
+            ScenarioArray(x, 3) = Form1.Label8.Text
         End If
         If Form1.ComboBox5.Text = Nothing Then
-            AircraftArray(x, 4) = ""
+            ScenarioArray(x, 4) = ""
         Else
-            AircraftArray(x, 4) = Form1.Label23.Text
+            ScenarioArray(x, 4) = Form1.Label23.Text
         End If
-        AircraftArray(x, 5) = Form1.TextBox3.Text
-        AircraftArray(x, 6) = Form1.TextBox6.Text
-        AircraftArray(x, 7) = Form1.TextBox8.Text
-        AircraftArray(x, 8) = Form1.TextBox4.Text
-        AircraftArray(x, 9) = Form1.TextBox9.Text
-        AircraftArray(x, 10) = Form1.TextBox10.Text
-        AircraftArray(x, 11) = Form1.TextBox1.Text
-        AircraftArray(x, 12) = Form1.TextBox2.Text
-        AircraftArray(x, 13) = Form1.TextBox5.Text
-        AircraftArray(x, 14) = Form1.TextBox7.Text
-        AircraftArray(x, 15) = Form1.CheckBox1.Checked
-        AircraftArray(x, 16) = Form1.RadioButton5.Checked
-        AircraftArray(x, 17) = Form1.RadioButton6.Checked
-        AircraftArray(x, 18) = Form1.RadioButton7.Checked
-        AircraftArray(x, 19) = Form1.RadioButton1.Checked
-        AircraftArray(x, 20) = Form1.RadioButton2.Checked
-        AircraftArray(x, 21) = Form1.RadioButton3.Checked
-        AircraftArray(x, 22) = Form1.RadioButton10.Checked
-        AircraftArray(x, 23) = Form1.RadioButton11.Checked
-        AircraftArray(x, 24) = Form1.RadioButton12.Checked
-        AircraftArray(x, 25) = Form1.CheckBox25.Checked
-        AircraftArray(x, 26) = Form1.CheckBox26.Checked
-        AircraftArray(x, 27) = Form1.CheckBox13.Checked
-        AircraftArray(x, 28) = Form1.CheckBox2.Checked
-        AircraftArray(x, 29) = Form1.CheckBox3.Checked
-        AircraftArray(x, 30) = Form1.CheckBox4.Checked
-        AircraftArray(x, 31) = Form1.CheckBox5.Checked
-        AircraftArray(x, 32) = Form1.CheckBox6.Checked
-        AircraftArray(x, 33) = Form1.CheckBox7.Checked
-        AircraftArray(x, 34) = Form1.CheckBox8.Checked
-        AircraftArray(x, 35) = Form1.CheckBox9.Checked
-        AircraftArray(x, 36) = Form1.CheckBox10.Checked
-        AircraftArray(x, 37) = Form1.CheckBox11.Checked
-        AircraftArray(x, 38) = Form1.CheckBox12.Checked
-        AircraftArray(x, 39) = Form1.CheckBox14.Checked
-        AircraftArray(x, 40) = Form1.CheckBox15.Checked
-        AircraftArray(x, 41) = Form1.CheckBox16.Checked
-        AircraftArray(x, 42) = Form1.CheckBox17.Checked
-        AircraftArray(x, 43) = Form1.CheckBox18.Checked
-        AircraftArray(x, 44) = Form1.CheckBox19.Checked
-        AircraftArray(x, 45) = Form1.CheckBox20.Checked
-        AircraftArray(x, 46) = Form1.CheckBox21.Checked
-        AircraftArray(x, 47) = Form1.CheckBox22.Checked
-        If Form1.ComboBox1.SelectedIndex > 0 Then AircraftArray(x, 48) = Form1.ComboBox1.SelectedItem.ToString Else AircraftArray(x, 48) = ""
-        If Form1.ComboBox2.SelectedIndex > 0 Then AircraftArray(x, 49) = Form1.ComboBox2.SelectedItem.ToString Else AircraftArray(x, 49) = ""
-        AircraftArray(x, 50) = Form1.TextBox11.Text
-        AircraftArray(x, 51) = Form1.TextBox12.Text
-        AircraftArray(x, 52) = Form1.NumericUpDown1.Value
-        AircraftArray(x, 53) = Form1.RadioButton9.Checked
-        AircraftArray(x, 54) = Form1.RadioButton8.Checked
-        AircraftArray(x, 55) = Form1.RadioButton4.Checked
+        ScenarioArray(x, 5) = Form1.TextBox3.Text
+        ScenarioArray(x, 6) = Form1.TextBox6.Text
+        ScenarioArray(x, 7) = Form1.TextBox8.Text
+        ScenarioArray(x, 8) = Form1.TextBox4.Text
+        ScenarioArray(x, 9) = Form1.TextBox9.Text
+        ScenarioArray(x, 10) = Form1.TextBox10.Text
+        ScenarioArray(x, 11) = Form1.TextBox1.Text
+        ScenarioArray(x, 12) = Form1.TextBox2.Text
+        ScenarioArray(x, 13) = Form1.TextBox5.Text
+        ScenarioArray(x, 14) = Form1.TextBox7.Text
+        ScenarioArray(x, 15) = Form1.CheckBox1.Checked
+        ScenarioArray(x, 16) = Form1.RadioButton5.Checked
+        ScenarioArray(x, 17) = Form1.RadioButton6.Checked
+        ScenarioArray(x, 18) = Form1.RadioButton7.Checked
+        ScenarioArray(x, 19) = Form1.RadioButton1.Checked
+        ScenarioArray(x, 20) = Form1.RadioButton2.Checked
+        ScenarioArray(x, 21) = Form1.RadioButton3.Checked
+        ScenarioArray(x, 22) = Form1.RadioButton10.Checked
+        ScenarioArray(x, 23) = Form1.RadioButton11.Checked
+        ScenarioArray(x, 24) = Form1.RadioButton12.Checked
+        ScenarioArray(x, 25) = Form1.CheckBox25.Checked
+        ScenarioArray(x, 26) = Form1.CheckBox26.Checked
+        ScenarioArray(x, 27) = Form1.CheckBox13.Checked
+        ScenarioArray(x, 28) = Form1.CheckBox2.Checked
+        ScenarioArray(x, 29) = Form1.CheckBox3.Checked
+        ScenarioArray(x, 30) = Form1.CheckBox4.Checked
+        ScenarioArray(x, 31) = Form1.CheckBox5.Checked
+        ScenarioArray(x, 32) = Form1.CheckBox6.Checked
+        ScenarioArray(x, 33) = Form1.CheckBox7.Checked
+        ScenarioArray(x, 34) = Form1.CheckBox8.Checked
+        ScenarioArray(x, 35) = Form1.CheckBox9.Checked
+        ScenarioArray(x, 36) = Form1.CheckBox10.Checked
+        ScenarioArray(x, 37) = Form1.CheckBox11.Checked
+        ScenarioArray(x, 38) = Form1.CheckBox12.Checked
+        ScenarioArray(x, 39) = Form1.CheckBox14.Checked
+        ScenarioArray(x, 40) = Form1.CheckBox15.Checked
+        ScenarioArray(x, 41) = Form1.CheckBox16.Checked
+        ScenarioArray(x, 42) = Form1.CheckBox17.Checked
+        ScenarioArray(x, 43) = Form1.CheckBox18.Checked
+        ScenarioArray(x, 44) = Form1.CheckBox19.Checked
+        ScenarioArray(x, 45) = Form1.CheckBox20.Checked
+        ScenarioArray(x, 46) = Form1.CheckBox21.Checked
+        ScenarioArray(x, 47) = Form1.CheckBox22.Checked
+        If Form1.ComboBox1.SelectedIndex > 0 Then ScenarioArray(x, 48) = Form1.ComboBox1.SelectedItem.ToString Else ScenarioArray(x, 48) = ""
+        If Form1.ComboBox2.SelectedIndex > 0 Then ScenarioArray(x, 49) = Form1.ComboBox2.SelectedItem.ToString Else ScenarioArray(x, 49) = ""
+        ScenarioArray(x, 50) = Form1.TextBox11.Text
+        ScenarioArray(x, 51) = Form1.TextBox12.Text
+        ScenarioArray(x, 52) = Form1.NumericUpDown1.Value
+        ScenarioArray(x, 53) = Form1.RadioButton9.Checked
+        ScenarioArray(x, 54) = Form1.RadioButton8.Checked
+        ScenarioArray(x, 55) = Form1.RadioButton4.Checked
         ' The saved row becomes the default and the whole array is rewritten to disk. The array is
         ' not re-sorted here.
         SetDefault(x)
@@ -545,7 +542,7 @@ Module modFunctions
 
     Public Sub ChangeFontsSize()
         'this procedure is meant to change the font sizes of all the controls in the window to reflect the new size of the window when resized.
-        Dim FontInterfaceSize As Font, FontInterfaceSizeActual As Font, fsize As Short, fsizeSingle As Double, propor As Double, properheight As Double, properwidth As Double
+        Dim FontInterfaceBase As Font, FontInterfaceSizeActual As Font, fsize As Short, fsizeSingle As Double, propor As Double, properheight As Double, properwidth As Double
 
         ' A minimized window is skipped because its small size would round the font size to 0,
         ' which the Font constructor rejects. So is any other size that rounds it to 0, a height
@@ -554,7 +551,7 @@ Module modFunctions
 
 
             ' Only the size changes. Name and style come from the default interface font.
-            FontInterfaceSize = My.Settings.FontInterfaceDefault
+            FontInterfaceBase = My.Settings.FontInterfaceDefault
             properwidth = Form1.Width / 800 ' USE "NORMAL" width for this version of the software which is 800 * 584
             properheight = Form1.Height / 584 '  USE "NORMAL" height for this version of the software which is 800 * 584
             If properwidth >= properheight Then propor = properheight Else propor = properwidth
@@ -564,7 +561,7 @@ Module modFunctions
             fsizeSingle = propor * 8.75
             fsize = Int(fsizeSingle)
             If fsize < 1 Then Exit Sub
-            FontInterfaceSizeActual = New Font(FontInterfaceSize.Name, fsize, FontInterfaceSize.Style)
+            FontInterfaceSizeActual = New Font(FontInterfaceBase.Name, fsize, FontInterfaceBase.Style)
             ' The new font is saved on every resize, and with FontSame the results grid font
             ' follows it.
             My.Settings.FontInterface = FontInterfaceSizeActual
@@ -586,15 +583,15 @@ Module modFunctions
 
     Public Sub RowHeight()
         'work out the proper size for the row height for the grid and apply it.
-        Dim counter As Short, MyRowHeight As Short, CurrentNoCells As Short, counter3 As Short, MyRowHeight2 As Short, CurrentNoCells2 As Short
+        Dim counter As Short, MyRowHeight As Short, CurrentNoRows As Short, counter3 As Short, MyRowHeight2 As Short, CurrentNoRows2 As Short
         'adjust row height so that all vertical cells show up.
         If ResultsAreOutResultsGrid = True Then
             If My.Settings.ResultsGridSingleRowChosen = True Then
                 ' Autosizing is switched off first so the fixed heights set below are kept.
                 formResultsGrid.DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
                 MyRowHeight = LinesHeight(formResultsGrid.DataGridView1, 1)
-                CurrentNoCells = formResultsGrid.DataGridView1.RowCount
-                For counter = 0 To CurrentNoCells - 1
+                CurrentNoRows = formResultsGrid.DataGridView1.RowCount
+                For counter = 0 To CurrentNoRows - 1
                     formResultsGrid.DataGridView1.Rows(counter).Height = MyRowHeight
                 Next
             Else
@@ -612,8 +609,8 @@ Module modFunctions
         ' The lookup grid always uses the fixed single-line height.
         If ResultsAreOutLookup = True Then
             MyRowHeight2 = LinesHeight(formLookup.DataGridView1, 1)
-            CurrentNoCells2 = formLookup.DataGridView1.RowCount
-            For counter3 = 0 To CurrentNoCells2 - 1
+            CurrentNoRows2 = formLookup.DataGridView1.RowCount
+            For counter3 = 0 To CurrentNoRows2 - 1
                 formLookup.DataGridView1.Rows(counter3).Height = MyRowHeight2
             Next
         End If
