@@ -15,7 +15,7 @@ Module DestinationCoordinates
         Dim re As Double            'radius of the earth in nautical miles
         Dim lat1d As Double         'destination latitude in decimal degrees
         Dim lat1ns As String        'destination latitude string
-        Dim lat1dsShorten As Integer
+        Dim TextLength As Integer
         Dim i As Integer
         Dim j As Integer
         Dim lon1 As Double          'destination longitude in radians
@@ -23,7 +23,6 @@ Module DestinationCoordinates
         Dim lon1ns As String        'destination longitude string
         Dim lat2s As Double         'starting latitude
         Dim lon2s As Double         'starting longitude
-        Dim z() As String
         Dim dme As Double           'change in longitude in radians
 
         ' A W suffix is dropped and an E suffix is replaced by a minus sign.
@@ -76,10 +75,10 @@ Module DestinationCoordinates
 
 
         ' Place only six decimal places after period mark
-        lat1dsShorten = Len(lat1ns)
+        TextLength = Len(lat1ns)
         ' Finds the first period (character code 46); the Mid below keeps six digits after it,
         ' truncating rather than rounding, so 45.1234567 becomes 45.123456.
-        For i = 1 To lat1dsShorten
+        For i = 1 To TextLength
             If Asc(Mid(lat1ns, i, 1)) = 46 Then
                 j = i
                 Exit For
@@ -87,8 +86,8 @@ Module DestinationCoordinates
         Next
         lat1ns = (Mid(lat1ns, 1, j + 6))
 
-        lat1dsShorten = Len(lon1ns)
-        For i = 1 To lat1dsShorten
+        TextLength = Len(lon1ns)
+        For i = 1 To TextLength
             If Asc(Mid(lon1ns, i, 1)) = 46 Then
                 j = i
                 Exit For

@@ -22,9 +22,9 @@ Partial Public Class Form1
         Dim MaxDistanceTolerance As Double
         Dim HeadingGood As Boolean
         Dim VarHeading As Boolean
-        Dim BeaconGood As Boolean
-        Dim CheckBoxOptionsGood As Boolean
-        Dim AircraftGood As Boolean
+        Dim CivilMilitaryGood As Boolean
+        Dim RunwayStatusGood As Boolean
+        Dim TowerGood As Boolean
         Dim DestinationCountry As String
         Dim CountrySelected As String
         Dim CountryGood As Boolean
@@ -37,7 +37,7 @@ Partial Public Class Form1
         Dim Rejected As Boolean
         Dim DestinationElevation As String
         Dim GatesGood As Boolean
-        Dim AircraftTypeChosen As Boolean
+        Dim ParkingTypeChosen As Boolean
         Dim DestinationID As String
         Dim NotStartAirport As Boolean
         Dim AirfieldTypeGood As Boolean
@@ -75,9 +75,9 @@ Partial Public Class Form1
         Dim LatString, LonString As String
         Dim RunwayLengthString As String
         Dim LineString As String
-        Dim TempNo As Double
+        Dim LowestDeviation As Double
         Dim ResultsArraySize As Int32
-        Dim LoopCounter, LoopCounter2, TimeCounter, FieldCounter As Int32
+        Dim LoopCounter, LoopCounter2, ResultCounter, FieldCounter As Int32
         Dim ResultsToShow As Int32
         Dim n As Int32
         Dim I, B As Int16
@@ -111,10 +111,10 @@ Partial Public Class Form1
         Dim FirstLine As String
         Dim CruiseTimeHours As Double
         Dim TotalMinutes As Double
-        Dim CruiseTimeMinutes As Double
+        Dim CruiseTime As Double
+        Dim CruiseTimeLeftOverHours As Double
         Dim CruiseTimeLeftOverMinutes As Double
-        Dim CruiseTimeLeftOverMinutes1 As Double
-        Dim Low1, Result1, High1 As Integer
+        Dim LowestIndex, RandomIndex, HighestIndex As Integer
         Dim CheckResultsColumn As Boolean
 
         StartFound = False
@@ -224,8 +224,7 @@ Partial Public Class Form1
 
             If ComboBox4.Text <> Nothing Then
                 If Label8.Text = Nothing Then
-                    StartTempString = ""
-                    StartTempString = CStr(FindAirport(ComboBox4.Text))
+                    StartTempString = FindAirport(ComboBox4.Text)
                     If StartTempString <> Nothing Then
                         Label8.Text = StartTempString
                         Label8.Update()
@@ -242,8 +241,7 @@ Partial Public Class Form1
 
             If ComboBox5.Text <> Nothing Then
                 If Label23.Text = Nothing Then
-                    DestinationTempString = ""
-                    DestinationTempString = CStr(FindAirport(ComboBox5.Text))
+                    DestinationTempString = FindAirport(ComboBox5.Text)
                     If DestinationTempString <> Nothing Then
                         Label23.Text = DestinationTempString
                         Label23.Update()
@@ -388,7 +386,6 @@ Partial Public Class Form1
                 If TextBox4.Text = Nothing And (TextBox9.Text = Nothing And TextBox10.Text <> Nothing _
                 Or TextBox9.Text <> Nothing And TextBox10.Text = Nothing) Then
                     'check that only one field is filled on its own
-                    TempString2 = ""
                     TempString2 = "You cannot specify just a minimum heading or just a maximum heading." & vbCrLf & vbCrLf & _
                         "1. You can fill in just the first heading box." & vbCrLf & _
                         "2. Or you can fill in the first heading box together with one or both of the other two boxes." & vbCrLf & _
@@ -494,7 +491,6 @@ Partial Public Class Form1
                 Try
                     MinRunwayLengthDecimal = CDbl(TextBox1.Text)
                 Catch
-                    MinRunwayLengthText = ""
                     MinRunwayLengthText = "Enter a value greater than zero in the Min Runway Length box." & vbCrLf & vbCrLf & "If you do not wish to specify a minimum runway length, then the box should be left blank."
                     MsgBox(MinRunwayLengthText)
                     TextBox1.Focus()
@@ -502,7 +498,6 @@ Partial Public Class Form1
                     Exit Function
                 End Try
                 If MinRunwayLengthDecimal < 0 Then
-                    MinRunwayLengthText = ""
                     MinRunwayLengthText = "The minimum runway length must not be less than zero." & vbCrLf & vbCrLf & "If you do not wish to specify a minimum runway length, then the Min Runway Length box should be left blank."
                     MsgBox(MinRunwayLengthText)
                     TextBox1.Focus()
@@ -518,7 +513,6 @@ Partial Public Class Form1
                 Try
                     MaxRunwayLengthDecimal = CDbl(TextBox2.Text)
                 Catch
-                    MaxRunwayLengthText = ""
                     MaxRunwayLengthText = "Enter a value greater than zero in the Max Runway Length box." & vbCrLf & vbCrLf & "If you do not wish to specify a maximum runway length, then the box should be left blank."
                     MsgBox(MaxRunwayLengthText)
                     TextBox2.Focus()
@@ -526,7 +520,6 @@ Partial Public Class Form1
                     Exit Function
                 End Try
                 If MaxRunwayLengthDecimal < 0 Then
-                    MaxRunwayLengthText = ""
                     MaxRunwayLengthText = "The maximum runway length must be greater than zero." & vbCrLf & vbCrLf & "If you do not wish to specify a maximum runway length, then the Max Runway Length box should be left blank."
                     MsgBox(MaxRunwayLengthText)
                     TextBox2.Focus()
@@ -553,7 +546,6 @@ Partial Public Class Form1
                 Try
                     MaxElevationDecimal = CDbl(TextBox5.Text)
                 Catch
-                    MaxElevationText = ""
                     MaxElevationText = "Enter a whole number value either less than zero, zero or greater than zero in the Max Elevation box." & vbCrLf & vbCrLf & "If you do not wish to specify a maximum elevation, then the box should be left blank."
                     MsgBox(MaxElevationText)
                     TextBox5.Focus()
@@ -571,7 +563,6 @@ Partial Public Class Form1
                 Try
                     MinElevationDecimal = CDbl(TextBox7.Text)
                 Catch
-                    MinElevationText = ""
                     MinElevationText = "Enter a whole number value either less than zero, zero or greater than zero in the Min Elevation box." & vbCrLf & vbCrLf & "If you do not wish to specify a minimum elevation, then the box should be left blank."
                     MsgBox(MinElevationText)
                     TextBox7.Focus()
@@ -592,11 +583,11 @@ Partial Public Class Form1
                 Exit Function
             End If
 
-            ' Ticking any aircraft-type box switches on the Gates filter.
+            ' Ticking any parking-type box switches on the Gates filter.
             If CheckBox13.Checked OrElse CheckBox2.Checked OrElse CheckBox3.Checked OrElse CheckBox4.Checked OrElse CheckBox5.Checked OrElse CheckBox6.Checked OrElse CheckBox7.Checked OrElse CheckBox8.Checked OrElse CheckBox9.Checked OrElse CheckBox10.Checked OrElse CheckBox11.Checked OrElse CheckBox12.Checked OrElse CheckBox14.Checked OrElse CheckBox15.Checked OrElse CheckBox16.Checked OrElse CheckBox17.Checked OrElse CheckBox18.Checked OrElse CheckBox19.Checked OrElse CheckBox20.Checked OrElse CheckBox21.Checked OrElse CheckBox22.Checked Then
-                AircraftTypeChosen = True
+                ParkingTypeChosen = True
             Else
-                AircraftTypeChosen = False
+                ParkingTypeChosen = False
             End If
 
             If Mode <> 3 Then
@@ -673,7 +664,6 @@ Partial Public Class Form1
                     Try
                         MinDistance = CDbl(TextBox6.Text)
                     Catch
-                        MinDistanceText = ""
                         MinDistanceText = "The text you entered in the Min Distance box has not been recognised as a number. Enter a whole number of nautical miles either zero or greater than zero." & vbCrLf & vbCrLf & _
                             "If you do not wish to specify a minimum distance, then the box should be left blank."
                         MsgBox(MinDistanceText)
@@ -687,7 +677,6 @@ Partial Public Class Form1
                     Try
                         MaxDistance = CDbl(TextBox8.Text)
                     Catch
-                        MaxDistanceText = ""
                         MaxDistanceText = "The text you entered in the Max Distance box has not been recognised as a number. Enter a whole number of nautical miles greater than zero." & vbCrLf & vbCrLf & _
                             "If you do not wish to specify a maximum distance, then the box should be left blank."
                         MsgBox(MaxDistanceText)
@@ -809,7 +798,6 @@ Partial Public Class Form1
                     ' Zero passes; only negative values are refused.
                     If Distance < 0 Then
                         Cursor = Cursors.Default
-                        DistanceText = ""
                         DistanceText = "The value in the Distance box must be greater than zero."
                         MsgBox(DistanceText)
                         TextBox3.Focus()
@@ -1055,7 +1043,6 @@ Partial Public Class Form1
                                 VarHeading = True
                                 If BaseHeading < 0 Or BaseHeading > 360 Then
                                     Cursor = Cursors.Default
-                                    HeadingText = ""
                                     HeadingText = "In the Heading box, do one of the following three things:" & vbCrLf & vbCrLf & _
                                     "1. Either enter a number between 0 and 360 (due North can be entered as either 0 or 360)." & vbCrLf & vbCrLf & _
                                     "2. Or enter N, E, W, S, NE, SE, SW or NW." & vbCrLf & vbCrLf & _
@@ -1069,7 +1056,6 @@ Partial Public Class Form1
                                 End If
                             Catch
                                 Cursor = Cursors.Default
-                                HeadingText = ""
                                 HeadingText = "In the Heading box, do one of the following three things:" & vbCrLf & vbCrLf & _
                                 "1. Either enter a number between 0 and 360 (due North can be entered as either 0 or 360)." & vbCrLf & vbCrLf & _
                                 "2. Or enter N, E, W, S, NE, SE, SW or NW." & vbCrLf & vbCrLf & _
@@ -1529,25 +1515,25 @@ Partial Public Class Form1
 
                         If SameAirport = False And Rejected = False Then
 
-                            ' Field 7 is the beacon flag. An empty field passes, and alternates
+                            ' Field 7 is the civil flag. An empty field passes, and alternates
                             ' searches skip this check.
                             If DataArray(n, 7) <> Nothing AndAlso Mode <> 3 Then
                                 Try
-                                    If RadioButton7.Checked = True Then 'BEACON - WHATEVER
-                                        BeaconGood = True
-                                    ElseIf RadioButton6.Checked = True AndAlso DataArray(n, 7) = False Then 'BEACON - NO
-                                        BeaconGood = True
-                                    ElseIf RadioButton5.Checked = True AndAlso DataArray(n, 7) = True Then 'BEACON - YES
-                                        BeaconGood = True
+                                    If RadioButton7.Checked = True Then 'CIVIL OR MILITARY
+                                        CivilMilitaryGood = True
+                                    ElseIf RadioButton6.Checked = True AndAlso DataArray(n, 7) = False Then 'MILITARY
+                                        CivilMilitaryGood = True
+                                    ElseIf RadioButton5.Checked = True AndAlso DataArray(n, 7) = True Then 'CIVIL
+                                        CivilMilitaryGood = True
                                     Else
-                                        BeaconGood = False
+                                        CivilMilitaryGood = False
                                         Rejected = True
                                     End If
                                 Catch ex As Exception
-                                    BeaconGood = True
+                                    CivilMilitaryGood = True
                                 End Try
                             Else
-                                BeaconGood = True
+                                CivilMilitaryGood = True
                             End If
 
                         End If
@@ -1611,36 +1597,36 @@ Partial Public Class Form1
 
                         If SameAirport = False And Rejected = False Then
                             Try
-                                CheckBoxOptionsGood = True
+                                RunwayStatusGood = True
                                 ' CheckBox25 and CheckBox26 require fields 19 and 20 to be True;
                                 ' values that cannot be read pass.
                                 If CheckBox25.Checked And DataArray(n, 19) = False Then
-                                    CheckBoxOptionsGood = False
+                                    RunwayStatusGood = False
                                     Rejected = True
                                 End If
                                 If CheckBox26.Checked And DataArray(n, 20) = False Then
-                                    CheckBoxOptionsGood = False
+                                    RunwayStatusGood = False
                                     Rejected = True
                                 End If
                             Catch
-                                CheckBoxOptionsGood = True
+                                RunwayStatusGood = True
                             End Try
                         End If
 
                         If SameAirport = False And Rejected = False Then
 
-                            ' The aircraft filter on field 35 is skipped for FS2002 and for
+                            ' The tower filter on field 35 is skipped for FS2002 and for
                             ' alternates searches.
                             If Sim = "FS2002" OrElse Mode = 3 Then
-                                AircraftGood = True
+                                TowerGood = True
                             ElseIf RadioButton12.Checked = True Then ' can land on all airports
-                                AircraftGood = True
+                                TowerGood = True
                             ElseIf RadioButton10.Checked And DataArray(n, 35) = True Then
-                                AircraftGood = True
+                                TowerGood = True
                             ElseIf RadioButton11.Checked And DataArray(n, 35) = False Then
-                                AircraftGood = True
+                                TowerGood = True
                             Else
-                                AircraftGood = False
+                                TowerGood = False
                                 Rejected = True
                             End If
 
@@ -1649,9 +1635,9 @@ Partial Public Class Form1
                         If SameAirport = False And Rejected = False Then
 
                             If Sim <> "FS2002" Then
-                                If AircraftTypeChosen = False Then
+                                If ParkingTypeChosen = False Then
                                     GatesGood = True
-                                ElseIf AircraftTypeChosen And Gates(n) Then
+                                ElseIf ParkingTypeChosen And Gates(n) Then
                                     GatesGood = True
                                 ElseIf Mode <> 3 Then
                                     GatesGood = False
@@ -1719,13 +1705,13 @@ Partial Public Class Form1
                                                 If MinElevationGood = True Then
                                                     If SizeGood = True Then
                                                         If HeadingGood = True Then
-                                                            If BeaconGood = True Then
+                                                            If CivilMilitaryGood = True Then
                                                                 If AirfieldTypeGood = True Then
                                                                     If NotStartAirport = True Then
                                                                         If DistanceGood = True Then
-                                                                            If CheckBoxOptionsGood = True Then
+                                                                            If RunwayStatusGood = True Then
                                                                                 If GatesGood = True Then
-                                                                                    If AircraftGood = True Then
+                                                                                    If TowerGood = True Then
 
                                                                                         If Mode <> 6 Then
                                                                                             ' The last calculation may have been from the target
@@ -1822,10 +1808,10 @@ Partial Public Class Form1
 
         If Mode = 6 Then
 
-            Low1 = 0
-            High1 = ResultsCount - 1
+            LowestIndex = 0
+            HighestIndex = ResultsCount - 1
 
-            If High1 < 0 Then
+            If HighestIndex < 0 Then
                 MsgBox("No airports matched your criteria.")
                 Me.Cursor = Cursors.Default
             Else
@@ -1834,12 +1820,12 @@ Partial Public Class Form1
 
                 ' Rnd is in [0, 1), so the index runs from 0 to ResultsCount − 1; 40 hits give 0
                 ' to 39.
-                Result1 = Int((High1 - Low1 + 1) * Rnd() + Low1)
+                RandomIndex = Int((HighestIndex - LowestIndex + 1) * Rnd() + LowestIndex)
 
                 ' Caller 1 fills the start box; any other value fills the destination box.
                 If Caller = 1 Then
 
-                    ComboBox4.Text = FoundArray(Result1)
+                    ComboBox4.Text = FoundArray(RandomIndex)
 
                     ToolStripButton5.ToolTipText = "Your most recent randon search for" & vbCrLf &
                         "a start airport was chosen from" & vbCrLf &
@@ -1847,7 +1833,7 @@ Partial Public Class Form1
 
                 Else
 
-                    ComboBox5.Text = FoundArray(Result1)
+                    ComboBox5.Text = FoundArray(RandomIndex)
 
                     ToolStripButton6.ToolTipText = "Your most recent randon search for" & vbCrLf &
                     "a destination airport was chosen from" & vbCrLf &
@@ -1915,17 +1901,17 @@ Partial Public Class Form1
                 ' below the final MaxDistanceTolerance, copies it out and clears it, so the next
                 ' pass finds the next smallest. Example: deviations 12, 5, 30 come out as 5, then
                 ' 12, then 30.
-                For TimeCounter = 0 To ResultsToShow - 1
+                For ResultCounter = 0 To ResultsToShow - 1
 
-                    TempNo = MaxDistanceTolerance
+                    LowestDeviation = MaxDistanceTolerance
                     LoopCounter2 = 0
 
                     For LoopCounter = 0 To NumberOfLines - 1
 
                         If LinesArray(LoopCounter, 8) <> Nothing Then
 
-                            If CDbl(LinesArray(LoopCounter, 8)) < TempNo Then
-                                TempNo = CDbl(LinesArray(LoopCounter, 8))
+                            If CDbl(LinesArray(LoopCounter, 8)) < LowestDeviation Then
+                                LowestDeviation = CDbl(LinesArray(LoopCounter, 8))
                                 LoopCounter2 = LoopCounter
                             End If
 
@@ -1935,62 +1921,62 @@ Partial Public Class Form1
 
                     For FieldCounter = 0 To Fields
                         'Get first lowest value needed
-                        ResultsSortedFull(TimeCounter, FieldCounter) = LinesArray(LoopCounter2, FieldCounter)
+                        ResultsSortedFull(ResultCounter, FieldCounter) = LinesArray(LoopCounter2, FieldCounter)
                         LinesArray(LoopCounter2, FieldCounter) = Nothing
                     Next
 
                     If Reverse = False Then
                         ' Magnetic heading is the true heading minus the start's MagVar, within 0
                         ' to 360: 100 and 5 give 95, 2 and 5 give 357.
-                        ResultsSortedFull(TimeCounter, Fields + 1) = (CDbl(ResultsSortedFull(TimeCounter, 10)) - MagVar + 360) Mod 360
+                        ResultsSortedFull(ResultCounter, Fields + 1) = (CDbl(ResultsSortedFull(ResultCounter, 10)) - MagVar + 360) Mod 360
                     Else
-                        ResultsSortedFull(TimeCounter, Fields + 1) = (CDbl(ResultsSortedFull(TimeCounter, 10)) - CDbl(ResultsSortedFull(TimeCounter, 12)) + 360) Mod 360
+                        ResultsSortedFull(ResultCounter, Fields + 1) = (CDbl(ResultsSortedFull(ResultCounter, 10)) - CDbl(ResultsSortedFull(ResultCounter, 12)) + 360) Mod 360
                     End If
 
                     If TextBox11.Text <> Nothing Then
 
                         Try
 
-                            ' The value named minutes is actually hours: distance / speed, plus
+                            ' CruiseTime is in hours: distance / speed, plus
                             ' extra minutes / 60. Example: 260 at 120 with 15 extra gives 2.1667 +
                             ' 0.25 = 2.4167, shown as "2 : 25". Text that cannot be parsed gives a
                             ' dash.
                             CruiseSpeed = CShort(TextBox11.Text)
 
                             If TextBox12.Text <> Nothing Then
-                                CruiseTimeMinutes = CDbl(ResultsSortedFull(TimeCounter, 9) / CruiseSpeed + CShort(TextBox12.Text) / 60)
+                                CruiseTime = CDbl(ResultsSortedFull(ResultCounter, 9) / CruiseSpeed + CShort(TextBox12.Text) / 60)
                             Else
-                                CruiseTimeMinutes = CDbl(ResultsSortedFull(TimeCounter, 9) / CruiseSpeed)
+                                CruiseTime = CDbl(ResultsSortedFull(ResultCounter, 9) / CruiseSpeed)
                             End If
 
-                            CruiseTimeHours = Int(CruiseTimeMinutes)
+                            CruiseTimeHours = Int(CruiseTime)
 
-                            CruiseTimeLeftOverMinutes = CruiseTimeMinutes - CruiseTimeHours
-                            CruiseTimeLeftOverMinutes1 = CruiseTimeLeftOverMinutes * 60
-                            TotalMinutes = Int(CruiseTimeLeftOverMinutes1)
+                            CruiseTimeLeftOverHours = CruiseTime - CruiseTimeHours
+                            CruiseTimeLeftOverMinutes = CruiseTimeLeftOverHours * 60
+                            TotalMinutes = Int(CruiseTimeLeftOverMinutes)
 
                             ' Single-digit minutes are padded, so 7 shows as "07".
                             If TotalMinutes < 10 Then
-                                ResultsSortedFull(TimeCounter, Fields + 2) = CStr(CruiseTimeHours) & " : 0" & CStr(TotalMinutes)
+                                ResultsSortedFull(ResultCounter, Fields + 2) = CStr(CruiseTimeHours) & " : 0" & CStr(TotalMinutes)
                             Else
-                                ResultsSortedFull(TimeCounter, Fields + 2) = CStr(CruiseTimeHours) & " : " & CStr(TotalMinutes)
+                                ResultsSortedFull(ResultCounter, Fields + 2) = CStr(CruiseTimeHours) & " : " & CStr(TotalMinutes)
                             End If
 
                         Catch
 
-                            ResultsSortedFull(TimeCounter, Fields + 2) = "–"
+                            ResultsSortedFull(ResultCounter, Fields + 2) = "–"
 
                         End Try
 
                     Else
 
-                        ResultsSortedFull(TimeCounter, Fields + 2) = "–"
+                        ResultsSortedFull(ResultCounter, Fields + 2) = "–"
 
                     End If
 
                     ' Fields + 3 holds the original rank and Fields + 4 a False flag.
-                    ResultsSortedFull(TimeCounter, Fields + 3) = TimeCounter + 1
-                    ResultsSortedFull(TimeCounter, Fields + 4) = False
+                    ResultsSortedFull(ResultCounter, Fields + 3) = ResultCounter + 1
+                    ResultsSortedFull(ResultCounter, Fields + 4) = False
 
                 Next
 
@@ -2002,7 +1988,7 @@ Partial Public Class Form1
                     Call formResultsGrid.ColumnOrder(9)
 
                     For LoopCounter = 0 To ResultsSortedFull.GetUpperBound(0)
-                        ResultsSortedFull(LoopCounter, 16) = LoopCounter + 1
+                        ResultsSortedFull(LoopCounter, Fields + 3) = LoopCounter + 1
                     Next
 
                 Else
@@ -2010,7 +1996,7 @@ Partial Public Class Form1
                     Call formResultsGrid.ColumnOrder(8)
 
                     For LoopCounter = 0 To ResultsSortedFull.GetUpperBound(0)
-                        ResultsSortedFull(LoopCounter, 16) = LoopCounter + 1
+                        ResultsSortedFull(LoopCounter, Fields + 3) = LoopCounter + 1
                     Next
 
                 End If

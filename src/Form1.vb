@@ -231,8 +231,7 @@ Partial Public Class Form1
         ' overwritten. Registry.GetValue returns Nothing when the key or value is absent.
         If My.Settings.FS9Path = Nothing Then
 
-            Dim fs9 As String = ""
-            fs9 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\9.0", "EXE Path", Nothing)
+            Dim fs9 As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\9.0", "EXE Path", Nothing)
             If fs9 <> Nothing Then
                 My.Settings.FS9Path = fs9
 
@@ -242,14 +241,12 @@ Partial Public Class Form1
 
         If My.Settings.FSXPath = Nothing Then
 
-            Dim FSX As String = ""
-            FSX = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\10.0", "SetupPath", Nothing)
+            Dim FSX As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\10.0", "SetupPath", Nothing)
             If FSX <> Nothing Then
-                Dim strLength As Integer = Len(FSX)
                 ' Drops the trailing character of SetupPath, e.g. "C:\FSX\" becomes "C:\FSX". An
                 ' empty registry value compares equal to Nothing in VB, so Left is never called
                 ' with a length of -1.
-                FSX = Strings.Left(FSX, strLength - 1)
+                FSX = Strings.Left(FSX, Len(FSX) - 1)
                 My.Settings.FSXPath = FSX
 
             End If
@@ -257,8 +254,7 @@ Partial Public Class Form1
 
         If My.Settings.FS2002Path = Nothing Then
 
-            Dim FS2002 As String = ""
-            FS2002 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\8.0", "EXE Path", Nothing)
+            Dim FS2002 As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\8.0", "EXE Path", Nothing)
             If FS2002 <> Nothing Then
                 My.Settings.FS2002Path = FS2002
 
@@ -440,15 +436,15 @@ Partial Public Class Form1
             End If
         End If
 
-        ' NoOfAircraft = -1 marks that there are no saved aircraft.
+        ' NoOfScenarios = -1 marks that there are no saved scenarios.
         If System.IO.File.Exists("SAVEDDATA.TXT") = False Then
-            NoOfAircraft = -1
+            NoOfScenarios = -1
         Else
 
-            'this procedure reads the data in the aircraft data file into a set of arrays
+            'this procedure reads the data in the scenario data file into a set of arrays
             ReadDataIntoVariables()
 
-            SortAircraftArray()
+            SortScenarioArray()
 
             'this procedure populates the combobox dropdown list from the user saves
             PopulateComboBox()
@@ -479,24 +475,24 @@ Partial Public Class Form1
 
         ComboboxFlag = True
 
-        Dim LoopCounter2 As Short
+        Dim LoopCounter As Short
         If My.Settings.AirportArrayStart <> Nothing Then
             ' Each comma-separated entry goes into the combo box and into StartArray at the same
             ' index. StartArray must hold at least as many slots as there are entries, or the
             ' assignment throws IndexOutOfRangeException. Consecutive commas give empty entries.
-            StringArray = My.Settings.AirportArrayStart.Split(Char.Parse(","))
-            For LoopCounter2 = 0 To StringArray.GetUpperBound(0)
-                Me.ComboBox4.Items.Add(StringArray(LoopCounter2))
-                StartArray(LoopCounter2) = StringArray(LoopCounter2)
+            StringArray = My.Settings.AirportArrayStart.Split(","c)
+            For LoopCounter = 0 To StringArray.GetUpperBound(0)
+                Me.ComboBox4.Items.Add(StringArray(LoopCounter))
+                StartArray(LoopCounter) = StringArray(LoopCounter)
             Next
         End If
 
         If My.Settings.AirportArrayDestination <> Nothing Then
             ' Same rule as the start list: DestArray must be large enough for every saved entry.
-            StringArray = My.Settings.AirportArrayDestination.Split(Char.Parse(","))
-            For LoopCounter2 = 0 To StringArray.GetUpperBound(0)
-                Me.ComboBox5.Items.Add(StringArray(LoopCounter2))
-                DestArray(LoopCounter2) = StringArray(LoopCounter2)
+            StringArray = My.Settings.AirportArrayDestination.Split(","c)
+            For LoopCounter = 0 To StringArray.GetUpperBound(0)
+                Me.ComboBox5.Items.Add(StringArray(LoopCounter))
+                DestArray(LoopCounter) = StringArray(LoopCounter)
             Next
         End If
 
@@ -1217,15 +1213,15 @@ Partial Public Class Form1
     Private Sub Button17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button17.Click
         Dim Title As String = InputBox("Title (an existing title is overwritten):", "Save scenario", ComboBox3.Text)
         If Title = "" Then Exit Sub
-        AircraftToBeEdited = -1
-        For x As Short = 0 To NoOfAircraft
-            If AircraftArray(x, 0) = Title Then
-                AircraftToBeEdited = x
+        ScenarioToBeEdited = -1
+        For x As Short = 0 To NoOfScenarios
+            If ScenarioArray(x, 0) = Title Then
+                ScenarioToBeEdited = x
                 SetDefault(x)
             End If
         Next
         SavedScenario(Title)
-        SortAircraftArray()
+        SortScenarioArray()
         PopulateComboBox()
         SetComboBoxSelection()
         EnableButtons()
@@ -1252,7 +1248,7 @@ Partial Public Class Form1
     Private Sub Button19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button19.Click
         If ComboBox3.SelectedIndex = -1 Then Exit Sub
         SetDefault(ComboBox3.SelectedIndex)
-        ReduceAircraftArraySize()
+        ReduceScenarioArraySize()
         SaveData()
         PopulateComboBox()
         EnableButtons()
