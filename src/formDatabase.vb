@@ -230,7 +230,7 @@ Public Class formDatabase
         Next
         InputFile.Close()
 
-        Dim Stage1Value As Double = 0
+        Dim StagesValue As Double = 0
 
         'Calculate the total weighting of all stages.
         Dim TotalValue As Double
@@ -245,7 +245,7 @@ Public Class formDatabase
         ' (upper bound 999) with eight weights of 1.0 give 7992.
         Max = CInt(DataArray.GetUpperBound(0) * TotalValue) 'Gets a very accurate estimation for total stages for progress bar calculations.
 
-        ' Each stage adds its weight once per row to Stage1Value. The guard before each addition
+        ' Each stage adds its weight once per row to StagesValue. The guard before each addition
         ' stops short of Max, so the percentage stays below 100 and never exceeds the bar's
         ' maximum. A report is sent only when the value has risen by at least one whole point,
         ' which keeps cross-thread progress messages to about one hundred per run. Example: with
@@ -277,8 +277,8 @@ Public Class formDatabase
                 Next
 
                 'Update Progress Bar
-                If Stage1Value + TimeStage1 < Max Then Stage1Value += TimeStage1
-                ProgressValue = (Stage1Value / Max) * 100
+                If StagesValue + TimeStage1 < Max Then StagesValue += TimeStage1
+                ProgressValue = (StagesValue / Max) * 100
                 If ProgressValue - PreviousProgressValue >= 1 Then
                     worker.ReportProgress(ProgressValue)
                     ' The stored value is truncated, so after a report at 1.4 the next one needs
@@ -312,8 +312,8 @@ Public Class formDatabase
                 Next
 
                 'Update Progress Bar
-                If Stage1Value + TimeStage1 < Max Then Stage1Value += TimeStage1
-                ProgressValue = (Stage1Value / Max) * 100
+                If StagesValue + TimeStage1 < Max Then StagesValue += TimeStage1
+                ProgressValue = (StagesValue / Max) * 100
                 If ProgressValue - PreviousProgressValue >= 1 Then
                     worker.ReportProgress(ProgressValue)
                     PreviousProgressValue = Int(ProgressValue)
@@ -367,8 +367,8 @@ Public Class formDatabase
                 Next
 
                 'Update Progress Bar
-                If Stage1Value + TimeStage2 < Max Then Stage1Value += TimeStage2
-                ProgressValue = (Stage1Value / Max) * 100
+                If StagesValue + TimeStage2 < Max Then StagesValue += TimeStage2
+                ProgressValue = (StagesValue / Max) * 100
                 If ProgressValue - PreviousProgressValue >= 1 Then
                     worker.ReportProgress(ProgressValue)
                     PreviousProgressValue = Int(ProgressValue)
@@ -412,8 +412,8 @@ Public Class formDatabase
                 Next
 
                 'Update Progress Bar
-                If Stage1Value + TimeStage2 < Max Then Stage1Value += TimeStage2
-                ProgressValue = (Stage1Value / Max) * 100
+                If StagesValue + TimeStage2 < Max Then StagesValue += TimeStage2
+                ProgressValue = (StagesValue / Max) * 100
                 If ProgressValue - PreviousProgressValue >= 1 Then
                     worker.ReportProgress(ProgressValue)
                     PreviousProgressValue = Int(ProgressValue)
@@ -478,8 +478,8 @@ Public Class formDatabase
             End If
 
             'Update Progress Bar
-            If Stage1Value + TimeStage3 < Max Then Stage1Value += TimeStage3
-            ProgressValue = (Stage1Value / Max) * 100
+            If StagesValue + TimeStage3 < Max Then StagesValue += TimeStage3
+            ProgressValue = (StagesValue / Max) * 100
             If ProgressValue - PreviousProgressValue >= 1 Then
                 worker.ReportProgress(ProgressValue)
                 PreviousProgressValue = Int(ProgressValue)
@@ -537,8 +537,8 @@ Public Class formDatabase
             End If
 
             'Update Progress Bar
-            If Stage1Value + TimeStage7 < Max Then Stage1Value += TimeStage7
-            ProgressValue = (Stage1Value / Max) * 100
+            If StagesValue + TimeStage7 < Max Then StagesValue += TimeStage7
+            ProgressValue = (StagesValue / Max) * 100
             If ProgressValue - PreviousProgressValue >= 1 Then
                 worker.ReportProgress(ProgressValue)
                 PreviousProgressValue = Int(ProgressValue)
@@ -548,11 +548,11 @@ Public Class formDatabase
             End If
         Next
 
-        Dim TempLngt As Integer = 0
-        Dim RunwayCount As Integer = 0
+        Dim GroupFirstRow As Integer = 0
+        Dim GroupLastRow As Integer = 0
         Dim RunwayList As String = ""
-        Dim Lights As Boolean = False
-        Dim Runways As Boolean = False
+        Dim LandingOpen As Boolean = False
+        Dim TakeoffOpen As Boolean = False
         Dim MaxLength As Integer = 0
         Dim Last As String = ""
 
@@ -566,15 +566,15 @@ Public Class formDatabase
         Dim DescSizeDescIntermN As String = My.Settings.DescSizeDescSmall
 
         ' The loop runs one step past the last row so that the final airport's group is also
-        ' closed. TempLngt is the first row of the current group and RunwayCount the last.
-        ' Example: rows 0-2 belong to one airport and row 3 to another. At i = 1 and 2 RunwayCount
+        ' closed. GroupFirstRow is the first row of the current group and GroupLastRow the last.
+        ' Example: rows 0-2 belong to one airport and row 3 to another. At i = 1 and 2 GroupLastRow
         ' rises to 2; at i = 3 rows 0 to 2 are processed, then both indices move to 3.
         For i = 1 To (DataArray.GetUpperBound(0) + 1)
             If i <= DataArray.GetUpperBound(0) AndAlso DataArray(i, 0) = DataArray(i - 1, 0) Then
-                RunwayCount += 1
+                GroupLastRow += 1
             Else
-                For j = TempLngt To RunwayCount
-                    If j = TempLngt Then
+                For j = GroupFirstRow To GroupLastRow
+                    If j = GroupFirstRow Then
                         ' Each runway becomes "Rwy <number> <heading>° <length> ft <surface>",
                         ' with the ILS text and the status text appended when present. The entries
                         ' are joined with "#".
@@ -599,10 +599,10 @@ Public Class formDatabase
                     ' One runway open for landing sets column 19 for every row of the airport, and
                     ' one open for takeoff sets column 20.
                     If DataArray(j, 19) = True Then
-                        Lights = True
+                        LandingOpen = True
                     End If
                     If DataArray(j, 20) = True Then
-                        Runways = True
+                        TakeoffOpen = True
                     End If
                     If CInt(DataArray(j, 12)) > MaxLength Then
                         MaxLength = CInt(DataArray(j, 12))
@@ -621,10 +621,10 @@ Public Class formDatabase
                 Else
                     Last = DescSizeDescIntermN
                 End If
-                For j = TempLngt To RunwayCount
+                For j = GroupFirstRow To GroupLastRow
                     DataArray(j, 34) = RunwayList
-                    DataArray(j, 19) = Lights
-                    DataArray(j, 20) = Runways
+                    DataArray(j, 19) = LandingOpen
+                    DataArray(j, 20) = TakeoffOpen
                     If DataArray(j, 37) <> Nothing Then
                         ' The size text is lower-cased only when it follows the civil or military
                         ' prefix. Without a prefix it is stored as set.
@@ -634,15 +634,15 @@ Public Class formDatabase
                     End If
                 Next
                 RunwayList = ""
-                TempLngt = i
-                RunwayCount = i
-                Lights = False
-                Runways = False
+                GroupFirstRow = i
+                GroupLastRow = i
+                LandingOpen = False
+                TakeoffOpen = False
                 MaxLength = 0
             End If
             'Update Progress Bar
-            If Stage1Value + TimeStage4 < Max Then Stage1Value += TimeStage4
-            ProgressValue = (Stage1Value / Max) * 100
+            If StagesValue + TimeStage4 < Max Then StagesValue += TimeStage4
+            ProgressValue = (StagesValue / Max) * 100
             If ProgressValue - PreviousProgressValue >= 1 Then
                 worker.ReportProgress(ProgressValue)
                 PreviousProgressValue = Int(ProgressValue)
@@ -970,8 +970,8 @@ Public Class formDatabase
                 End If
 
                 'Update Progress Bar
-                If Stage1Value + TimeStage5 < Max Then Stage1Value += TimeStage5
-                ProgressValue = (Stage1Value / Max) * 100
+                If StagesValue + TimeStage5 < Max Then StagesValue += TimeStage5
+                ProgressValue = (StagesValue / Max) * 100
                 If ProgressValue - PreviousProgressValue >= 1 Then
                     worker.ReportProgress(ProgressValue)
                     PreviousProgressValue = Int(ProgressValue)
@@ -1006,7 +1006,7 @@ Public Class formDatabase
 
                 Dim Match As Boolean = False
                 Dim FirstRun As Boolean = False
-                Dim TrafficMatch As Boolean = False
+                Dim TowerMatch As Boolean = False
 
                 ' Column 35 starts as False, so airports without a Tower entry still hold a
                 ' Boolean.
@@ -1043,7 +1043,7 @@ Public Class formDatabase
                                 ElseIf CShort(ATSArray(j, 1)) = 6 Then
                                     NewFreqDesc = "Tower " & ATSArray(j, 2)
                                     FirstRun = True
-                                    TrafficMatch = True
+                                    TowerMatch = True
                                 ElseIf CShort(ATSArray(j, 1)) = 7 Then
                                     NewFreqDesc = "Clearance " & ATSArray(j, 2)
                                     FirstRun = True
@@ -1085,7 +1085,7 @@ Public Class formDatabase
                                     NewFreqDesc = NewFreqDesc & "#" & "Ground " & ATSArray(j, 2)
                                 ElseIf CShort(ATSArray(j, 1)) = 6 Then
                                     NewFreqDesc = NewFreqDesc & "#" & "Tower " & ATSArray(j, 2)
-                                    TrafficMatch = True
+                                    TowerMatch = True
                                 ElseIf CShort(ATSArray(j, 1)) = 7 Then
                                     NewFreqDesc = NewFreqDesc & "#" & "Clearance " & ATSArray(j, 2)
                                 ElseIf CShort(ATSArray(j, 1)) = 8 Then
@@ -1106,7 +1106,7 @@ Public Class formDatabase
                                     NewFreqDesc = NewFreqDesc & "#" & "Remote Clearance " & ATSArray(j, 2)
                                 End If
                             End If
-                            DataArray(i, 35) = TrafficMatch
+                            DataArray(i, 35) = TowerMatch
                             If NewFreqDesc <> Nothing Then
                                 DataArray(i, 36) = NewFreqDesc
                             End If
@@ -1123,8 +1123,8 @@ Public Class formDatabase
                     Next
                 End If
                 'Update Progress Bar
-                If Stage1Value + TimeStage6 < Max Then Stage1Value += TimeStage6
-                ProgressValue = (Stage1Value / Max) * 100
+                If StagesValue + TimeStage6 < Max Then StagesValue += TimeStage6
+                ProgressValue = (StagesValue / Max) * 100
                 If ProgressValue - PreviousProgressValue >= 1 Then
                     worker.ReportProgress(ProgressValue)
                     PreviousProgressValue = Int(ProgressValue)
@@ -1187,8 +1187,8 @@ Public Class formDatabase
             Next
 
             'Update Progress Bar
-            If Stage1Value + TimeStage8 < Max Then Stage1Value += TimeStage8
-            ProgressValue = (Stage1Value / Max) * 100
+            If StagesValue + TimeStage8 < Max Then StagesValue += TimeStage8
+            ProgressValue = (StagesValue / Max) * 100
             If ProgressValue - PreviousProgressValue >= 1 Then
                 worker.ReportProgress(ProgressValue)
                 PreviousProgressValue = Int(ProgressValue)
@@ -1330,8 +1330,8 @@ Public Class formDatabase
         AllCountries()
 
 
-        Dim converted10 As String = "Your " & CurrentSim & " database was successfully created, and can be used straight away."
-        MsgBox(converted10)
+        Dim Message As String = "Your " & CurrentSim & " database was successfully created, and can be used straight away."
+        MsgBox(Message)
 
 ' Every cancellation check jumps here, skipping the output files. The function result is never
 ' assigned, so it returns False on every path. e.Cancel is never set, so RunWorkerCompleted
@@ -1352,12 +1352,12 @@ CancelledEntry:
 
         ' With neither copy present, the run stops with a message.
         If File.Exists(SimPath & "\MakeRwys.exe") = False And File.Exists(AppPath & "\MakeRwys.exe") = False Then
-            Dim converted10 As String = "A problem has occurred trying to run MAKERWYS.EXE, and Destination Finder is unable to continue with this operation." _
+            Dim Message As String = "A problem has occurred trying to run MAKERWYS.EXE, and Destination Finder is unable to continue with this operation." _
                 & vbNewLine & vbNewLine & "The problem is that the MAKERWYS.EXE file is missing from Destination Finder's application folder. " _
                 & "You will need to obtain an up-to-date copy (at least version 4.27) of MAKERWYS.EXE either from Tom Fairley's website or from your original " _
                 & "download of Destination Finder, and place it in Destination Finder’s application folder. See the Readme for details of Tom Fairley's web address." _
                 & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             GoTo CancelledEntry
         End If
 
@@ -1407,14 +1407,14 @@ CancelledEntry:
                 File.Copy(AppPath & "\MakeRwys.exe", SimPath & "\MakeRwys.exe", True)
                 GoTo StartMakeRwys
             Else
-                Dim converted10 As String = "A problem has occurred trying to run MAKERWYS.EXE, and Destination Finder is unable to continue " _
+                Dim Message As String = "A problem has occurred trying to run MAKERWYS.EXE, and Destination Finder is unable to continue " _
                     & "with this operation." _
                     & vbNewLine & vbNewLine & "The problem is that the MAKERWYS.EXE file is in Destination Finder's application folder is not " _
                     & "sufficiently up-to-date. You will need to obtain an up-to-date copy (at least version 4.27) of MAKERWYS.EXE either from Tom Fairley's " _
                     & "website or from your original download of Destination Finder, and place it in Destination Finder’s application folder. See the Readme for details of " _
                     & "Tom Fairley's web address." _
                     & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-                MsgBox(converted10)
+                MsgBox(Message)
                 GoTo CancelledEntry
             End If
         End If
@@ -1458,10 +1458,10 @@ CancelledEntry:
             If UpdateTRUE Then
                 GoTo StartMakeRwys
             Else
-                Dim converted10 As String = "A problem has occurred trying to run MAKERWYS.EXE, and Destination Finder is unable to continue with this operation." _
+                Dim Message As String = "A problem has occurred trying to run MAKERWYS.EXE, and Destination Finder is unable to continue with this operation." _
                     & vbNewLine & vbNewLine & "The problem is that the MAKERWYS.EXE file is missing from Destination Finder's application folder, and, although there is a copy of MAKERWYS.EXE in the root folder of your FS installation, it is not sufficiently up-to-date. You will need to obtain an up-to-date copy (at least version 4.27) of MAKERWYS.EXE either from Tom Fairley's website or from your original download of Destination Finder, and place it in Destination Finder’s application folder. See the Readme for details of Tom Fairley's web address." _
                     & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-                MsgBox(converted10)
+                MsgBox(Message)
                 GoTo CancelledEntry
             End If
         End If
@@ -1475,7 +1475,7 @@ CancelledEntry:
 
             Dim Versionright As String = versionInfo.FileVersion
 
-            Dim Left, Right As Boolean
+            Dim AppCopyNewer, SimCopyUpToDate As Boolean
 
             Dim iLeft(3) As String
             Versionleft = Replace(Versionleft, " ", "")
@@ -1487,56 +1487,56 @@ CancelledEntry:
 
             iRight = Versionright.Split(",")
 
-            ' Left is True only when the AppPath copy is strictly newer than the sim copy; equal
+            ' AppCopyNewer is True only when the AppPath copy is strictly newer than the sim copy; equal
             ' versions give False.
             If CShort(iRight(0)) > CShort(iLeft(0)) Then
-                Left = True
+                AppCopyNewer = True
             ElseIf CShort(iRight(0)) < CShort(iLeft(0)) Then
-                Left = False
+                AppCopyNewer = False
             Else
                 If CShort(iRight(1)) > CShort(iLeft(1)) Then
-                    Left = True
+                    AppCopyNewer = True
                 ElseIf CShort(iRight(1)) < CShort(iLeft(1)) Then
-                    Left = False
+                    AppCopyNewer = False
                 Else
                     If CShort(iRight(2)) > CShort(iLeft(2)) Then
-                        Left = True
+                        AppCopyNewer = True
                     ElseIf CShort(iRight(2)) < CShort(iLeft(2)) Then
-                        Left = False
+                        AppCopyNewer = False
                     Else
                         If CShort(iRight(3)) > CShort(iLeft(3)) Then
-                            Left = True
+                            AppCopyNewer = True
                         ElseIf CShort(iRight(3)) < CShort(iLeft(3)) Then
-                            Left = False
+                            AppCopyNewer = False
                         Else
-                            Left = False
+                            AppCopyNewer = False
                         End If
                     End If
                 End If
             End If
 
-            ' Right is True when the sim-folder copy meets the minimum.
+            ' SimCopyUpToDate is True when the sim-folder copy meets the minimum.
             If CShort(iLeft(0)) > 4 Then
-                Right = True
+                SimCopyUpToDate = True
             ElseIf CShort(iLeft(0)) < 4 Then
-                Right = False
+                SimCopyUpToDate = False
             Else
                 If CShort(iLeft(1)) > 2 Then
-                    Right = True
+                    SimCopyUpToDate = True
                 ElseIf CShort(iLeft(1)) < 2 Then
-                    Right = False
+                    SimCopyUpToDate = False
                 Else
                     If CShort(iLeft(2)) > 7 Then
-                        Right = True
+                        SimCopyUpToDate = True
                     ElseIf CShort(iLeft(2)) < 7 Then
-                        Right = False
+                        SimCopyUpToDate = False
                     Else
                         If CShort(iLeft(3)) > 0 Then
-                            Right = True
+                            SimCopyUpToDate = True
                         ElseIf CShort(iLeft(3)) < 0 Then
-                            Right = False
+                            SimCopyUpToDate = False
                         Else
-                            Right = True
+                            SimCopyUpToDate = True
                         End If
                     End If
                 End If
@@ -1545,16 +1545,16 @@ CancelledEntry:
             ' The user is asked only when the sim copy is below the minimum and the AppPath copy
             ' is newer. Yes overwrites the sim copy, No runs the old copy, and Cancel stops. In
             ' every other case where both copies exist, the sim copy runs unchanged.
-            If Right = False Then
-                If Left = True Then
-                    Dim converted10 As String = "Destination Finder has determined that there is a copy of MAKERWYS.EXE already in the root folder of your FS installation, but that this copy of MAKERWYS.EXE is not sufficiently up-to-date for the purposes for which Destination Finder wants to use it." _
+            If SimCopyUpToDate = False Then
+                If AppCopyNewer = True Then
+                    Dim Message As String = "Destination Finder has determined that there is a copy of MAKERWYS.EXE already in the root folder of your FS installation, but that this copy of MAKERWYS.EXE is not sufficiently up-to-date for the purposes for which Destination Finder wants to use it." _
                           & vbNewLine & vbNewLine & "Do you want Destination Finder to overwrite your old copy of MAKERWYS.EXE with a more up-to-date copy?" _
                           & vbNewLine & vbNewLine & "Click Yes to overwrite." & vbNewLine & vbNewLine & "Click No to use your old copy instead." & vbNewLine & vbNewLine & "Click Cancel to stop the operation entirely."
-                    Dim answer10 As DialogResult
-                    answer10 = MsgBox(converted10, MsgBoxStyle.YesNoCancel)
-                    If answer10 = DialogResult.Cancel Then
+                    Dim Answer As DialogResult
+                    Answer = MsgBox(Message, MsgBoxStyle.YesNoCancel)
+                    If Answer = DialogResult.Cancel Then
                         GoTo CancelledEntry
-                    ElseIf answer10 = DialogResult.Yes Then
+                    ElseIf Answer = DialogResult.Yes Then
                         File.Copy(AppPath & "\MakeRwys.exe", SimPath & "\MakeRwys.exe", True)
                     End If
                 End If
@@ -1769,8 +1769,8 @@ CancelledEntry:
             ' These buttons carry DialogResult Cancel in the designer. Resetting it to None keeps
             ' the form open when it is shown as a dialog.
             Me.DialogResult = DialogResult.None
-            Dim FS9Path As String = "The path you specified does not exist. Use the Browse button to find the correct path to your root FS9 folder."
-            MsgBox(FS9Path)
+            Dim Message As String = "The path you specified does not exist. Use the Browse button to find the correct path to your root FS9 folder."
+            MsgBox(Message)
             Exit Sub
         End If
         ' Starting a process with a folder path lets the shell open that folder in a window.
@@ -1782,8 +1782,8 @@ CancelledEntry:
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         If TextBox2.Text = Nothing Or Not System.IO.Directory.Exists(TextBox2.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FSXPath As String = "The path you specified does not exist. Use the Browse button to find the correct path to your root FSX folder."
-            MsgBox(FSXPath)
+            Dim Message As String = "The path you specified does not exist. Use the Browse button to find the correct path to your root FSX folder."
+            MsgBox(Message)
             Exit Sub
         End If
         Dim myRunProcess As System.Diagnostics.Process = New System.Diagnostics.Process()
@@ -1814,8 +1814,8 @@ CancelledEntry:
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         If TextBox3.Text = Nothing Or Not System.IO.Directory.Exists(TextBox3.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FS2002Path As String = "The path you specified does not exist. Use the Browse button to find the correct path to your root FS2002 folder."
-            MsgBox(FS2002Path)
+            Dim Message As String = "The path you specified does not exist. Use the Browse button to find the correct path to your root FS2002 folder."
+            MsgBox(Message)
             Exit Sub
         End If
         Dim myRunProcess As System.Diagnostics.Process = New System.Diagnostics.Process()
@@ -1836,11 +1836,11 @@ CancelledEntry:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If TextBox1.Text = Nothing Then
             Me.DialogResult = DialogResult.None
-            Dim FS9Path As String = "If you want to create a database for your FS9 installation, you must enter your root FS9 folder in the second box, " _
+            Dim Message As String = "If you want to create a database for your FS9 installation, you must enter your root FS9 folder in the second box, " _
             & "Use the Browse button to navigate to your root FS9 folder." & vbNewLine & vbNewLine _
             & "The root FS9 folder is usually the following folder:" & vbNewLine & vbNewLine _
             & "C:\Program Files\Microsoft Games\Flight Simulator 9"
-            MsgBox(FS9Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
 
@@ -1854,27 +1854,25 @@ CancelledEntry:
 
         If Not System.IO.Directory.Exists(TextBox1.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FS9Path As String = "The folder you specified in the second box does not exist. " & _
+            Dim Message As String = "The folder you specified in the second box does not exist. " & _
             "You must enter your root FS9 folder in the second box. " & _
             "Use the Browse button to navigate to your root FS9 folder." & vbNewLine & vbNewLine & _
             "The root FS9 folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\Flight Simulator 9"
-            MsgBox(FS9Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
-
-        Length = Len(TextBox1.Text)
 
         ' A folder is accepted when its name ends in the usual folder name or it contains fs9.exe.
         If Not Strings.Right(TextBox1.Text, 18) = "Flight Simulator 9" Then
             If Not System.IO.File.Exists(TextBox1.Text & "\fs9.exe") Then
                 Me.DialogResult = DialogResult.None
-                Dim FS9Path As String = "The folder you specified in the second box does not appear to be a root FS9 folder. " & _
+                Dim Message As String = "The folder you specified in the second box does not appear to be a root FS9 folder. " & _
                 "You must enter your root FS9 folder in the second box, " & _
                 "Use the Browse button to navigate to your root FS9 folder." & vbNewLine & vbNewLine & _
                 "The root FS9 folder is usually the following folder:" & vbNewLine & vbNewLine & _
                 "C:\Program Files\Microsoft Games\Flight Simulator 9"
-                MsgBox(FS9Path, MsgBoxStyle.SystemModal)
+                MsgBox(Message, MsgBoxStyle.SystemModal)
                 Exit Sub
             Else
                 FS9Found = True
@@ -1926,23 +1924,23 @@ CancelledEntry:
             FilesMissing = "    NAMES.CSV" & vbNewLine
         End If
         If NamesMissing = True Then
-            Dim converted10 As String = "The following files are missing from Destination Finder's application folder:" & vbNewLine _
+            Dim Message As String = "The following files are missing from Destination Finder's application folder:" & vbNewLine _
             & vbNewLine & FilesMissing & vbNewLine _
             & "These files are needed by the Database Creator. " _
             & "The Database Creator cannot run until all of these files are replaced. You should copy " _
             & "these files from your original download of Destination Finder into Destination Finder's application folder." _
             & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
         If TextBox2.Text = Nothing Then
             Me.DialogResult = DialogResult.None
-            Dim FSXPath As String = "If you want to create a database for your FSX installation, you must enter your root FSX folder in the first box. " _
+            Dim Message As String = "If you want to create a database for your FSX installation, you must enter your root FSX folder in the first box. " _
             & "Use the Browse button to navigate to your root FSX folder." & vbNewLine & vbNewLine _
             & "The root FSX folder is usually the following folder:" & vbNewLine & vbNewLine _
             & "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X"
-            MsgBox(FSXPath, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
 
@@ -1954,26 +1952,24 @@ CancelledEntry:
 
         If Not System.IO.Directory.Exists(TextBox2.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FSXPath As String = "The folder you specified in the first box does not exist. " & _
+            Dim Message As String = "The folder you specified in the first box does not exist. " & _
             "You must enter your root FSX folder in the first box. " & _
             "Use the Browse button to navigate to your root FSX folder." & vbNewLine & vbNewLine & _
             "The root FSX folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X"
-            MsgBox(FSXPath, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
-
-        Length = Len(TextBox2.Text)
 
         If Not Strings.Right(TextBox2.Text, 28) = "Microsoft Flight Simulator X" Then
             If Not System.IO.File.Exists(TextBox2.Text & "\fsx.exe") Then
                 Me.DialogResult = DialogResult.None
-                Dim FSXPath As String = "The folder you specified in the first box does not appear to be a root FSX folder. " & _
+                Dim Message As String = "The folder you specified in the first box does not appear to be a root FSX folder. " & _
                 "You must enter your root FSX folder in the first box. " & _
                 "Use the Browse button to navigate to your root FSX folder." & vbNewLine & vbNewLine & _
                 "The root FSX folder is usually the following folder:" & vbNewLine & vbNewLine & _
                 "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X"
-                MsgBox(FSXPath, MsgBoxStyle.SystemModal)
+                MsgBox(Message, MsgBoxStyle.SystemModal)
                 Exit Sub
             Else
                 FSXFound = True
@@ -2006,7 +2002,7 @@ CancelledEntry:
             FilesMissing &= "    F5.CSV" & vbNewLine
         End If
         If NamesMissing = True Then
-            Dim converted10 As String = "The following files are missing from the root folder of your FSX installation:" & vbNewLine _
+            Dim Message As String = "The following files are missing from the root folder of your FSX installation:" & vbNewLine _
             & vbNewLine & FilesMissing & vbNewLine _
             & "These files are needed by the Database Creator. " _
             & "The Database Creator cannot run until this problem has been remedied." _
@@ -2017,7 +2013,7 @@ CancelledEntry:
             & "pplication folder, and then run it using one or more of the three buttons at the top of Destination Finder’s Database screen. See the Readme for details of " _
             & "Tom Fairley's website address." _
             & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
@@ -2043,11 +2039,11 @@ CancelledEntry:
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If TextBox3.Text = Nothing Then
             Me.DialogResult = DialogResult.None
-            Dim FS2002Path As String = "If you want to create a database for your FS2002 installation, you must enter your root FS2002 folder in the third box, " _
+            Dim Message As String = "If you want to create a database for your FS2002 installation, you must enter your root FS2002 folder in the third box, " _
             & "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine _
             & "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine _
             & "C:\Program Files\Microsoft Games\FS2002"
-            MsgBox(FS2002Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
 
@@ -2059,26 +2055,24 @@ CancelledEntry:
 
         If Not System.IO.Directory.Exists(TextBox3.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FS2002Path As String = "The folder you specified in the third box does not exist. " & _
+            Dim Message As String = "The folder you specified in the third box does not exist. " & _
             "You must enter your root FS2002 folder in the third box. " & _
             "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine & _
             "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\FS2002"
-            MsgBox(FS2002Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
-
-        Length = Len(TextBox3.Text)
 
         If Not Strings.Right(TextBox3.Text, 6) = "FS2002" Then
             If Not System.IO.File.Exists(TextBox3.Text & "\fs2002.exe") Then
                 Me.DialogResult = DialogResult.None
-                Dim FS2002Path As String = "The folder you specified in the third box does not appear to be a root FS2002 folder. " & _
+                Dim Message As String = "The folder you specified in the third box does not appear to be a root FS2002 folder. " & _
                 "You must enter your root FS2002 folder in the third box, " & _
                 "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine & _
                 "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine & _
                 "C:\Program Files\Microsoft Games\FS2002"
-                MsgBox(FS2002Path, MsgBoxStyle.SystemModal)
+                MsgBox(Message, MsgBoxStyle.SystemModal)
                 Exit Sub
             Else
                 FS2002Found = True
@@ -2121,23 +2115,23 @@ CancelledEntry:
             FilesMissing = "    NAMES.CSV" & vbNewLine
         End If
         If NamesMissing = True Then
-            Dim converted10 As String = "The following files are missing from Destination Finder's application folder:" & vbNewLine _
+            Dim Message As String = "The following files are missing from Destination Finder's application folder:" & vbNewLine _
             & vbNewLine & FilesMissing & vbNewLine _
             & "These files are needed by the Database Creator. " _
             & "The Database Creator cannot run until all of these files are replaced. You should copy " _
             & "these files from your original download of Destination Finder into Destination Finder's application folder." _
             & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
         If TextBox3.Text = Nothing Then
             Me.DialogResult = DialogResult.None
-            Dim FS2002Path As String = "If you want to create a database for your FS2002 installation, you must enter your root FS2002 folder in the third box, " _
+            Dim Message As String = "If you want to create a database for your FS2002 installation, you must enter your root FS2002 folder in the third box, " _
             & "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine _
             & "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine _
             & "C:\Program Files\Microsoft Games\FS2002"
-            MsgBox(FS2002Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
 
@@ -2149,26 +2143,24 @@ CancelledEntry:
 
         If Not System.IO.Directory.Exists(TextBox3.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FS2002Path As String = "The folder you specified in the third box does not exist. " & _
+            Dim Message As String = "The folder you specified in the third box does not exist. " & _
             "You must enter your root FS2002 folder in the third box. " & _
             "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine & _
             "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\FS2002"
-            MsgBox(FS2002Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
-
-        Length = Len(TextBox3.Text)
 
         If Not Strings.Right(TextBox3.Text, 6) = "FS2002" Then
             If Not System.IO.File.Exists(TextBox3.Text & "\fs2002.exe") Then
                 Me.DialogResult = DialogResult.None
-                Dim FS2002Path As String = "The folder you specified in the third box does not appear to be a root FS2002 folder. " & _
+                Dim Message As String = "The folder you specified in the third box does not appear to be a root FS2002 folder. " & _
                 "You must enter your root FS2002 folder in the third box, " & _
                 "Use the Browse button to navigate to your root FS2002 folder." & vbNewLine & vbNewLine & _
                 "The root FS2002 folder is usually the following folder:" & vbNewLine & vbNewLine & _
                 "C:\Program Files\Microsoft Games\FS2002"
-                MsgBox(FS2002Path, MsgBoxStyle.SystemModal)
+                MsgBox(Message, MsgBoxStyle.SystemModal)
                 Exit Sub
             Else
                 FS2002Found = True
@@ -2195,7 +2187,7 @@ CancelledEntry:
             FilesMissing = "    R5.CSV" & vbNewLine
         End If
         If NamesMissing = True Then
-            Dim converted10 As String = "The following files are missing from the root folder of your FS2002 installation:" & vbNewLine _
+            Dim Message As String = "The following files are missing from the root folder of your FS2002 installation:" & vbNewLine _
             & vbNewLine & FilesMissing & vbNewLine _
             & "These files are needed by the Database Creator. " _
             & "The Database Creator cannot run until this problem has been remedied." _
@@ -2206,7 +2198,7 @@ CancelledEntry:
             & "pplication folder, and then run it using one or more of the three buttons at the top of Destination Finder’s Database screen. See the Readme for details of " _
             & "Tom Fairley's website address." _
             & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
@@ -2245,11 +2237,11 @@ CancelledEntry:
 
         If TextBox2.Text = Nothing Then
             Me.DialogResult = DialogResult.None
-            Dim FSXPath As String = "If you want to create a database for your FSX installation, you must enter your root FSX folder in the first box. " _
+            Dim Message As String = "If you want to create a database for your FSX installation, you must enter your root FSX folder in the first box. " _
             & "Use the Browse button to navigate to your root FSX folder." & vbNewLine & vbNewLine _
             & "The root FSX folder is usually the following folder:" & vbNewLine & vbNewLine _
             & "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X"
-            MsgBox(FSXPath, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
 
@@ -2261,26 +2253,24 @@ CancelledEntry:
 
         If Not System.IO.Directory.Exists(TextBox2.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FSXPath As String = "The folder you specified in the first box does not exist. " & _
+            Dim Message As String = "The folder you specified in the first box does not exist. " & _
             "You must enter your root FSX folder in the first box. " & _
             "Use the Browse button to navigate to your root FSX folder." & vbNewLine & vbNewLine & _
             "The root FSX folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X"
-            MsgBox(FSXPath, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
-
-        Length = Len(TextBox2.Text)
 
         If Not Strings.Right(TextBox2.Text, 28) = "Microsoft Flight Simulator X" Then
             If Not System.IO.File.Exists(TextBox2.Text & "\fsx.exe") Then
                 Me.DialogResult = DialogResult.None
-                Dim FSXPath As String = "The folder you specified in the first box does not appear to be a root FSX folder. " & _
+                Dim Message As String = "The folder you specified in the first box does not appear to be a root FSX folder. " & _
                 "You must enter your root FSX folder in the first box. " & _
                 "Use the Browse button to navigate to your root FSX folder." & vbNewLine & vbNewLine & _
                 "The root FSX folder is usually the following folder:" & vbNewLine & vbNewLine & _
                 "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X"
-                MsgBox(FSXPath, MsgBoxStyle.SystemModal)
+                MsgBox(Message, MsgBoxStyle.SystemModal)
                 Exit Sub
             Else
                 FSXFound = True
@@ -2309,11 +2299,11 @@ CancelledEntry:
         ' for the tool in AppPath and in the sim folder. It is checked before the screen changes,
         ' so a missing file leaves the folder screen in place.
         If File.Exists("MAKERWYS.EXE") = False Then
-            Dim converted10 As String = "The file MAKERWYS.EXE is missing from Destination Finder's application folder." _
+            Dim Message As String = "The file MAKERWYS.EXE is missing from Destination Finder's application folder." _
                 & " You will need to download Destination Finder again to obtain a fresh copy of MAKERWYS.EXE." _
                 & " Alternatively, you can download it direct from Tom Fairley's homepage." _
                 & " You will need version 4.28 or greater of MAKERWYS.EXE."
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
@@ -2342,23 +2332,23 @@ CancelledEntry:
             FilesMissing = "    NAMES.CSV" & vbNewLine
         End If
         If NamesMissing = True Then
-            Dim converted10 As String = "The following files are missing from Destination Finder's application folder:" & vbNewLine _
+            Dim Message As String = "The following files are missing from Destination Finder's application folder:" & vbNewLine _
             & vbNewLine & FilesMissing & vbNewLine _
             & "These files are needed by the Database Creator. " _
             & "The Database Creator cannot run until all of these files are replaced. You should copy " _
             & "these files from your original download of Destination Finder into Destination Finder's application folder." _
             & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
         If TextBox1.Text = Nothing Then
             Me.DialogResult = DialogResult.None
-            Dim FS9Path As String = "If you want to create a database for your FS9 installation, you must enter your root FS9 folder in the second box, " _
+            Dim Message As String = "If you want to create a database for your FS9 installation, you must enter your root FS9 folder in the second box, " _
             & "Use the Browse button to navigate to your root FS9 folder." & vbNewLine & vbNewLine _
             & "The root FS9 folder is usually the following folder:" & vbNewLine & vbNewLine _
             & "C:\Program Files\Microsoft Games\Flight Simulator 9"
-            MsgBox(FS9Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
 
@@ -2370,26 +2360,24 @@ CancelledEntry:
 
         If Not System.IO.Directory.Exists(TextBox1.Text) Then
             Me.DialogResult = DialogResult.None
-            Dim FS9Path As String = "The folder you specified in the second box does not exist. " & _
+            Dim Message As String = "The folder you specified in the second box does not exist. " & _
             "You must enter your root FS9 folder in the second box. " & _
             "Use the Browse button to navigate to your root FS9 folder." & vbNewLine & vbNewLine & _
             "The root FS9 folder is usually the following folder:" & vbNewLine & vbNewLine & _
             "C:\Program Files\Microsoft Games\Flight Simulator 9"
-            MsgBox(FS9Path, MsgBoxStyle.SystemModal)
+            MsgBox(Message, MsgBoxStyle.SystemModal)
             Exit Sub
         End If
-
-        Length = Len(TextBox1.Text)
 
         If Not Strings.Right(TextBox1.Text, 18) = "Flight Simulator 9" Then
             If Not System.IO.File.Exists(TextBox1.Text & "\fs9.exe") Then
                 Me.DialogResult = DialogResult.None
-                Dim FS9Path As String = "The folder you specified in the second box does not appear to be a root FS9 folder. " & _
+                Dim Message As String = "The folder you specified in the second box does not appear to be a root FS9 folder. " & _
                 "You must enter your root FS9 folder in the second box, " & _
                 "Use the Browse button to navigate to your root FS9 folder." & vbNewLine & vbNewLine & _
                 "The root FS9 folder is usually the following folder:" & vbNewLine & vbNewLine & _
                 "C:\Program Files\Microsoft Games\Flight Simulator 9"
-                MsgBox(FS9Path, MsgBoxStyle.SystemModal)
+                MsgBox(Message, MsgBoxStyle.SystemModal)
                 Exit Sub
             Else
                 FS9Found = True
@@ -2421,7 +2409,7 @@ CancelledEntry:
             FilesMissing &= "    F5.CSV" & vbNewLine
         End If
         If NamesMissing = True Then
-            Dim converted10 As String = "The following files are missing from the root folder of your FS9 installation:" & vbNewLine _
+            Dim Message As String = "The following files are missing from the root folder of your FS9 installation:" & vbNewLine _
             & vbNewLine & FilesMissing & vbNewLine _
             & "These files are needed by the Database Creator. " _
             & "The Database Creator cannot run until this problem has been remedied." _
@@ -2432,7 +2420,7 @@ CancelledEntry:
             & "pplication folder, and then run it using one or more of the three buttons at the top of Destination Finder’s Database screen. See the Readme for details of " _
             & "Tom Fairley's website address." _
             & vbNewLine & vbNewLine & "Destination Finder's application folder is:" & vbNewLine & vbNewLine & AppPath
-            MsgBox(converted10)
+            MsgBox(Message)
             Exit Sub
         End If
 
