@@ -1,4 +1,0 @@
-Partial Class formResultsGrid
-    Inherits System.Windows.Forms.Form
-
-End Class
