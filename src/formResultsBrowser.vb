@@ -43,16 +43,16 @@ Public Class formResultsBrowser
             Exit Sub
         End If
         Dim Extn As String = Path.GetExtension(My.Settings.SaveAirportDetailsPath)
-        Dim AIS As String
+        Dim DetailsText As String
         If StrComp(Extn, ".htm", CompareMethod.Text) = 0 OrElse StrComp(Extn, ".html", CompareMethod.Text) = 0 Then
-            AIS = ResultsBrowserHTML
+            DetailsText = ResultsBrowserHTML
         ElseIf Append = True Then
-            AIS = vbCrLf & vbCrLf & Asterisks & ResultsBrowserText
+            DetailsText = vbCrLf & vbCrLf & Asterisks & ResultsBrowserText
         Else
-            AIS = ResultsBrowserText
+            DetailsText = ResultsBrowserText
         End If
         Dim ReadText = New StreamWriter(My.Settings.SaveAirportDetailsPath, Append)
-        ReadText.Write(AIS)
+        ReadText.Write(DetailsText)
         ReadText.Close()
     End Sub
 

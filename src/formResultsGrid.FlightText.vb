@@ -7,57 +7,57 @@ Partial Public Class formResultsGrid
     ''' to the alternate.
     ''' </summary>
     Public Function AirportInfo()
-        Dim rt As Short
-        Dim Rescell As Integer
+        Dim SelectedRow As Short
+        Dim SelectedIndex As Integer
         If AlternateAirportIndex = -1 Then
             ' The row index is used directly as the first index into ResultsSortedFull, so grid
             ' row order and array row order have to match.
-            rt = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)
+            SelectedRow = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)
             Dim ICAOtxt As String
-            ICAOtxt = ResultsSortedFull(rt, 0)
-            Dim DAi As Integer
+            ICAOtxt = ResultsSortedFull(SelectedRow, 0)
+            Dim DataIndex As Integer
             ' Looks up the selected row's identifier in column 0 of DataArray. The first match
             ' wins.
-            For DAi = 0 To DataArray.GetUpperBound(0)
-                If DataArray(DAi, 0) = ICAOtxt Then
-                    ResCell = DAi
+            For DataIndex = 0 To DataArray.GetUpperBound(0)
+                If DataArray(DataIndex, 0) = ICAOtxt Then
+                    SelectedIndex = DataIndex
                     Exit For
                 End If
             Next
-            Dim DCvs As String
+            Dim StartCivilMilitary As String
             ' AndAlso skips the DataArray lookup when StartAirportIndex is -1, so index -1 is
             ' never read.
             If StartAirportIndex <> -1 AndAlso DataArray(StartAirportIndex, 7) = True Then
-                DCvs = "Civil"
+                StartCivilMilitary = "Civil"
             Else
-                DCvs = "Military"
+                StartCivilMilitary = "Military"
             End If
-            Dim DCvms As String
-            If DataArray(ResCell, 7) = True Then
-                DCvms = "Civil"
+            Dim EndCivilMilitary As String
+            If DataArray(SelectedIndex, 7) = True Then
+                EndCivilMilitary = "Civil"
             Else
-                DCvms = "Military"
+                EndCivilMilitary = "Military"
             End If
-            Dim StAID As String
+            Dim StartID As String
             If StartAirportIndex = -1 Then
-                StAID = "Current Position"
+                StartID = "Current Position"
             Else
-                StAID = DataArray(StartAirportIndex, 0) & " (" & DataArray(StartAirportIndex, 4) & ")"
+                StartID = DataArray(StartAirportIndex, 0) & " (" & DataArray(StartAirportIndex, 4) & ")"
             End If
             Dim temp As String
             ' CInt rounds half to even, so 122.5 nm shows as 122 and 123.5 as 124. A true heading
             ' of 359.6 shows as 360°.
-            temp = "From " & StAID & " to " & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(rt, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(rt, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(rt, 14)) & "°" & vbCrLf
+            temp = "From " & StartID & " to " & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(SelectedRow, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(SelectedRow, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(SelectedRow, 14)) & "°" & vbCrLf
             ' Column 15 may be empty. In that case the time-en-route line is left out here, while
             ' FlightString always writes it.
-            If ResultsSortedFull(rt, 15) <> Nothing Then
-                temp = temp & "Estimated Time Enroute = " & ResultsSortedFull(rt, 15) & vbCrLf
+            If ResultsSortedFull(SelectedRow, 15) <> Nothing Then
+                temp = temp & "Estimated Time Enroute = " & ResultsSortedFull(SelectedRow, 15) & vbCrLf
             End If
             ' The start-airport block is only written when the flight starts at an airport, not at
             ' the current position.
             If StartAirportIndex <> -1 Then
                 ' Columns 34, 33 and 36 hold notes that use "#" as a line separator.
-                temp = temp & vbCrLf & vbCrLf & DataArray(StartAirportIndex, 0) & " (" & DataArray(StartAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Altitude: " & CInt(DataArray(StartAirportIndex, 5)) & " ft" & vbCrLf & "Magnetic Variation: " & CInt(DataArray(StartAirportIndex, 6)) & vbCrLf & "Civil/Military: " & DCvs & vbCrLf & vbCrLf & Replace(DataArray(StartAirportIndex, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(StartAirportIndex, 33), "#", vbCrLf) & vbCrLf & vbCrLf
+                temp = temp & vbCrLf & vbCrLf & DataArray(StartAirportIndex, 0) & " (" & DataArray(StartAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Altitude: " & CInt(DataArray(StartAirportIndex, 5)) & " ft" & vbCrLf & "Magnetic Variation: " & CInt(DataArray(StartAirportIndex, 6)) & vbCrLf & "Civil/Military: " & StartCivilMilitary & vbCrLf & vbCrLf & Replace(DataArray(StartAirportIndex, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(StartAirportIndex, 33), "#", vbCrLf) & vbCrLf & vbCrLf
                 If DataArray(StartAirportIndex, 36) <> Nothing Then
                     temp = temp + Replace(DataArray(StartAirportIndex, 36), "#", vbCrLf) & vbCrLf & vbCrLf
                 End If
@@ -72,7 +72,7 @@ Partial Public Class formResultsGrid
                     temp = temp & DataArray(StartAirportIndex, 1) & vbCrLf
                 End If
             End If
-            temp = temp & vbCrLf & vbCrLf & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Altitude: " & CInt(DataArray(EndAirportIndex, 5)) & " ft" & vbCrLf & "Magnetic Variation: " & CInt(DataArray(EndAirportIndex, 6)) & vbCrLf & "Civil/Military: " & DCvms & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 33), "#", vbCrLf) & vbCrLf & vbCrLf
+            temp = temp & vbCrLf & vbCrLf & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Altitude: " & CInt(DataArray(EndAirportIndex, 5)) & " ft" & vbCrLf & "Magnetic Variation: " & CInt(DataArray(EndAirportIndex, 6)) & vbCrLf & "Civil/Military: " & EndCivilMilitary & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 33), "#", vbCrLf) & vbCrLf & vbCrLf
             If DataArray(EndAirportIndex, 36) <> Nothing Then
                 temp = temp + Replace(DataArray(EndAirportIndex, 36), "#", vbCrLf) & vbCrLf & vbCrLf
             End If
@@ -87,31 +87,31 @@ Partial Public Class formResultsGrid
             End If
             Return temp
         Else
-            rt = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)
+            SelectedRow = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)
             Dim ICAOtxt As String
-            ICAOtxt = ResultsSortedFull(rt, 0)
-            Dim DAii As Integer
-            For DAii = 0 To DataArray.GetUpperBound(0)
-                If DataArray(DAii, 0) = ICAOtxt Then
+            ICAOtxt = ResultsSortedFull(SelectedRow, 0)
+            Dim DataIndex As Integer
+            For DataIndex = 0 To DataArray.GetUpperBound(0)
+                If DataArray(DataIndex, 0) = ICAOtxt Then
                     ' This changes the shared EndAirportIndex, so later calls see the airport from
                     ' the selected row.
-                    EndAirportIndex = DAii
+                    EndAirportIndex = DataIndex
                     Exit For
                 End If
             Next
-            Dim DCvms As String
+            Dim EndCivilMilitary As String
             If DataArray(EndAirportIndex, 7) = True Then
-                DCvms = "Civil"
+                EndCivilMilitary = "Civil"
             Else
-                DCvms = "Military"
+                EndCivilMilitary = "Military"
             End If
             Dim temp As String
             ' Unlike the normal branch, this text begins with two blank lines.
-            temp = vbCrLf & vbCrLf & "From " & DataArray(AlternateAirportIndex, 0) & " (" & DataArray(AlternateAirportIndex, 4) & ")" & " to " & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(rt, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(rt, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(rt, 14)) & "°" & vbCrLf
-            If ResultsSortedFull(rt, 15) <> Nothing Then
-                temp = temp & "Estimated Time Enroute = " & ResultsSortedFull(rt, 15) & vbCrLf
+            temp = vbCrLf & vbCrLf & "From " & DataArray(AlternateAirportIndex, 0) & " (" & DataArray(AlternateAirportIndex, 4) & ")" & " to " & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(SelectedRow, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(SelectedRow, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(SelectedRow, 14)) & "°" & vbCrLf
+            If ResultsSortedFull(SelectedRow, 15) <> Nothing Then
+                temp = temp & "Estimated Time Enroute = " & ResultsSortedFull(SelectedRow, 15) & vbCrLf
             End If
-            temp = temp & vbCrLf & vbCrLf & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & " (Alternate)" & vbCrLf & vbCrLf & "Altitude: " & CInt(DataArray(EndAirportIndex, 5)) & " ft" & vbCrLf & "Magnetic Variation: " & CInt(DataArray(EndAirportIndex, 6)) & vbCrLf & "Civil/Military: " & DCvms & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 33), "#", vbCrLf) & vbCrLf & vbCrLf
+            temp = temp & vbCrLf & vbCrLf & DataArray(EndAirportIndex, 0) & " (" & DataArray(EndAirportIndex, 4) & ")" & " (Alternate)" & vbCrLf & vbCrLf & "Altitude: " & CInt(DataArray(EndAirportIndex, 5)) & " ft" & vbCrLf & "Magnetic Variation: " & CInt(DataArray(EndAirportIndex, 6)) & vbCrLf & "Civil/Military: " & EndCivilMilitary & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(EndAirportIndex, 33), "#", vbCrLf) & vbCrLf & vbCrLf
             If DataArray(EndAirportIndex, 36) <> Nothing Then
                 temp = temp + Replace(DataArray(EndAirportIndex, 36), "#", vbCrLf) & vbCrLf & vbCrLf
             End If
@@ -131,16 +131,16 @@ Partial Public Class formResultsGrid
     ''' A start of -1 (a search from the current position) shows as "Current Position".
     ''' </summary>
     Public Function FlightString(ByVal start As Integer, ByVal ends As Integer, ByVal r1 As Short)
-        Dim StAID As String
+        Dim StartID As String
         If start = -1 Then
-            StAID = "Current Position"
+            StartID = "Current Position"
         Else
-            StAID = DataArray(start, 0) & " (" & Trim(DataArray(start, 4)) & ")"
+            StartID = DataArray(start, 0) & " (" & Trim(DataArray(start, 4)) & ")"
         End If
         Dim temp As String
         ' The text always ends with three line breaks, which separates one leg from the text after
         ' it.
-        temp = "From " & StAID & " to " & DataArray(ends, 0) & " (" & Trim(DataArray(ends, 4)) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(r1, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(r1, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(r1, 14)) & "°" & vbCrLf & "Estimated Time Enroute = " & ResultsSortedFull(r1, 15) & vbCrLf & vbCrLf & vbCrLf
+        temp = "From " & StartID & " to " & DataArray(ends, 0) & " (" & Trim(DataArray(ends, 4)) & ")" & vbCrLf & vbCrLf & "Distance = " & CInt(ResultsSortedFull(r1, 9)) & " nm" & vbCrLf & "True Heading = " & CInt(ResultsSortedFull(r1, 10)) & "°" & vbCrLf & "Mag Heading = " & CInt(ResultsSortedFull(r1, 14)) & "°" & vbCrLf & "Estimated Time Enroute = " & ResultsSortedFull(r1, 15) & vbCrLf & vbCrLf & vbCrLf
         Return temp
     End Function
 End Class

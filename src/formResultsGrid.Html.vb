@@ -244,7 +244,7 @@ Partial Class formResultsGrid
             ' In Visual Basic a string compared with "= Nothing" is also true when it is empty, so
             ' an unset path and a blank path both lead to the prompt.
             If My.Settings.FS9Path = Nothing OrElse IO.Directory.Exists(My.Settings.FS9Path) = False Then
-                Dim MsgBoxResult As MsgBoxResult
+                Dim Answer As MsgBoxResult
                 Dim FileMissingMessage As String
                 FileMissingMessage = "Destination Finder does not know where your root FS9 folder is. " _
                                     & "Do you want to define where your root FS9 folder is now? " _
@@ -255,8 +255,8 @@ Partial Class formResultsGrid
                                     & "Click No to save the airport/flight details to the Clipboard instead." _
                                     & vbCrLf & vbCrLf _
                                     & "Click Cancel to take no further action."
-                MsgBoxResult = MsgBox(FileMissingMessage, MsgBoxStyle.YesNoCancel)
-                Select Case MsgBoxResult
+                Answer = MsgBox(FileMissingMessage, MsgBoxStyle.YesNoCancel)
+                Select Case Answer
                     Case MsgBoxResult.Yes
                         ' The loop repeats until a folder is accepted. Cancelling the folder
                         ' dialog, or answering No to trying again, leaves the handler with nothing
@@ -273,7 +273,7 @@ Partial Class formResultsGrid
                             ' again.
                             If Microsoft.VisualBasic.Right(FS9Path, 18) <> "Flight Simulator 9" Then
                                 If IO.File.Exists(FS9Path & "\fs9.exe") = False Then
-                                    Dim MsgBoxResult1 As MsgBoxResult
+                                    Dim Answer1 As MsgBoxResult
                                     Me.DialogResult = Windows.Forms.DialogResult.None
                                     FileMissingMessage = "The folder you specified does not appear to be a root FS9 folder." _
                                                         & vbCrLf & vbCrLf _
@@ -282,8 +282,8 @@ Partial Class formResultsGrid
                                                         & "C:\Program Files\Microsoft Games\Flight Simulator 9" _
                                                         & vbCrLf & vbCrLf _
                                                         & "Do you want to try again?"
-                                    MsgBoxResult1 = MsgBox(FileMissingMessage, MsgBoxStyle.YesNo)
-                                    If MsgBoxResult1 = MsgBoxResult.No Then Exit Sub
+                                    Answer1 = MsgBox(FileMissingMessage, MsgBoxStyle.YesNo)
+                                    If Answer1 = MsgBoxResult.No Then Exit Sub
                                 Else
                                     My.Settings.FS9Path = FS9Path
                                     Exit Do
@@ -310,7 +310,7 @@ Partial Class formResultsGrid
                 FileWriter.Write(ResultsString)
                 FileWriter.Close()
             Else
-                Dim MsgBoxResult As MsgBoxResult
+                Dim Answer As MsgBoxResult
                 Dim NoBriefMissingMessage As String
                 NoBriefMissingMessage = "The kneeboard file used for this purpose (NOBRIEF.HTM) appears to be missing from your FS9 installation. " _
                                         & "Do you want to recreate it?" _
@@ -320,8 +320,8 @@ Partial Class formResultsGrid
                                         & "Click No to save the airport/flight details to the Clipboard instead." _
                                         & vbCrLf & vbCrLf _
                                         & "Click Cancel to take no further action."
-                MsgBoxResult = MsgBox(NoBriefMissingMessage, MsgBoxStyle.YesNoCancel)
-                Select Case MsgBoxResult
+                Answer = MsgBox(NoBriefMissingMessage, MsgBoxStyle.YesNoCancel)
+                Select Case Answer
                     Case MsgBoxResult.Yes
                         ' Recreating only creates the file itself, so the uires folder must
                         ' already exist under the chosen root.
@@ -338,7 +338,7 @@ Partial Class formResultsGrid
 
         ElseIf Sim = "FSX" Then
             If My.Settings.FSXPath = Nothing OrElse IO.Directory.Exists(My.Settings.FSXPath) = False Then
-                Dim MsgBoxResult As MsgBoxResult
+                Dim Answer As MsgBoxResult
                 Dim FileMissingMessage As String
                 FileMissingMessage = "Destination Finder does not know where your root FSX folder is. " _
                                     & "Do you want to define where your root FSX folder is now? " _
@@ -349,8 +349,8 @@ Partial Class formResultsGrid
                                     & "Click No to save the airport/flight details to the Clipboard instead." _
                                     & vbCrLf & vbCrLf _
                                     & "Click Cancel to take no further action."
-                MsgBoxResult = MsgBox(FileMissingMessage, MsgBoxStyle.YesNoCancel)
-                Select Case MsgBoxResult
+                Answer = MsgBox(FileMissingMessage, MsgBoxStyle.YesNoCancel)
+                Select Case Answer
                     Case MsgBoxResult.Yes
                         Do
                             Dim FolderBrowserDialog1Result As DialogResult = FolderBrowserDialog1.ShowDialog()
@@ -364,7 +364,7 @@ Partial Class formResultsGrid
                             ' fsx.exe.
                             If Microsoft.VisualBasic.Right(FSXPath, 28) <> "Microsoft Flight Simulator X" Then
                                 If IO.File.Exists(FSXPath & "\fsx.exe") = False Then
-                                    Dim MsgBoxResult1 As MsgBoxResult
+                                    Dim Answer1 As MsgBoxResult
                                     Me.DialogResult = Windows.Forms.DialogResult.None
                                     FileMissingMessage = "The folder you specified does not appear to be a root FSX folder." _
                                                         & vbCrLf & vbCrLf _
@@ -373,8 +373,8 @@ Partial Class formResultsGrid
                                                         & "C:\Program Files\Microsoft Games\Microsoft Flight Simulator X" _
                                                         & vbCrLf & vbCrLf _
                                                         & "Do you want to try again?"
-                                    MsgBoxResult1 = MsgBox(FileMissingMessage, MsgBoxStyle.YesNo)
-                                    If MsgBoxResult1 = MsgBoxResult.No Then Exit Sub
+                                    Answer1 = MsgBox(FileMissingMessage, MsgBoxStyle.YesNo)
+                                    If Answer1 = MsgBoxResult.No Then Exit Sub
                                 Else
                                     My.Settings.FSXPath = FSXPath
                                     Exit Do
@@ -399,7 +399,7 @@ Partial Class formResultsGrid
                 FileWriter.Write(ResultsString)
                 FileWriter.Close()
             Else
-                Dim MsgBoxResult As MsgBoxResult
+                Dim Answer As MsgBoxResult
                 Dim NoBriefMissingMessage As String
                 NoBriefMissingMessage = "The kneeboard file used for this purpose (NOBRIEF.HTM) appears to be missing from your FSX installation. " _
                                         & "Do you want to recreate it?" _
@@ -409,8 +409,8 @@ Partial Class formResultsGrid
                                         & "Click No to save the airport/flight details to the Clipboard instead." _
                                         & vbCrLf & vbCrLf _
                                         & "Click Cancel to take no further action."
-                MsgBoxResult = MsgBox(NoBriefMissingMessage, MsgBoxStyle.YesNoCancel)
-                Select Case MsgBoxResult
+                Answer = MsgBox(NoBriefMissingMessage, MsgBoxStyle.YesNoCancel)
+                Select Case Answer
                     Case MsgBoxResult.Yes
                         Dim NoBriefWriter As IO.StreamWriter = New IO.StreamWriter(NoBriefFile, False)
                         NoBriefWriter.Write(ResultsString)

@@ -14,7 +14,7 @@ Partial Public Class formResultsGrid
         ' Save results to file
 
         Dim filename As String ' As specified in FileOpen
-        Dim strfilepath As String = "" ' The full file path selected by the user
+        Dim DetailsText As String = "" ' The full file path selected by the user
         Dim strfile1 As String ' The filename part of the filepath
         Dim StrFileExt As String ' The file extension part of the filepath
 
@@ -61,16 +61,16 @@ Partial Public Class formResultsGrid
             ' Check if the file extension is htm or html, any case
             If StrComp(StrFileExt, ".htm", CompareMethod.Text) = 0 OrElse StrComp(StrFileExt, ".html", CompareMethod.Text) = 0 Then
                 ' HTML document
-                strfilepath = ResultsCopyStringHTML()
+                DetailsText = ResultsCopyStringHTML()
             Else
                 ' txt document
-                strfilepath = ResultsCopyString()
+                DetailsText = ResultsCopyString()
             End If
 
             ' The extension picked above decides the content: HTML for .htm or .html in any case,
             ' text for anything else. The file is always overwritten, never appended to.
             Dim writer As New StreamWriter(filename, False) ' False denotes overwrite existing file(s)
-            writer.Write(strfilepath)
+            writer.Write(DetailsText)
             writer.Close()
 
             ' The file dialog can change the working directory. Resetting it to AppPath keeps
@@ -87,7 +87,7 @@ Partial Public Class formResultsGrid
     ''' a file, copy to the clipboard instead, or cancel.
     ''' </summary>
     Private Sub ToolStripMenuItem14_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem14.Click
-        Dim strfilepath As String = "" ' The full file path selected by the user
+        Dim DetailsText As String = "" ' The full file path selected by the user
         Dim strfile1 As String ' The filename part of the filepath
 
         Dim strfile As String
@@ -107,14 +107,14 @@ Partial Public Class formResultsGrid
             ' Check if the file extension is htm or html, any case
             If StrComp(strfileext, ".htm", CompareMethod.Text) = 0 OrElse StrComp(strfileext, ".html", CompareMethod.Text) = 0 Then
                 ' HTML document
-                strfilepath = ResultsCopyStringHTML()
+                DetailsText = ResultsCopyStringHTML()
             Else
                 ' txt document
-                strfilepath = ResultsCopyString()
+                DetailsText = ResultsCopyString()
             End If
 
             writer = New StreamWriter(My.Settings.SaveAirportDetailsPath, False) ' Overwrite existing file(s)
-            writer.Write(strfilepath)
+            writer.Write(DetailsText)
             writer.Close()
 
         ElseIf My.Settings.SaveAirportDetailsPath = Nothing Then
@@ -184,15 +184,15 @@ Partial Public Class formResultsGrid
                     ' Check if the file extension is htm or html, any case
                     If StrComp(strfileext, ".htm", CompareMethod.Text) = 0 OrElse StrComp(strfileext, ".html", CompareMethod.Text) = 0 Then
                         ' HTML document
-                        strfilepath = ResultsCopyStringHTML()
+                        DetailsText = ResultsCopyStringHTML()
                     Else
                         ' txt document
-                        strfilepath = ResultsCopyString()
+                        DetailsText = ResultsCopyString()
                     End If
 
 
                     writer = New StreamWriter(My.Settings.SaveAirportDetailsPath, False) ' Overwrite existing file(s)
-                    writer.Write(strfilepath)
+                    writer.Write(DetailsText)
                     writer.Close()
 
                 End If
@@ -202,8 +202,8 @@ Partial Public Class formResultsGrid
 
                 ' The clipboard always gets the text form, whatever extension the remembered path
                 ' has.
-                strfilepath = ResultsCopyString()
-                Clipboard.SetText(strfilepath, TextDataFormat.Text)
+                DetailsText = ResultsCopyString()
+                Clipboard.SetText(DetailsText, TextDataFormat.Text)
 
             ElseIf Response = MsgBoxResult.Cancel Then
 
@@ -273,23 +273,23 @@ Partial Public Class formResultsGrid
                     ' Check if the file extension is htm or html, any case
                     If StrComp(strfileext, ".htm", CompareMethod.Text) = 0 OrElse StrComp(strfileext, ".html", CompareMethod.Text) = 0 Then
                         ' HTML document
-                        strfilepath = ResultsCopyStringHTML()
+                        DetailsText = ResultsCopyStringHTML()
                     Else
                         ' txt document
-                        strfilepath = ResultsCopyString()
+                        DetailsText = ResultsCopyString()
                     End If
 
 
                     writer = New StreamWriter(My.Settings.SaveAirportDetailsPath, False) ' Overwrite existing file(s)
-                    writer.Write(strfilepath)
+                    writer.Write(DetailsText)
                     writer.Close()
 
                 End If
 
             ElseIf Response = MsgBoxResult.No Then
 
-                strfilepath = ResultsCopyString()
-                Clipboard.SetText(strfilepath, TextDataFormat.Text)
+                DetailsText = ResultsCopyString()
+                Clipboard.SetText(DetailsText, TextDataFormat.Text)
 
             ElseIf Response = MsgBoxResult.Cancel Then
 
@@ -461,17 +461,17 @@ Partial Public Class formResultsGrid
         ' r1 = resultssortedfull row number
 
         Dim str As String
-        Dim c As String
+        Dim StartID As String
 
         If start = -1 Then
-            c = "Current Position"
+            StartID = "Current Position"
         Else
-            c = DataArray(start, 0) & " " & "(" & Trim(DataArray(start, 4)) & ")" ' Full ident
+            StartID = DataArray(start, 0) & " " & "(" & Trim(DataArray(start, 4)) & ")" ' Full ident
         End If
         ' Columns 9, 10 and 14 of ResultsSortedFull give distance, true heading and magnetic
         ' heading. CInt rounds half to even, so 12.5 nm shows as 12 and 13.5 nm as 14. Column 15,
         ' the time enroute, is shown as stored.
-        str = "<p style='line-height:125%'><b>From " & c & " to " & DataArray(ends, 0) & " " & "(" & Trim(DataArray(ends, 4)) & ")" & "</b></p>" & "<p style='line-height:125%;margin-left:1.0cm'>" & "Distance = " & CInt(ResultsSortedFull(r1, 9)) & " nm" & "<br>" & "True Heading = " & CInt(ResultsSortedFull(r1, 10)) & "°" & "<br>" & "Mag Heading = " & CInt(ResultsSortedFull(r1, 14)) & "°" & "<br>" & "Estimated Time Enroute = " & ResultsSortedFull(r1, 15) & "</p>"
+        str = "<p style='line-height:125%'><b>From " & StartID & " to " & DataArray(ends, 0) & " " & "(" & Trim(DataArray(ends, 4)) & ")" & "</b></p>" & "<p style='line-height:125%;margin-left:1.0cm'>" & "Distance = " & CInt(ResultsSortedFull(r1, 9)) & " nm" & "<br>" & "True Heading = " & CInt(ResultsSortedFull(r1, 10)) & "°" & "<br>" & "Mag Heading = " & CInt(ResultsSortedFull(r1, 14)) & "°" & "<br>" & "Estimated Time Enroute = " & ResultsSortedFull(r1, 15) & "</p>"
 
         FlightStringHTML = str
 

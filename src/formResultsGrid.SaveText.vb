@@ -71,20 +71,20 @@ Partial Public Class formResultsGrid
         'Flight details:
         'Find the array index of the selected row (destination airport):
 
-        Dim iFA As Short
+        Dim SelectedRow As Short
         ' The selected grid row index is used directly as the row in ResultsSortedFull, so the
         ' grid's row order must match that array. With several rows selected, the first one is
         ' used.
-        iFA = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)
-        Dim FA As String
-        FA = ResultsSortedFull(iFA, 0)
-        Dim FAa As Integer
+        SelectedRow = DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)
+        Dim SelectedID As String
+        SelectedID = ResultsSortedFull(SelectedRow, 0)
+        Dim SelectedIndex As Integer
         Dim i As Integer
         ' Takes the first DataArray row whose name matches. A duplicate name resolves to the
-        ' earlier row, and if no row matches, FAa stays 0.
+        ' earlier row, and if no row matches, SelectedIndex stays 0.
         For i = 0 To DataArray.GetUpperBound(0)
-            If DataArray(i, 0) = FA Then
-                FAa = i
+            If DataArray(i, 0) = SelectedID Then
+                SelectedIndex = i
                 Exit For
             End If
         Next
@@ -92,16 +92,16 @@ Partial Public Class formResultsGrid
         If AlternateAirportIndex = -1 Then
             'If the airport with an alternate runway has not been selected:
             If Reverse = False Then
-                PrimaryFlightString = FlightString(StartAirportIndex, FAa, iFA)
+                PrimaryFlightString = FlightString(StartAirportIndex, SelectedIndex, SelectedRow)
                 StartAirportInfoString = AirportInfoString(StartAirportIndex)
-                EndAirportInfoString = AirportInfoString(FAa)
+                EndAirportInfoString = AirportInfoString(SelectedIndex)
 
                 AllInfoString = PrimaryFlightString & Asterisks & StartAirportInfoString & Asterisks & EndAirportInfoString
             Else
                 ' With Reverse set, the selected airport is the departure and the start airport
                 ' the arrival, so the flight string and both info blocks swap ends.
-                PrimaryFlightString = FlightString(FAa, StartAirportIndex, iFA)
-                StartAirportInfoString = AirportInfoString(FAa)
+                PrimaryFlightString = FlightString(SelectedIndex, StartAirportIndex, SelectedRow)
+                StartAirportInfoString = AirportInfoString(SelectedIndex)
                 EndAirportInfoString = AirportInfoString(StartAirportIndex)
 
                 AllInfoString = PrimaryFlightString & Asterisks & StartAirportInfoString & Asterisks & EndAirportInfoString
@@ -114,13 +114,13 @@ Partial Public Class formResultsGrid
                 ' EndAirportInfoString as they were last stored, since they are not rebuilt here.
                 ' The alternate leg runs from AlternateAirportIndex to the selected airport
                 ' whatever Reverse is.
-                SecondaryFlightString = FlightString(AlternateAirportIndex, FAa, iFA)
-                AlternateAirportInfoString = AirportInfoString(FAa)
+                SecondaryFlightString = FlightString(AlternateAirportIndex, SelectedIndex, SelectedRow)
+                AlternateAirportInfoString = AirportInfoString(SelectedIndex)
 
                 AllInfoString = PrimaryFlightString & Asterisks & SecondaryFlightString & Asterisks & StartAirportInfoString & Asterisks & EndAirportInfoString & Asterisks & AlternateAirportInfoString
             Else
-                SecondaryFlightString = FlightString(AlternateAirportIndex, FAa, iFA)
-                AlternateAirportInfoString = AirportInfoString(FAa)
+                SecondaryFlightString = FlightString(AlternateAirportIndex, SelectedIndex, SelectedRow)
+                AlternateAirportInfoString = AirportInfoString(SelectedIndex)
 
                 AllInfoString = PrimaryFlightString & Asterisks & SecondaryFlightString & Asterisks & StartAirportInfoString & Asterisks & EndAirportInfoString & Asterisks & AlternateAirportInfoString
             End If
@@ -131,19 +131,19 @@ Partial Public Class formResultsGrid
     Private Sub ClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClipboardToolStripMenuItem.Click
         'Copy the text to the Clipboard:
 
-        Dim AIS As String
-        AIS = ResultsCopyString()
+        Dim DetailsText As String
+        DetailsText = ResultsCopyString()
 
         ' Places the text on the Clipboard as plain text only.
-        Clipboard.SetText(AIS, TextDataFormat.Text)
+        Clipboard.SetText(DetailsText, TextDataFormat.Text)
 
     End Sub
 
     Private Sub MyFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyFileToolStripMenuItem.Click
         'Copy the text to the user's specified file:
 
-        Dim AIS As String
-        AIS = ""
+        Dim DetailsText As String
+        DetailsText = ""
 
         Dim Extn As String
 
@@ -154,37 +154,35 @@ Partial Public Class formResultsGrid
             'The file still exists.
 
             'Get the file extension from the stored path:
-            Dim d As String
-            d = My.Settings.SaveAirportDetailsPath
-            Extn = Path.GetExtension(d)
+            Extn = Path.GetExtension(My.Settings.SaveAirportDetailsPath)
             ' The extension test ignores case, so ".HTM" and ".Html" also select the HTML form.
             If StrComp(Extn, ".htm", CompareMethod.Text) = 0 OrElse StrComp(Extn, ".html", CompareMethod.Text) = 0 Then
-                AIS = ResultsCopyStringHTML()
+                DetailsText = ResultsCopyStringHTML()
             Else
                 ' Text output starts with two line breaks and the Asterisks separator so each
                 ' appended entry stands apart from the one before. HTML output gets no such
                 ' prefix.
-                AIS = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
+                DetailsText = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
             End If
             ' Append mode adds to the end of the file instead of replacing its contents.
             Dim ReadText = New StreamWriter(My.Settings.SaveAirportDetailsPath, True)
-            ReadText.Write(AIS)
+            ReadText.Write(DetailsText)
             ReadText.Close()
 
         ElseIf My.Settings.SaveAirportDetailsPath = Nothing Then
             'Specified file not set previously and the setting is Nothing:
-            Dim g As String
-            g = ("You can specify a permanent file where you want to save the airport/flight details for easy recall during flight (for example, a text file on your desktop). You have not yet chosen the location of this file. You can choose to specify the location of this " & _
+            Dim Message As String
+            Message = ("You can specify a permanent file where you want to save the airport/flight details for easy recall during flight (for example, a text file on your desktop). You have not yet chosen the location of this file. You can choose to specify the location of this " & _
                 "file now. Do you want to do this now?" & vbCrLf & vbCrLf & _
                 "Click Yes to open an Open File Dialog box in which you can specify the location of this file. (You can change this location later by clicking 'Options', then 'My file', on the main program interface.)" & vbCrLf & vbCrLf & _
                 "Click No to save the airport/flight details to the Clipboard instead." & vbCrLf & vbCrLf & _
                 "Click Cancel to take no further action.")
-            Dim r As MsgBoxResult
-            r = MsgBox(g, MsgBoxStyle.YesNoCancel)
+            Dim Response As MsgBoxResult
+            Response = MsgBox(Message, MsgBoxStyle.YesNoCancel)
 
             Dim FileName As String
 
-            If r = MsgBoxResult.Yes Then
+            If Response = MsgBoxResult.Yes Then
                 ' The dialog starts in the current simulator's folder when that setting is set and
                 ' the folder exists. Otherwise it keeps whatever InitialDirectory it had before.
                 ' Only an unrecognised Sim falls back to the Desktop.
@@ -238,41 +236,39 @@ Partial Public Class formResultsGrid
                     formResultsBrowser.ToolStripMenuItem4.Text = My.Settings.SaveAirportDetailsFileName & " (append)"
                     formResultsBrowser.ToolStripMenuItem5.Text = My.Settings.SaveAirportDetailsFileName & " (overwrite)"
                     'Now, copy the data to the file:
-                    Dim d As String
-                    d = My.Settings.SaveAirportDetailsPath
-                    Extn = Path.GetExtension(d)
+                    Extn = Path.GetExtension(My.Settings.SaveAirportDetailsPath)
                     If StrComp(Extn, ".htm", CompareMethod.Text) = 0 OrElse StrComp(Extn, ".html", CompareMethod.Text) = 0 Then
-                        AIS = ResultsCopyStringHTML()
+                        DetailsText = ResultsCopyStringHTML()
                     Else
-                        AIS = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
+                        DetailsText = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
                     End If
                     Dim ReadText = New StreamWriter(My.Settings.SaveAirportDetailsPath, True)
-                    ReadText.Write(AIS)
+                    ReadText.Write(DetailsText)
                     ReadText.Close()
                 End If
 
-            ElseIf r = MsgBoxResult.No Then
-                AIS = ResultsCopyString()
-                Clipboard.SetText(AIS, TextDataFormat.Text)
+            ElseIf Response = MsgBoxResult.No Then
+                DetailsText = ResultsCopyString()
+                Clipboard.SetText(DetailsText, TextDataFormat.Text)
 
-            ElseIf r = MsgBoxResult.Cancel Then
+            ElseIf Response = MsgBoxResult.Cancel Then
                 Exit Sub
 
             End If
 
         ElseIf My.Settings.SaveAirportDetailsPath <> Nothing And Not (File.Exists(My.Settings.SaveAirportDetailsPath)) Then
             'Specified file set previously, but it no longer exists:
-            Dim r As MsgBoxResult
-            Dim s As String
-            s = ("The file that you specified where you want to save the airport/flight details appears no longer to exist. You can choose to specify a new location for this file now. Do you want to do this now?" & vbCrLf & vbCrLf & _
+            Dim Response As MsgBoxResult
+            Dim Message As String
+            Message = ("The file that you specified where you want to save the airport/flight details appears no longer to exist. You can choose to specify a new location for this file now. Do you want to do this now?" & vbCrLf & vbCrLf & _
                  "Click Yes to open an Open File Dialog box in which you can specify the location of this file. (You can change this location later by clicking 'Options', then 'My file', on the main program interface.)" & vbCrLf & vbCrLf & _
                  "Click No to save the airport/flight details to the Clipboard instead." & vbCrLf & vbCrLf & _
                  "Click Cancel to take no further action.")
-            r = MsgBox(s, MsgBoxStyle.YesNoCancel)
+            Response = MsgBox(Message, MsgBoxStyle.YesNoCancel)
 
             Dim FileName As String
 
-            If r = MsgBoxResult.Yes Then
+            If Response = MsgBoxResult.Yes Then
                 If Sim = "FSX" Then
                     If My.Settings.FSXPath <> Nothing And Directory.Exists(My.Settings.FSXPath) Then
                         OpenFileDialog1.InitialDirectory = My.Settings.FSXPath
@@ -316,24 +312,22 @@ Partial Public Class formResultsGrid
                     formResultsBrowser.ToolStripMenuItem4.Text = My.Settings.SaveAirportDetailsFileName & " (append)"
                     formResultsBrowser.ToolStripMenuItem5.Text = My.Settings.SaveAirportDetailsFileName & " (overwrite)"
                     'Now, copy the data to the file:
-                    Dim d As String
-                    d = My.Settings.SaveAirportDetailsPath
-                    Extn = Path.GetExtension(d)
+                    Extn = Path.GetExtension(My.Settings.SaveAirportDetailsPath)
                     If StrComp(Extn, ".htm", CompareMethod.Text) = 0 OrElse StrComp(Extn, ".html", CompareMethod.Text) = 0 Then
-                        AIS = ResultsCopyStringHTML()
+                        DetailsText = ResultsCopyStringHTML()
                     Else
-                        AIS = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
+                        DetailsText = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
                     End If
                     Dim ReadText = New StreamWriter(My.Settings.SaveAirportDetailsPath, True)
-                    ReadText.Write(AIS)
+                    ReadText.Write(DetailsText)
                     ReadText.Close()
                 End If
 
-            ElseIf r = MsgBoxResult.No Then
-                AIS = ResultsCopyString()
-                Clipboard.SetText(AIS, TextDataFormat.Text)
+            ElseIf Response = MsgBoxResult.No Then
+                DetailsText = ResultsCopyString()
+                Clipboard.SetText(DetailsText, TextDataFormat.Text)
 
-            ElseIf r = MsgBoxResult.Cancel Then
+            ElseIf Response = MsgBoxResult.Cancel Then
                 Exit Sub
 
             End If
@@ -349,8 +343,8 @@ Partial Public Class formResultsGrid
     Private Sub BrowseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseToolStripMenuItem.Click
         'Copy the text to the user's specified file:
 
-        Dim AIS As String
-        AIS = ""
+        Dim DetailsText As String
+        DetailsText = ""
 
         Dim Extn As String
 
@@ -393,13 +387,13 @@ Partial Public Class formResultsGrid
             'Now, copy the data to the file:
             Extn = Path.GetExtension(FileName)
             If StrComp(Extn, ".htm", CompareMethod.Text) = 0 OrElse StrComp(Extn, ".html", CompareMethod.Text) = 0 Then
-                AIS = ResultsCopyStringHTML()
+                DetailsText = ResultsCopyStringHTML()
             Else
-                AIS = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
+                DetailsText = vbCrLf & vbCrLf & Asterisks & ResultsCopyString()
             End If
             ' Writes to the browsed file only and leaves SaveAirportDetailsPath unchanged.
             Dim ReadText = New StreamWriter(FileName, True)
-            ReadText.Write(AIS)
+            ReadText.Write(DetailsText)
             ReadText.Close()
         End If
 
