@@ -372,11 +372,11 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
 
         FontDialog1.Font = My.Settings.FontInterface
 
-        Dim DialogResult As New DialogResult
+        Dim Result As New DialogResult
 
-        DialogResult = FontDialog1.ShowDialog
+        Result = FontDialog1.ShowDialog
 
-        If DialogResult = System.Windows.Forms.DialogResult.OK Then
+        If Result = System.Windows.Forms.DialogResult.OK Then
             My.Settings.FontInterface = Me.FontDialog1.Font
             ' While CheckBox2 is checked, the grid font follows the interface font.
             If Me.CheckBox2.Checked = True Then
@@ -447,11 +447,11 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
             formResultsGrid.Focus()
         End If
 
-        Dim DialogResult As New DialogResult
+        Dim Result As New DialogResult
 
-        DialogResult = FontDialog1.ShowDialog
+        Result = FontDialog1.ShowDialog
 
-        If DialogResult = System.Windows.Forms.DialogResult.OK Then
+        If Result = System.Windows.Forms.DialogResult.OK Then
             My.Settings.FontResultsGrid = Me.FontDialog1.Font
             My.Settings.Save()
         End If
@@ -530,7 +530,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
                 ' Count2 + CountSel1 entries. The gap left in Hard is closed after sorting.
                 selids = ListBox1.SelectedIndices(ints)
 
-                'Add to soft array so otd items are added to the item after the last item (i.e. Count2) that currently exists.
+                'Add to soft array so the moved items are added after the last item (i.e. Count2) that currently exists.
                 'Also takes into account the number of items added in so far.
 
                 Soft(Count2 + ints2 - 1) = Hard(selids)
@@ -551,7 +551,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
                 ' entries.
                 selids = ListBox2.SelectedIndices(ints)
 
-                'Add to hard array so nrg items are added to the item after the last item (i.e. Count1) that currently exists.
+                'Add to hard array so the moved items are added after the last item (i.e. Count1) that currently exists.
                 'Also takes into account the number of items added in so far.
                 Hard(Count1 + ints1 - 1) = Soft(selids)
 
@@ -752,7 +752,7 @@ TextBox23.Text = Nothing Or TextBox24.Text = Nothing Or TextBox25.Text = Nothing
     End Sub
 
     ''' <summary>Tick all and tick none of the excluded countries.</summary>
-    Private Sub Button21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button21.Click, Button22.Click
+    Private Sub TickCountries_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button21.Click, Button22.Click
         For i As Integer = 0 To CheckedListBox1.Items.Count - 1
             CheckedListBox1.SetItemChecked(i, sender Is Button21)
         Next
