@@ -307,7 +307,7 @@ Public Class formLookup
         If ComboBox1.SelectedIndex >= 0 Then cityName = ComboBox1.Text
         If ComboBox2.SelectedIndex >= 0 Then stateOrProvince = ComboBox2.Text
         If ComboBox3.SelectedIndex >= 0 Then countryName = ComboBox3.Text
-        Dim ValueExistsAlready As Boolean
+        Dim RowMatches As Boolean
         Dim count As Int32 = 0
         Dim a As Int32
 
@@ -316,76 +316,76 @@ Public Class formLookup
             ' before it, so a run of rows sharing an ID yields one result, built from the first
             ' row of the run.
             If a1 = 0 OrElse DataArray(a1, 0) <> DataArray(a1 - 1, 0) Then
-                ValueExistsAlready = False
+                RowMatches = False
 
                 If SearchTerm <> Nothing Then           'Check to see if Search Term matches
                     If RadioButton2.Checked Then        'All words selected
-                        ValueExistsAlready = AllWords(a1, SearchTerm)
+                        RowMatches = AllWords(a1, SearchTerm)
                     ElseIf RadioButton3.Checked Then
-                        ValueExistsAlready = AnyWords(a1, SearchTerm)
+                        RowMatches = AnyWords(a1, SearchTerm)
                     End If
                 Else
-                    ValueExistsAlready = True
+                    RowMatches = True
                 End If
                 ' An active filter rejects a row whose compared field is empty. City is compared
                 ' with field 3, state or province with field 2, and country with field 1.
-                If ValueExistsAlready AndAlso cityName <> Nothing Then   'Check if matches city name
+                If RowMatches AndAlso cityName <> Nothing Then   'Check if matches city name
                     If DataArray(a1, 3) <> Nothing Then
-                        If DataArray(a1, 3) <> cityName Then ValueExistsAlready = False
+                        If DataArray(a1, 3) <> cityName Then RowMatches = False
                     Else
-                        ValueExistsAlready = False
+                        RowMatches = False
                     End If
                 End If
 
-                If ValueExistsAlready AndAlso stateOrProvince <> Nothing Then   'Check if matches state or province
+                If RowMatches AndAlso stateOrProvince <> Nothing Then   'Check if matches state or province
                     If DataArray(a1, 2) <> Nothing Then
-                        If DataArray(a1, 2) <> stateOrProvince Then ValueExistsAlready = False
+                        If DataArray(a1, 2) <> stateOrProvince Then RowMatches = False
                     Else
-                        ValueExistsAlready = False
+                        RowMatches = False
                     End If
                 End If
 
-                If ValueExistsAlready AndAlso countryName <> Nothing Then   'Check if matches country name
+                If RowMatches AndAlso countryName <> Nothing Then   'Check if matches country name
                     If DataArray(a1, 1) <> Nothing Then
-                        If DataArray(a1, 1) <> countryName Then ValueExistsAlready = False
+                        If DataArray(a1, 1) <> countryName Then RowMatches = False
                     Else
-                        ValueExistsAlready = False
+                        RowMatches = False
                     End If
                 End If
 
-                If ValueExistsAlready Then
-                    Dim Text As String
-                    Dim CountryNameArray As String
-                    Dim ProvinceStateArray As String
-                    Dim CityNameArray As String
-                    Dim DescriptionArray As String
-                    Dim Frequencies As String
-                    If DataArray(a1, 0) <> Nothing Then Text = DataArray(a1, 0) Else Text = "–"
+                If RowMatches Then
+                    Dim AirportID As String
+                    Dim AirportName As String
+                    Dim City As String
+                    Dim StateProvince As String
+                    Dim Country As String
+                    Dim Description As String
+                    If DataArray(a1, 0) <> Nothing Then AirportID = DataArray(a1, 0) Else AirportID = "–"
                     If DataArray(a1, 4) <> Nothing Then  'Check to see if airport name exists
-                        CountryNameArray = DataArray(a1, 4)
-                    Else : CountryNameArray = "–"
+                        AirportName = DataArray(a1, 4)
+                    Else : AirportName = "–"
                     End If
                     If DataArray(a1, 3) <> Nothing Then
-                        ProvinceStateArray = DataArray(a1, 3)
-                    Else : ProvinceStateArray = "–"
+                        City = DataArray(a1, 3)
+                    Else : City = "–"
                     End If
                     If DataArray(a1, 2) <> Nothing Then
-                        CityNameArray = DataArray(a1, 2)
-                    Else : CityNameArray = "–"
+                        StateProvince = DataArray(a1, 2)
+                    Else : StateProvince = "–"
                     End If
                     If DataArray(a1, 1) <> Nothing Then
-                        DescriptionArray = DataArray(a1, 1)
-                    Else : DescriptionArray = "–"
+                        Country = DataArray(a1, 1)
+                    Else : Country = "–"
                     End If
                     If DataArray(a1, 37) <> Nothing Then     'Add frequencies to text format
-                        Frequencies = DataArray(a1, 37)
+                        Description = DataArray(a1, 37)
                     Else
-                        Frequencies = "–"
+                        Description = "–"
                     End If
                     ' Grid columns receive DataArray fields 0, 4, 3, 2, 1 and 37 in that order,
                     ' then the array row index a1 in the hidden column. Fields 37 and the detail
                     ' fields hold lists separated by "#".
-                    DataGridView1.Rows.Add(Text, CountryNameArray, ProvinceStateArray, CityNameArray, DescriptionArray, Replace(Frequencies, "#", ", "), a1)
+                    DataGridView1.Rows.Add(AirportID, AirportName, City, StateProvince, Country, Replace(Description, "#", ", "), a1)
                     count = count + 1
                 End If
             End If
@@ -469,10 +469,10 @@ Public Class formLookup
     ''' Case-insensitive substring test of the whole term against field 4, then field 3. Returning
     ''' Nothing gives False when the result is used as a Boolean.
     ''' </summary>
-    Function ExactPhrase(ByRef na1 As Int32, ByRef SearchTerm As String)
-        If DataArray(na1, 4) <> Nothing AndAlso InStr(DataArray(na1, 4), SearchTerm, CompareMethod.Text) > 0 Then 'check if airport name contains exact phrase
+    Function ExactPhrase(ByRef RowIndex As Int32, ByRef SearchTerm As String)
+        If DataArray(RowIndex, 4) <> Nothing AndAlso InStr(DataArray(RowIndex, 4), SearchTerm, CompareMethod.Text) > 0 Then 'check if airport name contains exact phrase
             Return True
-        ElseIf DataArray(na1, 3) <> Nothing AndAlso InStr(DataArray(na1, 3), SearchTerm, CompareMethod.Text) > 0 Then 'check if city name contains exact phrase
+        ElseIf DataArray(RowIndex, 3) <> Nothing AndAlso InStr(DataArray(RowIndex, 3), SearchTerm, CompareMethod.Text) > 0 Then 'check if city name contains exact phrase
             Return True
         Else : Return Nothing
         End If
@@ -482,23 +482,22 @@ Public Class formLookup
     ''' city name (field 3). For example, "port" matches "Airport". A row with both fields empty
     ''' never matches.
     ''' </summary>
-    Function AllWords(ByRef na1 As Int32, ByRef SearchTerm As String)
-        Dim x As String = SearchTerm
+    Function AllWords(ByRef RowIndex As Int32, ByRef SearchTerm As String)
         Dim w As Int16
         Dim NoOfWords As Boolean = False
-        Dim words As String() = x.Split(New Char() {" "c})                  'words splits the phrase into individual words.
+        Dim words As String() = SearchTerm.Split(New Char() {" "c})                  'words splits the phrase into individual words.
         For w = 0 To words.GetUpperBound(0)                                 'w is used to move through the individual words
             Dim w1 As String = words(w)
-            If DataArray(na1, 4) <> Nothing Then                            'check if word is in airport name
-                If InStr(DataArray(na1, 4), w1, CompareMethod.Text) > 0 Then
-                ElseIf DataArray(na1, 3) <> Nothing Then                    'check if word is in city name
-                    If InStr(DataArray(na1, 3), w1, CompareMethod.Text) > 0 Then
+            If DataArray(RowIndex, 4) <> Nothing Then                            'check if word is in airport name
+                If InStr(DataArray(RowIndex, 4), w1, CompareMethod.Text) > 0 Then
+                ElseIf DataArray(RowIndex, 3) <> Nothing Then                    'check if word is in city name
+                    If InStr(DataArray(RowIndex, 3), w1, CompareMethod.Text) > 0 Then
                     Else : Return False
                     End If
                 Else : Return False
                 End If
-            ElseIf DataArray(na1, 3) <> Nothing Then                        'if airport name doesn't exist, check if word is in city name
-                If InStr(DataArray(na1, 3), w1, CompareMethod.Text) > 0 Then
+            ElseIf DataArray(RowIndex, 3) <> Nothing Then                        'if airport name doesn't exist, check if word is in city name
+                If InStr(DataArray(RowIndex, 3), w1, CompareMethod.Text) > 0 Then
                 Else : Return False
                 End If
             Else : Return False
@@ -510,29 +509,28 @@ Public Class formLookup
     ''' Returns True on the first word found in field 4 or field 3. Falling off the end returns
     ''' Nothing, which becomes False when assigned to a Boolean.
     ''' </summary>
-    Function AnyWords(ByRef na1 As Int32, ByRef SearchTerm As String)
-        Dim x As String = SearchTerm
+    Function AnyWords(ByRef RowIndex As Int32, ByRef SearchTerm As String)
         Dim w As Int16
-        Dim words As String() = x.Split(New Char() {" "c})                  'words splits the phrase into individual words.
+        Dim words As String() = SearchTerm.Split(New Char() {" "c})                  'words splits the phrase into individual words.
         For w = 0 To words.GetUpperBound(0)                                 'w is used to move through the individual words
             Dim w1 As String = words(w)
-            If DataArray(na1, 4) <> Nothing Then                            'check if word is in airport name
-                If InStr(DataArray(na1, 4), w1, CompareMethod.Text) > 0 Then
+            If DataArray(RowIndex, 4) <> Nothing Then                            'check if word is in airport name
+                If InStr(DataArray(RowIndex, 4), w1, CompareMethod.Text) > 0 Then
                     Return True
-                ElseIf DataArray(na1, 3) <> Nothing Then                    'check if word is in city name
-                    If InStr(DataArray(na1, 3), w1, CompareMethod.Text) > 0 Then
+                ElseIf DataArray(RowIndex, 3) <> Nothing Then                    'check if word is in city name
+                    If InStr(DataArray(RowIndex, 3), w1, CompareMethod.Text) > 0 Then
                         Return True
                     End If
                 End If
-            ElseIf DataArray(na1, 3) <> Nothing Then                        'if airport name doesn't exist, check if word is in city name
-                If InStr(DataArray(na1, 3), w1, CompareMethod.Text) > 0 Then
+            ElseIf DataArray(RowIndex, 3) <> Nothing Then                        'if airport name doesn't exist, check if word is in city name
+                If InStr(DataArray(RowIndex, 3), w1, CompareMethod.Text) > 0 Then
                     Return True
                 End If
             End If
         Next w
     End Function
     Private Sub DataGridView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
-        Dim type, text As String
+        Dim CivilMilitary, Details As String
         ' GetFirstRow returns -1 when no row is selected, and Rows(-1) throws. This handler is
         ' detached while a search clears, fills and sorts the grid, when a search finds nothing,
         ' and after Clear All; Mono also raises it while it clears the old selection, with no row
@@ -544,17 +542,17 @@ Public Class formLookup
         ' was added.
         Dim a As Int32 = CInt(DataGridView1.Rows(index).Cells(6).Value)
         ' Civil when field 7 is True, otherwise Military.
-        If DataArray(a, 7) = True Then type = "Civil" Else type = "Military"
-        text = vbCrLf & DataArray(a, 0) & ", " & DataArray(a, 4)
-        If DataArray(a, 3) <> Nothing Then text = text & ", " & DataArray(a, 3)
-        If DataArray(a, 2) <> Nothing Then text = text & ", " & DataArray(a, 2)
+        If DataArray(a, 7) = True Then CivilMilitary = "Civil" Else CivilMilitary = "Military"
+        Details = vbCrLf & DataArray(a, 0) & ", " & DataArray(a, 4)
+        If DataArray(a, 3) <> Nothing Then Details = Details & ", " & DataArray(a, 3)
+        If DataArray(a, 2) <> Nothing Then Details = Details & ", " & DataArray(a, 2)
         ' The line break is added only when field 1 is present.
-        If DataArray(a, 1) <> Nothing Then text = text & ", " & DataArray(a, 1) & vbCrLf
+        If DataArray(a, 1) <> Nothing Then Details = Details & ", " & DataArray(a, 1) & vbCrLf
         ' CInt rounds altitude and variation to whole numbers. Field 34 is listed one item per
         ' line, and field 33 is comma-separated.
-        text = text & vbCrLf & "Altitude: " & CInt(DataArray(a, 5)) & " ft, Magnetic Variation: " & CInt(DataArray(a, 6)) & ", Civil/Military: " & type & vbCrLf & vbCrLf & Replace(DataArray(a, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(a, 33), "#", ", ") & vbCrLf & vbCrLf
-        If DataArray(a, 36) <> Nothing Then text = text & Replace(DataArray(a, 36), "#", ", ")
-        RichTextBox1.Text = text
+        Details = Details & vbCrLf & "Altitude: " & CInt(DataArray(a, 5)) & " ft, Magnetic Variation: " & CInt(DataArray(a, 6)) & ", Civil/Military: " & CivilMilitary & vbCrLf & vbCrLf & Replace(DataArray(a, 34), "#", vbCrLf) & vbCrLf & vbCrLf & Replace(DataArray(a, 33), "#", ", ") & vbCrLf & vbCrLf
+        If DataArray(a, 36) <> Nothing Then Details = Details & Replace(DataArray(a, 36), "#", ", ")
+        RichTextBox1.Text = Details
         ' The copy menu is attached only once there is text to copy. Button6_Click removes it
         ' again.
         RichTextBox1.ContextMenuStrip = ContextMenuStrip2
